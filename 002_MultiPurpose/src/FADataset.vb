@@ -1,0 +1,2 @@
+Partial Class FADataset
+End Class

@@ -1,0 +1,514 @@
+Imports System
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Public Class FormDesign
+    Public Shared Sub formProperties(ByVal Formname As Form)
+        ControlProperties(Formname)
+        ' The suffix is appended on every call, so calling this twice for a form shows it twice in
+        ' the title.
+        Formname.Text = Formname.Text & " --- Flex+ ERP Business Solution"
+        ' Needs at least eight images in frmParent.ImageList1 and an image at index 7 that is a
+        ' Bitmap.
+        Formname.Icon = System.Drawing.Icon.FromHandle(CType(frmParent.ImageList1.Images(7), Bitmap).GetHicon)
+        ' Formname_Paint reads its width and fill area from frmParent.PaintFormName, not from
+        ' sender, so this assignment must come before the handler below can paint. Whichever form
+        ' was passed in last sets the size used by every form hooked to the handler.
+        frmParent.PaintFormName = Formname
+        ' Each call adds another handler, so calling this twice for one form paints the gradient
+        ' twice.
+        AddHandler Formname.Paint, AddressOf Formname_Paint
+    End Sub
+    Public Shared Sub Formname_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        ' Any template not listed below keeps this LightSteelBlue default.
+        Dim Forecolor As Color = Color.LightSteelBlue
+        ' Purple, Orange and Brown appear only here. The per-control methods have no case for
+        ' them, so under those templates controls keep their default colours and only the
+        ' background changes.
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                Forecolor = Color.Gray
+            Case "Blue"
+                Forecolor = Color.LightSteelBlue
+            Case "Red"
+                Forecolor = Color.Red
+            Case "Green"
+                Forecolor = Color.DarkSeaGreen
+            Case "Yellow"
+                Forecolor = Color.Yellow
+            Case "Purple"
+                Forecolor = Color.Purple
+            Case "Orange"
+                Forecolor = Color.DarkOrange
+            Case "Brown"
+                Forecolor = Color.Chocolate
+        End Select
+
+        Dim Ww = frmParent.PaintFormName.Width
+        Dim g As Graphics = e.Graphics
+        ' The gradient runs from the theme colour at the left edge to white at the full form
+        ' width. It is measured on Width, not ClientSize, so the white end falls just past the
+        ' visible client area.
+        g.FillRectangle( _
+            New Drawing2D.LinearGradientBrush( _
+            New Point(0, 0), _
+            New Point(Ww, 0), _
+            Forecolor, _
+            Color.White), _
+            frmParent.PaintFormName.ClientRectangle)
+
+    End Sub
+    Public Shared Sub ControlProperties(ByVal Formname As Object)
+        ' Only direct children are styled here. Group boxes and tab controls recurse, but panels
+        ' do nothing and user controls have only their own colours set, so controls inside those
+        ' keep their designer look. Each test is independent, so a control matching two types is
+        ' styled twice.
+        For Each ControlName As Control In Formname.Controls
+            If TypeOf ControlName Is Button Then ButtonControl(ControlName)
+            If TypeOf ControlName Is Label Then LabelControl(ControlName)
+            If TypeOf ControlName Is TextBox Then TextboxControl(ControlName)
+            If TypeOf ControlName Is ComboBox Then ComboControl(ControlName)
+            If TypeOf ControlName Is CheckBox Then CheckBoxControl(ControlName)
+            If TypeOf ControlName Is RadioButton Then RadioButtonControl(ControlName)
+            If TypeOf ControlName Is ListView Then ListViewControl(ControlName)
+            If TypeOf ControlName Is TreeView Then TreeViewControl(ControlName)
+            If TypeOf ControlName Is GroupBox Then GroupBoxControl(ControlName)
+            If TypeOf ControlName Is MenuStrip Then MenuStripControl(ControlName)
+            If TypeOf ControlName Is DateTimePicker Then DateTimePickerControl(ControlName)
+            If TypeOf ControlName Is DataGridView Then DataGridViewControl(ControlName)
+            If TypeOf ControlName Is TabControl Then TabControls(ControlName)
+            If TypeOf ControlName Is Panel Then PanelControls(ControlName)
+            If TypeOf ControlName Is ToolBar Then ToolBarControl(ControlName)
+            If TypeOf ControlName Is UserControl Then UserControl(ControlName)
+        Next
+    End Sub
+    Public Shared Sub DataGridViewControl(ByVal ControlName As DataGridView)
+        ControlName.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedHeaders
+        ControlName.ColumnHeadersHeight = 18
+        ControlName.BorderStyle = BorderStyle.None
+        ' Header visual styles must be off, or Windows ignores the header cell colours.
+        ControlName.EnableHeadersVisualStyles = False
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ' Only the alternating rows and the background are themed; odd rows keep their
+                ' default style.
+                ControlName.AlternatingRowsDefaultCellStyle.BackColor = Color.Silver
+                ControlName.AlternatingRowsDefaultCellStyle.SelectionBackColor = Color.Silver
+                ControlName.BackgroundColor = Color.Silver
+                ControlName.ForeColor = Color.Black
+            Case "Blue"
+                ControlName.AlternatingRowsDefaultCellStyle.BackColor = Color.AliceBlue
+                ControlName.AlternatingRowsDefaultCellStyle.SelectionBackColor = Color.Black
+                ControlName.BackgroundColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.AlternatingRowsDefaultCellStyle.BackColor = Color.BurlyWood
+                ControlName.AlternatingRowsDefaultCellStyle.SelectionBackColor = Color.BurlyWood
+                ControlName.BackgroundColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.AlternatingRowsDefaultCellStyle.BackColor = Color.DarkSeaGreen
+                ControlName.AlternatingRowsDefaultCellStyle.SelectionBackColor = Color.DarkSeaGreen
+                ControlName.BackgroundColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.AlternatingRowsDefaultCellStyle.BackColor = Color.Goldenrod
+                ControlName.AlternatingRowsDefaultCellStyle.SelectionBackColor = Color.Goldenrod
+                ControlName.BackgroundColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub LabelControl(ByVal ControlName As Label)
+        ' Transparent lets the form's gradient show behind the text.
+        ControlName.BackColor = Color.Transparent
+        ' A new Font object is created for every label on every call.
+        ControlName.Font = New Font("Corbel", 9, FontStyle.Regular)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.ForeColor = Color.Black
+            Case "Blue"
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub UserControl(ByVal ControlName As UserControl)
+        ' Transparent survives only for templates without a case below, because each listed
+        ' template overwrites BackColor.
+        ControlName.BackColor = Color.Transparent
+        ControlName.Font = New Font("Corbel", 9, FontStyle.Regular)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+        End Select
+    End Sub
+    Public Shared Sub TextboxControl(ByVal ControlName As TextBox)
+        ControlName.BorderStyle = BorderStyle.FixedSingle
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub ComboControl(ByVal ControlName As ComboBox)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub CheckBoxControl(ByVal ControlName As CheckBox)
+        ControlName.BackColor = Color.Transparent
+    End Sub
+    Public Shared Sub RadioButtonControl(ByVal ControlName As RadioButton)
+        ControlName.BackColor = Color.Transparent
+    End Sub
+    Public Shared Sub ListViewControl(ByVal ControlName As ListView)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub TreeViewControl(ByVal ControlName As TreeView)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub TabControls(ByVal ControlName As Object)
+        ' The children of a TabControl are TabPages, which none of these type tests match. The
+        ' pages and their contents are styled by the loop below.
+        For Each ControlName1 As Control In ControlName.Controls
+            If TypeOf ControlName1 Is Button Then ButtonControl(ControlName1)
+            If TypeOf ControlName1 Is Label Then LabelControl(ControlName1)
+            If TypeOf ControlName1 Is TextBox Then TextboxControl(ControlName1)
+            If TypeOf ControlName1 Is ComboBox Then ComboControl(ControlName1)
+            If TypeOf ControlName1 Is CheckBox Then CheckBoxControl(ControlName1)
+            If TypeOf ControlName1 Is RadioButton Then RadioButtonControl(ControlName1)
+            If TypeOf ControlName1 Is ListView Then ListViewControl(ControlName1)
+            If TypeOf ControlName1 Is TreeView Then TreeViewControl(ControlName1)
+            If TypeOf ControlName1 Is GroupBox Then GroupBoxControl(ControlName1)
+            If TypeOf ControlName1 Is MenuStrip Then MenuStripControl(ControlName1)
+            If TypeOf ControlName1 Is DateTimePicker Then DateTimePickerControl(ControlName1)
+            If TypeOf ControlName1 Is TabControl Then TabControls(ControlName1)
+            If TypeOf ControlName1 Is DataGridView Then DataGridViewControl(ControlName1)
+        Next
+        ' The loop variable is typed TabPage, which holds because a TabControl contains only
+        ' pages. Each page's controls are styled one level deep, and nested tab controls recurse.
+        For Each ControlName2 As TabPage In ControlName.Controls
+            Select Case frmParent.SystemTemplate
+                Case "Gray"
+                    ControlName2.BackColor = Color.DimGray
+                    ControlName2.ForeColor = Color.Yellow
+                Case "Blue"
+                    ControlName2.BackColor = Color.AliceBlue
+                    ControlName2.ForeColor = Color.Black
+                Case "Red"
+                    ControlName2.BackColor = Color.BurlyWood
+                    ControlName2.ForeColor = Color.Black
+                Case "Green"
+                    ControlName2.BackColor = Color.DarkSeaGreen
+                    ControlName2.ForeColor = Color.Black
+                Case "Yellow"
+                    ControlName2.BackColor = Color.Goldenrod
+                    ControlName2.ForeColor = Color.Black
+            End Select
+            For Each ControlName1 As Control In ControlName2.Controls
+                If TypeOf ControlName1 Is Button Then ButtonControl(ControlName1)
+                If TypeOf ControlName1 Is Label Then LabelControl(ControlName1)
+                If TypeOf ControlName1 Is TextBox Then TextboxControl(ControlName1)
+                If TypeOf ControlName1 Is ComboBox Then ComboControl(ControlName1)
+                If TypeOf ControlName1 Is CheckBox Then CheckBoxControl(ControlName1)
+                If TypeOf ControlName1 Is RadioButton Then RadioButtonControl(ControlName1)
+                If TypeOf ControlName1 Is ListView Then ListViewControl(ControlName1)
+                If TypeOf ControlName1 Is TreeView Then TreeViewControl(ControlName1)
+                If TypeOf ControlName1 Is GroupBox Then GroupBoxControl(ControlName1)
+                If TypeOf ControlName1 Is MenuStrip Then MenuStripControl(ControlName1)
+                If TypeOf ControlName1 Is DateTimePicker Then DateTimePickerControl(ControlName1)
+                If TypeOf ControlName1 Is TabControl Then TabControls(ControlName1)
+                If TypeOf ControlName1 Is DataGridView Then DataGridViewControl(ControlName1)
+            Next
+        Next
+    End Sub
+    ''' <summary>
+    ''' Transparent is set before the children are styled so the group box shows the form gradient.
+    ''' Nested group boxes and tab controls are handled by recursion.
+    ''' </summary>
+    Public Shared Sub GroupBoxControl(ByVal ControlName As Object)
+        ControlName.BackColor = Color.Transparent
+        For Each ControlName1 As Control In ControlName.Controls
+            If TypeOf ControlName1 Is Button Then ButtonControl(ControlName1)
+            If TypeOf ControlName1 Is Label Then LabelControl(ControlName1)
+            If TypeOf ControlName1 Is TextBox Then TextboxControl(ControlName1)
+            If TypeOf ControlName1 Is ComboBox Then ComboControl(ControlName1)
+            If TypeOf ControlName1 Is CheckBox Then CheckBoxControl(ControlName1)
+            If TypeOf ControlName1 Is RadioButton Then RadioButtonControl(ControlName1)
+            If TypeOf ControlName1 Is ListView Then ListViewControl(ControlName1)
+            If TypeOf ControlName1 Is TreeView Then TreeViewControl(ControlName1)
+            If TypeOf ControlName1 Is GroupBox Then GroupBoxControl(ControlName1)
+            If TypeOf ControlName1 Is MenuStrip Then MenuStripControl(ControlName1)
+            If TypeOf ControlName1 Is DateTimePicker Then DateTimePickerControl(ControlName1)
+            If TypeOf ControlName1 Is DataGridView Then DataGridViewControl(ControlName1)
+            If TypeOf ControlName1 Is TabControl Then TabControls(ControlName1)
+        Next
+    End Sub
+    Public Shared Sub MenuStripControl(ByVal ControlName As MenuStrip)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.Silver
+                ControlName.ForeColor = Color.Black
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub ToolBarControl(ByVal ControlName As ToolBar)
+        ' AutoSize is turned off first so the fixed Size below is kept. The bar is always set to
+        ' 896 x 26, whatever the form's width.
+        ControlName.AutoSize = False
+        ControlName.ButtonSize = New Size(5, 12)
+        ControlName.DropDownArrows = True
+        ControlName.TextAlign = ToolBarTextAlign.Right
+        ControlName.Size = New Size(896, 26)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.Silver
+                ControlName.ForeColor = Color.Black
+            Case "Blue"
+                ControlName.BackColor = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub DateTimePickerControl(ByVal ControlName As DateTimePicker)
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ' Under Blue only the drop-down calendar is coloured, not the picker's own
+                ' BackColor as in the other templates.
+                ControlName.CalendarMonthBackground = Color.AliceBlue
+                ControlName.ForeColor = Color.Black
+            Case "Red"
+                ControlName.BackColor = Color.BurlyWood
+                ControlName.ForeColor = Color.Black
+            Case "Green"
+                ControlName.BackColor = Color.DarkSeaGreen
+                ControlName.ForeColor = Color.Black
+            Case "Yellow"
+                ControlName.BackColor = Color.Goldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub ButtonControl(ByVal ControlName As Button)
+        ' Buttons with empty Text are left untouched, so icon buttons set up by ButtonImages or
+        ' ActionButton keep their images and colours.
+        If ControlName.Text = "" Then Exit Sub
+        ControlName.Cursor = Cursors.Hand
+
+        Select Case frmParent.SystemTemplate
+            Case "Gray"
+                ControlName.BackColor = Color.DimGray
+                ControlName.ForeColor = Color.Yellow
+            Case "Blue"
+                ControlName.BackColor = Color.Black
+                ControlName.ForeColor = Color.Yellow
+            Case "Red"
+                ControlName.BackColor = Color.DarkRed
+                ControlName.ForeColor = Color.Yellow
+            Case "Green"
+                ControlName.BackColor = Color.DarkGreen
+                ControlName.ForeColor = Color.Yellow
+            Case "Yellow"
+                ControlName.BackColor = Color.DarkGoldenrod
+                ControlName.ForeColor = Color.Black
+        End Select
+    End Sub
+    Public Shared Sub PanelControls(ByVal ControlName As Panel)
+    End Sub
+    ''' <summary>
+    ''' Colours are stored on each item, so this must run again after items are added, removed or
+    ''' reordered. Example: rows 0, 2 and 4 are transparent, while rows 1 and 3 take the theme
+    ''' colour.
+    ''' </summary>
+    Public Shared Sub AlternateListView(ByVal ListViewName As ListView)
+        For Each i As ListViewItem In ListViewName.Items
+            If i.Index Mod 2 = 0 Then
+                i.BackColor = Color.Transparent
+            Else
+                ' Yellow and unlisted templates have no case, so odd rows keep whatever colour
+                ' they had before.
+                Select Case frmParent.SystemTemplate
+                    Case "Gray"
+                        i.BackColor = Color.LightGray
+                    Case "Blue"
+                        i.BackColor = Color.AliceBlue
+                    Case "Red"
+                        i.BackColor = Color.BurlyWood
+                    Case "Green"
+                        i.BackColor = Color.DarkSeaGreen
+                End Select
+            End If
+        Next
+    End Sub
+    ''' <summary>
+    ''' VarAction is ByRef and tells the caller which save mode is active. An unlisted
+    ''' ButtonOperation leaves VarAction, visibility, image and tooltip unchanged.
+    ''' </summary>
+    Public Shared Sub ActionButton(ByVal btnAction As Button, ByVal ButtonOperation As String, ByRef VarAction As String)
+        ' A new ToolTip is created on every call.
+        Dim ToolTipActionButton As New ToolTip
+        Select Case ButtonOperation
+            Case "ADD Visible"
+                btnAction.Visible = True
+                btnAction.BackgroundImage = frmParent.PicSaveIcon.Image
+                VarAction = "ADD"
+                ToolTipActionButton.SetToolTip(btnAction, "Save Record")
+            Case "MODIFY Visible"
+                btnAction.Visible = True
+                btnAction.BackgroundImage = frmParent.PicSaveIcon.Image
+                VarAction = "MODIFY"
+                ToolTipActionButton.SetToolTip(btnAction, "Save Record")
+            Case "DELETE Visible"
+                btnAction.Visible = True
+                btnAction.BackgroundImage = frmParent.PicDeleteIcon.Image
+                VarAction = "DELETE"
+                ToolTipActionButton.SetToolTip(btnAction, "Delete Record")
+        End Select
+    End Sub
+    ''' <summary>
+    ''' An unlisted ButtonName leaves the button's image and tooltip unchanged.
+    ''' </summary>
+    Public Shared Sub ButtonImages(ByVal ButtonName As String, ByVal btnButton As Button)
+        Dim ToolTipButtonName = New ToolTip
+        Select Case ButtonName
+            Case "Close"
+                btnButton.BackgroundImage = frmParent.PicCloseIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "Close Program")
+            Case "Print"
+                btnButton.BackgroundImage = frmParent.PicPrintIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "Print Record")
+            Case "New"
+                btnButton.BackgroundImage = frmParent.PicNewIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "New Record")
+            Case "LookUp"
+                btnButton.BackgroundImage = frmParent.PicLKIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "Record Lookup")
+            Case "Search"
+                btnButton.BackgroundImage = frmParent.PicSearchIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "Search Record")
+            Case "Process"
+                btnButton.BackgroundImage = frmParent.PicProcessIcon.Image
+                ToolTipButtonName.SetToolTip(btnButton, "Process Operation")
+        End Select
+    End Sub
+    ''' <summary>
+    ''' Scales every direct child by how far the form has moved from CW x CH. Example: CW = 800 and
+    ''' a form now 1000 wide give a scale of 0.25, so a control 200 wide at Left 40 becomes 250 wide
+    ''' at Left 50. Controls inside group boxes, panels or tab pages are moved only with their
+    ''' container, never resized themselves.
+    ''' </summary>
+    Public Shared Sub ResizeControl(ByVal FormName As Form, ByVal CW As Integer, ByVal CH As Integer)
+        Dim iWScale As Double
+        Dim iHScale As Double
+        ' The scale is applied to the controls' current sizes, so CW and CH must be the form size
+        ' at which the controls last fitted. Calling again with the same CW and CH compounds the
+        ' growth. A CW or CH of 0 makes the scale infinite or NaN, and the CInt calls below then
+        ' throw OverflowException.
+        iWScale = CDbl(FormName.Width - CW) / CDbl(CW)
+        iHScale = CDbl(FormName.Height - CH) / CDbl(CH)
+        'Enumerate and loop through the form's controls:
+        For Each c As Control In FormName.Controls
+            With c
+                ' CInt rounds to the nearest even integer, so a fraction of a pixel is lost or
+                ' gained on each call and the drift builds up over repeated resizes.
+                .Width += CInt(c.Width * iWScale)
+                .Height += CInt(c.Height * iHScale)
+                .Left += CInt(c.Left * iWScale)
+                .Top += CInt(c.Top * iHScale)
+            End With
+        Next
+
+    End Sub
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmPOSMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents msMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnParameters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnClosePOS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnTransactions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnSalesMain As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnProcessing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnRepostSales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnEndOfYearWizard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnSalesRpt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnCustomer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnCustOpenBal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnEntriesDef As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dgvMonth As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvToday As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents chtDailySales As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents mnQuickEntry As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnManagePriceList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InventoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EntriesDefinitionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InventoryParametersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DfffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InventoryParametersToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransactionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProcessingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockItemManagementToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnStockTake As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnOpenBalance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GoodsReceivedNoteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockIssuesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StockTransferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeliveryNoteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RunEndOfYearWizardToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemsAboveMaximumLevelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemsBelowReOrderLevelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemsBelowReserveLevelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItemsBelowDangerLevelsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,60 @@
+Partial Class frmSalesContainer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbrButtons As System.Windows.Forms.ToolBar
+    Friend WithEvents tbrSave As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbrDelete As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbrClose As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbrPrint As System.Windows.Forms.ToolBarButton
+    Friend WithEvents tbrNew As System.Windows.Forms.ToolBarButton
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents lblDueDate As System.Windows.Forms.Label
+    Friend WithEvents dtpDueDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmbSalesOrder As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSalesOrder As System.Windows.Forms.Label
+    Friend WithEvents lblPhone As System.Windows.Forms.Label
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+
+    Friend WithEvents grpPaymentModeAnalysis As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPaymentModeAnalysis As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents cmbPaymentMode As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPaymentMode As System.Windows.Forms.Label
+    Friend WithEvents txtTotalRewardPoints As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalRewardPoints As System.Windows.Forms.Label
+    Friend WithEvents txtTotalPoints As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotalPoints As System.Windows.Forms.Label
+    Friend WithEvents txtLoyaltyPoints As System.Windows.Forms.TextBox
+    Friend WithEvents lblLoyaltyPoints As System.Windows.Forms.Label
+    Friend WithEvents lblCustomerBarcode As System.Windows.Forms.Label
+    Friend WithEvents txtCustomerBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents dgvSearchItem As System.Windows.Forms.DataGridView
+    Friend WithEvents txtSearchItem As System.Windows.Forms.TextBox
+    Friend WithEvents cmbServiceMan As System.Windows.Forms.ComboBox
+    Friend WithEvents lblServiceMan As System.Windows.Forms.Label
+    Friend WithEvents txtCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents cmbCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCustomerType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCustomerType As System.Windows.Forms.Label
+    Friend WithEvents LinkAdd As System.Windows.Forms.LinkLabel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkChange As System.Windows.Forms.CheckBox
+    Friend WithEvents txtChange As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtTender As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents cmbLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents lblLocation As System.Windows.Forms.Label
+    Friend WithEvents grpSalesTotal As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtExtraCharge As System.Windows.Forms.TextBox
+    Friend WithEvents txtExtraChargePer As System.Windows.Forms.TextBox
+    Friend WithEvents lblExtraCharge As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtNetSalesValue As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmSalesReport
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CrystalReportViewer1 As CrystalDecisions.Windows.Forms.CrystalReportViewer
+    Friend WithEvents btnDisplay As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents CmbStartStockItem As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtpEndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtpStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents CmbEndStockItem As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbEndSaleMan As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbStartSaleMan As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmbEndLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents cmbStartLocation As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtStartCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents lblCustomer As System.Windows.Forms.Label
+    Friend WithEvents cmbCustomerType As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbStartCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCustomerType As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtEndCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cmbEndCustomer As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblServiceMan As System.Windows.Forms.Label
+    Friend WithEvents cmbEndServiceMan As System.Windows.Forms.ComboBox
+    Friend WithEvents lblEndServiceMan As System.Windows.Forms.Label
+    Friend WithEvents cmbStartServiceMan As System.Windows.Forms.ComboBox
+    Friend WithEvents lblStartServiceMan As System.Windows.Forms.Label
+    Friend WithEvents cmbCashier As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCashier As System.Windows.Forms.Label
+    Friend WithEvents cmbFormat As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFormat As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbPaymentMode As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPeriod As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmbTransSource As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents LinkAnalysis As System.Windows.Forms.LinkLabel
+End Class
