@@ -68,6 +68,8 @@ Public Class Form1
                 ' ends the tick.
                 Dim connRemote As Object = New SqlConnection(connRemoteStr)
                 connRemote.Open()
+                ' Closed again at once, or every tick would keep one pooled connection busy.
+                connRemote.Close()
 
             Catch exp3 As Exception
                 Me.NotifyIcon1.BalloonTipTitle = "Flex+ Synchronization Process- Error connecting to Remote Server"

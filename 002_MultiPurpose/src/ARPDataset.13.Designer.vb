@@ -552,6 +552,141 @@ Partial Public Class ARPDataset
             Me.MinimumCapacity = table.MinimumCapacity
         End Sub
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CoyNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCoyName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property OtherInfoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnOtherInfo
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr3
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr4Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr4
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr5Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr5
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PaymodeStr6Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaymodeStr6
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As SalesSumByDatesHeadRow
+            Get
+                Return CType(Me.Rows(index),SalesSumByDatesHeadRow)
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
+            Return Me.Rows.GetEnumerator
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As SalesSumByDatesHeadDataTable = CType(MyBase.Clone,SalesSumByDatesHeadDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New SalesSumByDatesHeadDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnCoyName = MyBase.Columns("CoyName")
+            Me.columnOtherInfo = MyBase.Columns("OtherInfo")
+            Me.columnPaymodeStr1 = MyBase.Columns("PaymodeStr1")
+            Me.columnPaymodeStr2 = MyBase.Columns("PaymodeStr2")
+            Me.columnPaymodeStr3 = MyBase.Columns("PaymodeStr3")
+            Me.columnPaymodeStr4 = MyBase.Columns("PaymodeStr4")
+            Me.columnPaymodeStr5 = MyBase.Columns("PaymodeStr5")
+            Me.columnPaymodeStr6 = MyBase.Columns("PaymodeStr6")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnCoyName = New Global.System.Data.DataColumn("CoyName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCoyName)
+            Me.columnOtherInfo = New Global.System.Data.DataColumn("OtherInfo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnOtherInfo)
+            Me.columnPaymodeStr1 = New Global.System.Data.DataColumn("PaymodeStr1", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr1)
+            Me.columnPaymodeStr2 = New Global.System.Data.DataColumn("PaymodeStr2", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr2)
+            Me.columnPaymodeStr3 = New Global.System.Data.DataColumn("PaymodeStr3", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr3)
+            Me.columnPaymodeStr4 = New Global.System.Data.DataColumn("PaymodeStr4", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr4)
+            Me.columnPaymodeStr5 = New Global.System.Data.DataColumn("PaymodeStr5", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr5)
+            Me.columnPaymodeStr6 = New Global.System.Data.DataColumn("PaymodeStr6", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaymodeStr6)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewSalesSumByDatesHeadRow() As SalesSumByDatesHeadRow
+            Return CType(Me.NewRow,SalesSumByDatesHeadRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New SalesSumByDatesHeadRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(SalesSumByDatesHeadRow)
+        End Function
+        
     End Class
     
 End Class

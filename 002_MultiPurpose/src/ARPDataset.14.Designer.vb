@@ -1,10 +1,335 @@
 Partial Public Class ARPDataset
     Inherits Global.System.Data.DataSet
     
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Partial Public Class CompanyNameRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableCompanyName As CompanyNameDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableCompanyName = CType(Me.Table,CompanyNameDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property CoyName() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.CoyNameColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'CoyName' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.CoyNameColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property OtherInfo() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.OtherInfoColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'OtherInfo' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.OtherInfoColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property CustomerName() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.CustomerNameColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'CustomerName' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.CustomerNameColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Periods() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.PeriodsColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Periods' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.PeriodsColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TotalCustBalance() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.TotalCustBalanceColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TotalCustBalance' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.TotalCustBalanceColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MatName0() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.MatName0Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MatName0' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.MatName0Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MatName1() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.MatName1Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MatName1' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.MatName1Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MatName2() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.MatName2Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MatName2' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.MatName2Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MatName3() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.MatName3Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MatName3' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.MatName3Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property MatName4() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.MatName4Column),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'MatName4' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.MatName4Column) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TotalDebit() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.TotalDebitColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TotalDebit' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.TotalDebitColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TotalCredit() As Double
+            Get
+                Try 
+                    Return CType(Me(Me.tableCompanyName.TotalCreditColumn),Double)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TotalCredit' in table 'CompanyName' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableCompanyName.TotalCreditColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsCoyNameNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.CoyNameColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetCoyNameNull()
+            Me(Me.tableCompanyName.CoyNameColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsOtherInfoNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.OtherInfoColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetOtherInfoNull()
+            Me(Me.tableCompanyName.OtherInfoColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsCustomerNameNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.CustomerNameColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetCustomerNameNull()
+            Me(Me.tableCompanyName.CustomerNameColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsPeriodsNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.PeriodsColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetPeriodsNull()
+            Me(Me.tableCompanyName.PeriodsColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTotalCustBalanceNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.TotalCustBalanceColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTotalCustBalanceNull()
+            Me(Me.tableCompanyName.TotalCustBalanceColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMatName0Null() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.MatName0Column)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMatName0Null()
+            Me(Me.tableCompanyName.MatName0Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMatName1Null() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.MatName1Column)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMatName1Null()
+            Me(Me.tableCompanyName.MatName1Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMatName2Null() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.MatName2Column)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMatName2Null()
+            Me(Me.tableCompanyName.MatName2Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMatName3Null() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.MatName3Column)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMatName3Null()
+            Me(Me.tableCompanyName.MatName3Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsMatName4Null() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.MatName4Column)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetMatName4Null()
+            Me(Me.tableCompanyName.MatName4Column) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTotalDebitNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.TotalDebitColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTotalDebitNull()
+            Me(Me.tableCompanyName.TotalDebitColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTotalCreditNull() As Boolean
+            Return Me.IsNull(Me.tableCompanyName.TotalCreditColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTotalCreditNull()
+            Me(Me.tableCompanyName.TotalCreditColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+    End Class
+    
     Partial Public Class SalesReportRow
         Inherits Global.System.Data.DataRow
         
         Private tableSalesReport As SalesReportDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableSalesReport = CType(Me.Table,SalesReportDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property TransDate() As Date
+            Get
+                Try 
+                    Return CType(Me(Me.tableSalesReport.TransDateColumn),Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'TransDate' in table 'SalesReport' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableSalesReport.TransDateColumn) = value
+            End Set
+        End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Property VoucherNumber() As String

@@ -5,6 +5,8 @@ Public Class POSSales
         Dim CustomerValue As Object
         Try
             CustomerValue = ""
+            ' Windows without a paid box (sales, container, custom) pass Nothing: nothing is paid.
+            If txtPaid Is Nothing Then txtPaid = New TextBox With {.Text = "0"}
             If SalesInvTransSource = "Sales Order" Then
                 If AttachTo <> "" Then
                     msg = "This Sales Order has been used up for a Sale, please delete Sale before working on this Sales Order"
@@ -50,31 +52,32 @@ Public Class POSSales
                 CheckData(SalesDs, VarAction, ErrorInd, SalesTitle, SalesInvTransSource, txtSalesNumber, dtpDate, cmbPaymentMode, cmbCustomerType, txtCustomer, cmbCustomer, chkRewardPoints, txtTotalRewardPoints, PaymentModeSplitStr, NetSalesValue, txtDescription, cmbServiceMan, dgvSales, SalesLocation, BankOrCashAmount1, BankOrCashAmount2, BankOrCashCheque1, BankOrCashCheque2, BankOrCashGLAcct1, BankOrCashGLAcct2, dtpDueDate, txtPaid)
                 If ErrorInd = "Y" Then
                     msg = "Error Validating records"
-                    Exit Sub
+                    RollbackPosting() : Exit Sub
                 End If
             End If
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                 If VarAction = "DELETE" Then
                     Dim Prompt = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, SalesTitle)
-                    If Prompt = MsgBoxResult.Cancel Then Exit Sub
+                    If Prompt = MsgBoxResult.Cancel Then msg = "Operation cancelled" : RollbackPosting() : Exit Sub
                 End If
                 DeleteData(SalesInvTransSource, txtSalesNumber, VarAction)
             End If
             If VarAction = "ADD" Then
                 If SalesInvTransSource = "Sales" Then
                     AutoVoucherNo.ValidateVoucherNumber("Sales", "VoucherNumber", txtSalesNumber.Text, "POSLastSalesNumber", ErrorInd, Prefix, "Y", SalesTitle, "Cash Sales", frmParent.MaxVoucherNo, 3, "No")
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
                 End If
                 If SalesInvTransSource = "Invoice" Then
                     AutoVoucherNo.ValidateVoucherNumber("Invoices", "VoucherNumber", txtSalesNumber.Text, "POSLastInvoiceNumber", ErrorInd, Prefix, "Y", SalesTitle, "Credit Sale Invoices", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
                 End If
                 If SalesInvTransSource = "Proforma Invoice" Then
                     AutoVoucherNo.ValidateVoucherNumber("ProformaInvoice", "VoucherNumber", txtSalesNumber.Text, "POSLastProformaInvoiceNumber", ErrorInd, Prefix, "Y", SalesTitle, "Proforma Invoice", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
                 End If
                 If SalesInvTransSource = "Sales Order" Then
                     AutoVoucherNo.ValidateVoucherNumber("SalesOrder", "VoucherNumber", txtSalesNumber.Text, "POSLastSalesOrderNumber", ErrorInd, Prefix, "Y", SalesTitle, "Sales Order", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
                 End If
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
@@ -125,7 +128,7 @@ Public Class POSSales
             InitialisePostings.Sales(VarAction, msg, ErrorInd, "", txtSalesNumber.Text, SalesInvTransSource, NetSalesValue, dtpDate.Text, txtDescription.Text, frmParent.BaseCurrencyCode, 1, cmbPaymentMode.SelectedValue, "", frmParent.PostSales, CustomerType, CustomerValue, frmParent.UID, cmbServiceMan.SelectedValue, CDbl(txtDiscount.Text), CDbl(txtVAT.Text), CDbl(txtCommission.Text), TotalItems, frmParent.POSSalesGLAccount, OpDate, "", frmParent.ReceivablesAccount, frmParent.CostOfSalesAccount, CDbl(txtTotalPoints.Text), ReceiptPrint, CDbl(txtTotalRewardPoints.Text), PaymentModeSplitStr, BankOrCashGLAcct1, BankOrCashGLAcct2, BankOrCashAmount1, BankOrCashAmount2, BankOrCashCheque1, BankOrCashCheque2)
             If ErrorInd = "Y" Then
                 MsgBox(msg, MsgBoxStyle.Information, SalesTitle)
-                Exit Sub
+                RollbackPosting() : Exit Sub
             End If
             If VarAction = "ADD" Then
                 If SalesInvTransSource = "Invoice" Then
@@ -149,7 +152,7 @@ Public Class POSSales
                         InitialisePostings.Receipts(VarAction, msg, ErrorInd, "", txtSalesNumber.Text, "Receipt", "POS", CDbl(txtPaid.Text), dtpDate.Text, txtDescription.Text.Replace("'", "''"), frmParent.BaseCurrencyCode, 1, "", "", "No", cmbCustomer.SelectedValue, "", "", "", "")
                         If ErrorInd = "Y" Then
                             MsgBox(msg, MsgBoxStyle.Information, SalesTitle)
-                            Exit Sub
+                            RollbackPosting() : Exit Sub
                         End If
                     End If
                 End If
@@ -906,4 +909,124 @@ AnotherOne:
     Private Shared Function SqlText(ByVal Value As Object) As String
         Return ("" & Value).Replace("'", "''")
     End Function
+    ''' <summary>
+    ''' Undoes the transactions ManageData opened when it stops before committing.
+    ''' </summary>
+    Private Shared Sub RollbackPosting()
+        For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
+            Try
+                If Tx IsNot Nothing Then Tx.Rollback()
+            Catch
+            End Try
+        Next
+        For Each Conn As Object In New Object() {frmParent.GLPostConn, frmParent.StockPostConn, frmParent.ClassConn, frmParent.AudConn}
+            Try
+                If Conn IsNot Nothing Then Conn.Close()
+            Catch
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a select on the database of DBIndex with its values as positional ? parameters
+    ''' (named @p0, @p1... for SQL Server) and returns the rows.
+    ''' </summary>
+    Public Shared Function SelectTable(ByVal DBIndex As Integer, ByVal Sql As String, ByVal ParamArray Values() As Object) As DataTable
+        Dim Conn As System.Data.Common.DbConnection = OpenConnection(DBIndex)
+        Try
+            Dim Cmd As System.Data.Common.DbCommand = MakeCommand(Conn, Sql, Values)
+            Dim dt As New DataTable
+            Using Reader As System.Data.Common.DbDataReader = Cmd.ExecuteReader()
+                dt.Load(Reader)
+            End Using
+            Return dt
+        Finally
+            Conn.Close()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs an insert, update or delete on the database of DBIndex with positional parameters.
+    ''' </summary>
+    Public Shared Sub ExecuteSql(ByVal DBIndex As Integer, ByVal Sql As String, ByVal ParamArray Values() As Object)
+        Dim Conn As System.Data.Common.DbConnection = OpenConnection(DBIndex)
+        Try
+            MakeCommand(Conn, Sql, Values).ExecuteNonQuery()
+        Finally
+            Conn.Close()
+        End Try
+    End Sub
+
+    Private Shared Function OpenConnection(ByVal DBIndex As Integer) As System.Data.Common.DbConnection
+        frmParent.DBIndex = DBIndex
+        DBCONN.Cx()
+        Dim Conn As System.Data.Common.DbConnection = frmParent.Conn
+        Conn.Open()
+        Return Conn
+    End Function
+
+    Private Shared Function MakeCommand(ByVal Conn As System.Data.Common.DbConnection, ByVal Sql As String, ByVal Values() As Object) As System.Data.Common.DbCommand
+        Dim Cmd As System.Data.Common.DbCommand = Conn.CreateCommand()
+        If TypeOf Conn Is System.Data.SqlClient.SqlConnection Then
+            Dim Parts() As String = Sql.Split("?"c)
+            Sql = Parts(0)
+            For n As Integer = 1 To Parts.Length - 1
+                Sql = Sql & "@p" & (n - 1) & Parts(n)
+            Next
+        End If
+        Cmd.CommandText = Sql
+        For n As Integer = 0 To Values.Length - 1
+            Dim Param As System.Data.Common.DbParameter = Cmd.CreateParameter()
+            Param.ParameterName = "@p" & n
+            Param.Value = If(Values(n), DBNull.Value)
+            Cmd.Parameters.Add(Param)
+        Next
+        Return Cmd
+    End Function
+
+    ''' <summary>
+    ''' Reads what the sales windows print with: company phone and logo (CoyDetails) and the
+    ''' invoice formats, footers, header and footer images and branch lines (InvoiceSettings).
+    ''' </summary>
+    Public Shared Sub LoadPrintSettings(ByRef PhoneNo As Object, ByRef Image As Byte(), ByRef InvHeaderImage As Byte(), ByRef InvFooterImage As Byte(), ByRef InvoiceFormat As Object, ByRef InvoiceFooter As Object, ByRef ProformaInvoiceFormat As Object, ByRef ProformaInvoiceFooter As Object, ByRef TopAddr As Object, ByRef Branch1 As Object, ByRef Branch2 As Object, ByRef Branch3 As Object)
+        PhoneNo = "" : InvoiceFormat = "" : InvoiceFooter = "" : ProformaInvoiceFormat = "" : ProformaInvoiceFooter = ""
+        TopAddr = "" : Branch1 = "" : Branch2 = "" : Branch3 = ""
+        Dim Coy As DataTable = SelectTable(1, "select * from CoyDetails where CompanyCode=?", frmParent.CoyCode & "")
+        If Coy.Rows.Count > 0 Then
+            PhoneNo = Coy.Rows(0)("CoyPhone") & ""
+            If TypeOf Coy.Rows(0)("CoyLogo") Is Byte() Then Image = Coy.Rows(0)("CoyLogo")
+        End If
+        Dim Inv As DataTable = SelectTable(1, "select * from InvoiceSettings where CompanyCode=?", frmParent.CoyCode & "")
+        If Inv.Rows.Count > 0 Then
+            Dim r As DataRow = Inv.Rows(0)
+            InvoiceFormat = r("InvoiceFormat") & "" : InvoiceFooter = r("InvoiceFooter") & ""
+            ProformaInvoiceFormat = r("ProformaInvoiceFormat") & "" : ProformaInvoiceFooter = r("ProformaInvoiceFooter") & ""
+            TopAddr = r("TopAddr") & "" : Branch1 = r("Branch1") & "" : Branch2 = r("Branch2") & "" : Branch3 = r("Branch3") & ""
+            If r("HeaderImage") & "" <> "" Then InvHeaderImage = Convert.FromBase64String(r("HeaderImage") & "")
+            If r("FooterImage") & "" <> "" Then InvFooterImage = Convert.FromBase64String(r("FooterImage") & "")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads this machine's display pole settings (DisplayPoleSettings in the system database that
+    ''' frmDisplayPoleSet writes). Without a row the pole stays off.
+    ''' </summary>
+    Public Shared Sub LoadDisplayPole(ByRef EnableDisplayPole As Object, ByRef PortName As Object, ByRef BaudRate As Object, ByRef PortParity As Object, ByRef DataBit As Object, ByRef StopBit As Object, ByRef showError As Object, ByRef EnableCharacterRestriction As Object, ByRef NoOfCharacter As Object, ByRef EnableNumericOnly As Object, ByRef AmountPrefix As Object, ByRef NoofLines As Object)
+        EnableDisplayPole = "No"
+        Dim SystemConn As New OleDbConnection(frmParent.SystemQueryString)
+        SystemConn.Open()
+        Try
+            Dim Reader As OleDbDataReader = New OleDbCommand("select * from DisplayPoleSettings", SystemConn).ExecuteReader()
+            If Reader.Read() Then
+                EnableDisplayPole = Reader("EnablePole") & "" : PortName = Reader("PortName") & "" : BaudRate = Reader("BaudRate") & ""
+                PortParity = Reader("Parity") & "" : DataBit = Reader("DataBits") & "" : StopBit = Reader("StopBits") & ""
+                showError = Reader("ShowError") & "" : EnableCharacterRestriction = Reader("CharRestriction") & ""
+                NoOfCharacter = Reader("NoOfChars") & "" : EnableNumericOnly = Reader("NumericOnly") & ""
+                AmountPrefix = Reader("AmountPrefix") & "" : NoofLines = Reader("NoOfLines") & ""
+            End If
+            Reader.Close()
+        Finally
+            SystemConn.Close()
+        End Try
+    End Sub
 End Class

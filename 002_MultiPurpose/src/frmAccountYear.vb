@@ -83,7 +83,6 @@ Public Class frmAccountYear
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             ' A failed rollback is shown in its own message box rather than escaping the handler.
             Try
-                frmParent.Tx.Rollback()
                 frmParent.AudTx.Rollback()
             Catch ex1 As Exception
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)

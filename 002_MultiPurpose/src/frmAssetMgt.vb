@@ -108,6 +108,15 @@ Public Class frmAssetMgt
         AccumLedgerOld = ""
 
     End Sub
+    Private Sub txtAssetNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAssetNumber.LostFocus
+        Try
+            If txtAssetNumber.Text = "" Then Exit Sub
+            ClearControls()
+            RetrieveData()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
     Private Sub dtpDate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         Try
             If dtpDate.Value > Now Then
@@ -531,6 +540,7 @@ Public Class frmAssetMgt
     Public Sub AddToFADepreciations(ByVal DepLife, ByVal AssetNo, ByVal VoucherNo, ByVal TransDate, ByVal TransSource, ByVal TransAmount)
         Dim DepAmount As Object = 0, pno As Object = 0, yno As Object = ""
         If DepLife <> 0 Then DepAmount = CDbl(TransAmount) / DepLife
+        Dim BookValue As Double = CDbl(TransAmount)
         If frmParent.DepreciationStarts = "Following Month After Purchase" Then
             pno = DatePart("m", CDate(TransDate)) + 1
         Else
@@ -539,6 +549,9 @@ Public Class frmAssetMgt
         yno = DatePart("yyyy", CDate(TransDate))
         If pno > 12 Then pno = 1 : yno += 1
         For i = 1 To DepLife
+            ' Reducing Balance (the FA parameter DepreciationMethod) takes one life's share of the value
+            ' still left each month; Straight Line takes the same share of the cost every month.
+            If frmParent.DepreciationMethod = "Reducing Balance" Then DepAmount = Math.Round(BookValue / DepLife, 2) : BookValue -= DepAmount
             DBCONN.DBStockPostTransQuery("insert into FADepreciations values('" & frmParent.CoyCode & "', " & "'" & SqlText(AssetNo) & "','" & yno & "','" & _
             pno & "','" & DepAmount & "', " & "'" & SqlText(VoucherNo) & "','" & SqlText(TransSource) & "')")
             pno += 1

@@ -67,6 +67,9 @@ Public Class frmAuthorisation
             frmParent.AudTx.Commit()
             frmParent.AudConn.Close()
             DBCONN.Cx2()
+            ' LoadAuthorisations reads through Conn, so Conn is made for the system database.
+            frmParent.DBIndex = 1
+            DBCONN.Cx()
             ' The reload runs only after the commit, so it picks up the new settings.
             frmLogin.LoadAuthorisations()
             MsgBox("Authorisation Updated Successfully", MsgBoxStyle.Information, Text)

@@ -71,8 +71,5 @@ Partial Public Class frmAuthorisationTrans
         End If
     End Sub
 
-    Private Function SqlText(ByVal Value As Object) As String
-        Return Replace(Convert.ToString(Value), "'", "''")
-    End Function
 #End Region
 End Class

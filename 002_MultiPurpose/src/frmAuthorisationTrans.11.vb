@@ -2,14 +2,6 @@ Imports System.Data.OleDb
 Partial Public Class frmAuthorisationTrans
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Doubles single quotes so a value can sit inside a quoted SQL literal; Nothing and DBNull
-    ''' become an empty string.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As Object) As String
-        Return Convert.ToString(value).Replace("'", "''")
-    End Function
-
     Private Sub AuthoriseDebitCredit(ByVal VoucherNumber As String, ByRef ErrorInd As String)
         ' Today's date stays in place only if no header row with SerialNo 0 is read.
         Dim TransDate As Object = Format(Now, "dd/MMM/yyyy")

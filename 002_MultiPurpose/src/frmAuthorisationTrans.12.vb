@@ -108,12 +108,4 @@ Partial Public Class frmAuthorisationTrans
 
     End Sub
 
-    ''' <summary>
-    ''' Nothing and DBNull become an empty string, and each single quote is doubled for a quoted SQL
-    ''' literal.
-    ''' </summary>
-    Private Shared Function SqlLiteral(ByVal Value As Object) As String
-        Return Convert.ToString(Value).Replace("'", "''")
-    End Function
-
 End Class

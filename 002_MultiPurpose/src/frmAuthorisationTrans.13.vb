@@ -54,13 +54,6 @@ Partial Public Class frmAuthorisationTrans
         frmParent.AudConn.Close()
     End Sub
 
-    ''' <summary>
-    ''' Doubles single quotes so a value fits inside a quoted SQL literal, e.g. it's becomes it''s.
-    ''' </summary>
-    Private Function SqlText(ByVal Value As Object) As String
-        Return Convert.ToString(Value).Replace("'", "''")
-    End Function
-
 #End Region
 
 End Class

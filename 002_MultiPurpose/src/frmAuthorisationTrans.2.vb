@@ -81,9 +81,12 @@ Partial Public Class frmAuthorisationTrans
     End Sub
 
     Private Sub LoadPayments222()
+        LoadVouchers(2, "Payments2", "Payments", "TotalAmountPaid", "")
     End Sub
 
     Private Sub LoadJV222()
+        ' A journal voucher awaiting authorisation stays in JournalVoucher with Authorise empty.
+        LoadVouchers(2, "JournalVoucher", "Journal Voucher", "", " and Authorise=''")
     End Sub
 
     Private Sub LoadGRN222()

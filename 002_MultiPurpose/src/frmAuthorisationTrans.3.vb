@@ -8,7 +8,7 @@ Partial Public Class frmAuthorisationTrans
     Friend WithEvents clmVoucherNumber As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents clmTransSource As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Private Sub btnAuthorise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAuthorise_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAuthorise.Click
         Try
             Dim count
             Dim refe
@@ -144,6 +144,9 @@ Partial Public Class frmAuthorisationTrans
             Catch ex1 As Exception
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Text)
             End Try
+        Finally
+            ' A refused or failed voucher leaves its transactions open; they are undone here.
+            ReleasePosting()
         End Try
     End Sub
 

@@ -117,13 +117,5 @@ Partial Public Class frmAuthorisationTrans
         End If
     End Sub
 
-    ''' <summary>
-    ''' This doubles single quotes so a value can sit inside a quoted SQL literal. For example, it's
-    ''' becomes it''s. A DBNull or Nothing value becomes an empty string.
-    ''' </summary>
-    Private Shared Function SqlText(ByVal value As Object) As String
-        Return Convert.ToString(value).Replace("'", "''")
-    End Function
-
 #End Region
 End Class

@@ -178,12 +178,6 @@ Partial Public Class frmAuthorisationTrans
         End If
     End Sub
 
-    Private Function SqlText(ByVal value As Object) As String
-        ' Doubles each single quote so the value can sit inside a quoted SQL literal, e.g. O'Neil
-        ' becomes O''Neil. Concatenating with "" first turns Nothing or DBNull into an empty
-        ' string.
-        Return Replace(value & "", "'", "''")
-    End Function
 #End Region
 
 End Class

@@ -3,14 +3,6 @@ Partial Public Class frmAuthorisationTrans
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Doubles each single quote so the value stays inside one quoted SQL literal: O'Neil becomes
-    ''' O''Neil. Nothing and DBNull become empty text.
-    ''' </summary>
-    Private Shared Function SqlLiteral(ByVal Value As Object) As String
-        Return Convert.ToString(Value).Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Copies one staged customer from Customers2 into Customers and then deletes the staged row.
     ''' The audit transaction and the stock transaction are both committed at the end.
     ''' </summary>

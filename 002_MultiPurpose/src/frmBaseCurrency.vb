@@ -102,6 +102,8 @@ Public Class frmBaseCurrency
         End If
         frmParent.Conn2.Close()
         frmParent.BaseCurrencyCode = CurrencyCode
+        ' Items read "Description = Code"; the name goes with the code, as login sets both.
+        If cmbCurrency.SelectedItem IsNot Nothing Then frmParent.BaseCurrencyName = Trim(CStr(cmbCurrency.SelectedItem).Split("="c)(0))
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

@@ -145,7 +145,7 @@ Partial Public Class frmCustomers
 
     End Sub
 
-    Private Sub dtpWedAnniversary_LostFocus(sender As System.Object, e As System.EventArgs)
+    Private Sub dtpWedAnniversary_LostFocus(sender As System.Object, e As System.EventArgs) Handles dtpWedAnniversary.LostFocus
         If dtpWedAnniversary.Value > Now Then
             'validate the date of entry
             MsgBox("Wedding Anniversary Date cannot be greater than Today")
@@ -154,7 +154,7 @@ Partial Public Class frmCustomers
         End If
     End Sub
 
-    Private Sub dtpWedAnniversary_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub dtpWedAnniversary_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpWedAnniversary.ValueChanged
 
     End Sub
 End Class

@@ -226,7 +226,7 @@ Partial Public Class frmCustomers
 
     End Sub
 
-    Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs)
+    Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrButtons.ButtonClick
         Dim ClickedItem As ToolBarButton = e.Button
         Dim ModifyFlag As Object = "N"
         ' Save and Delete need a non-empty VarAction, and an empty one is reported as missing

@@ -369,14 +369,14 @@ Partial Public Class frmCustomers
         End If
     End Sub
 
-    Private Sub cmbColour_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbColour_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbColour.SelectedIndexChanged
 
     End Sub
 
     ''' <summary>
     ''' Same "New" handling as religion, for colour codes.
     ''' </summary>
-    Private Sub cmbColour_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbColour_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbColour.SelectionChangeCommitted
         Dim AddCode
         If cmbColour.SelectedValue = "New" Then
             AddCode = ""

@@ -32,13 +32,13 @@ Partial Public Class frmCustomers
         End If
     End Sub
 
-    Private Sub LinkPrint_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkPrint_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkPrint.LinkClicked
         'Customer Statement
         frmCustomerStatement.Close()
         frmCustomerStatement.Show()
     End Sub
 
-    Private Sub LinkCustomerBalances_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LinkCustomerBalances_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LinkCustomerBalances.Click
         Try
             'Customer Balances
             Dim SQLCommand
@@ -97,7 +97,7 @@ Partial Public Class frmCustomers
         End Try
     End Sub
 
-    Private Sub cmbCategory_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbCategory_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCategory.SelectionChangeCommitted
         'Add Category Codes autamatically
         If cmbCategory.SelectedValue = "New" Then
             Dim Val = ""

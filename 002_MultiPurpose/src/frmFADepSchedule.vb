@@ -147,6 +147,10 @@ Public Class frmFADepSchedule
         Dim trowx As DataRow
         For i = 0 To ds2.Tables("DepreciationSchedule").Rows.Count - 1
             trowx = ds2.Tables("DepreciationSchedule").Rows(i)
+            ' A month with no depreciation record shows 0, and counts as 0 in the total.
+            For m As Integer = 1 To 12
+                If IsDBNull(trowx("MonthlyDep" & m)) Then trowx("MonthlyDep" & m) = 0
+            Next
             trowx("YearTotal") = trowx("MonthlyDep1") + trowx("MonthlyDep2") + trowx("MonthlyDep3") + trowx("MonthlyDep4") + trowx("MonthlyDep5") + _
                                   trowx("MonthlyDep6") + trowx("MonthlyDep7") + trowx("MonthlyDep8") + trowx("MonthlyDep9") + trowx("MonthlyDep10") + _
                                   trowx("MonthlyDep11") + trowx("MonthlyDep12")

@@ -11,7 +11,11 @@ Public Class frmFlexActivate
     Private Sub frmFlexActivate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FormDesign.formProperties(Me)
         Me.DoubleBuffered = True
-        RemoteConnStr = "Data Source=203.0.113.10;Initial Catalog=MPDLL;Persist Security Info=True;User ID=MPDLL;Pwd=YOUR_PASSWORD"
+        ' The activation server's address is the ActivationServer setting of the program's .config
+        ' file; without it the server is looked for on this computer.
+        Dim ActivationServer As String = System.Configuration.ConfigurationManager.AppSettings("ActivationServer")
+        If ActivationServer = "" Then ActivationServer = "127.0.0.1"
+        RemoteConnStr = "Data Source=" & ActivationServer & ";Initial Catalog=MPDLL;Persist Security Info=True;User ID=MPDLL;Pwd=YOUR_PASSWORD"
         DemoCliked = "N"
         Me.Size = New System.Drawing.Size(517, 210)
         cmbLicense.Items.Add("")

@@ -230,7 +230,7 @@ Partial Public Class frmLogin
         frmParent.WeightBridgeProcEndYear = False
     End Sub
 
-    Private Sub cmbCompany_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbCompany_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCompany.SelectedIndexChanged
 
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class frmLogin
     ''' SelectionChangeCommitted fires only when the user picks an item, not when code sets the
     ''' selection. So the company values on frmParent change only on a user's pick.
     ''' </summary>
-    Private Sub cmbCompany_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbCompany_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCompany.SelectionChangeCommitted
         'Change Patner Detail To Current Selected Patner
         Dim ComAndAdd() As String
         ' Each item must be a KeyValuePair(Of String, String). The Key holds the code and the
@@ -261,13 +261,13 @@ Partial Public Class frmLogin
     ''' Enter in the password box submits the login. KeyUp runs after the key is released, so one
     ''' press logs in once.
     ''' </summary>
-    Private Sub txtPassword_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPassword_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyUp
         If e.KeyCode = Keys.Enter Then
             ProcessLogin()
         End If
     End Sub
 
-    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtPassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPassword.TextChanged
 
 
     End Sub
@@ -275,7 +275,7 @@ Partial Public Class frmLogin
     ''' <summary>
     ''' Enter in the user ID box also submits, so the user can log in from either field.
     ''' </summary>
-    Private Sub txtID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtID_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtID.KeyUp
         If e.KeyCode = Keys.Enter Then
             ProcessLogin()
         End If
@@ -309,7 +309,7 @@ Partial Public Class frmLogin
         row("PaymentDesc") = "Cash"
     End Sub
 
-    Private Sub txtID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtID.TextChanged
 
     End Sub
 

@@ -104,7 +104,7 @@ Partial Public Class frmLogin
             Exit Sub
         End If
 
-        If frmParent.Usertype = "User" And frmParent.HasDateIssues = "Yes" Then
+        If frmParent.display("UserType") = "User" And frmParent.HasDateIssues = "Yes" Then
             MsgBox("You can only continue if you Login as either an Admin or an Auditor as you currently have date issues in the system", MsgBoxStyle.Information, Me.Text)
             ErrorInd = "Y"
             frmParent.Conn.Close()
@@ -130,6 +130,126 @@ Partial Public Class frmLogin
         ' Gives a two-digit day, an abbreviated month name from the current culture, and a
         ' four-digit year, separated by slashes.
         frmParent.lblSysDate.Text = Format(Now, "dd/MMM/yyyy")
+    End Sub
+
+    ''' <summary>
+    ''' Each opening of the window starts with empty entries and the cursor in the user id box.
+    ''' </summary>
+    Private Sub frmLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            FormDesign.formProperties(Me)
+            Me.DoubleBuffered = True
+            txtID.Text = ""
+            txtPassword.Text = ""
+            Me.ActiveControl = txtID
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the user id or password box. A refused login keeps the window open with the
+    ''' password cleared; a good one sets the user's permissions, the company's base currency and
+    ''' its latest accounting year on frmParent, opens the module icons and closes this window.
+    ''' </summary>
+    Public Sub ProcessLogin()
+        Dim ErrorInd As Object = ""
+        Try
+            CheckData(ErrorInd)
+            If ErrorInd = "Y" Then Exit Sub
+            frmParent.DBIndex = 1
+            DBCONN.Cx()
+            LoginUsers(ErrorInd)
+            If ErrorInd = "Y" Then
+                txtPassword.Text = ""
+                txtPassword.Focus()
+                Exit Sub
+            End If
+            DBCONN.Cx()
+            LoadAuthorisations()
+            LoadCurrencies()
+            InitialisePaymentModeDataset()
+            frmParent.AcctYear = "yyyy"
+            frmParent.DBIndex = 1
+            DBCONN.Cx2()
+            InitialiseAccountPeriods()
+            AutoVoucherNo.ModuleVisibility("true")
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The company's base currency (SystemParameters) and its currencies (Entries) as
+    ''' frmParent.CurrencyDs table "Currencies".
+    ''' </summary>
+    Private Sub LoadCurrencies()
+        Dim Conn As Object = NewConnection(1)
+        Conn.Open()
+        Try
+            frmParent.BaseCurrencyCode = ""
+            frmParent.BaseCurrencyName = ""
+            frmParent.BaseFloatCurrencyName = ""
+            Dim Params As DataTable = ParamTable(Conn, "select ParamValue from SystemParameters where CompanyCode=? " &
+                                                 "and ModuleName='System Admin' and FieldName='BaseCurrency'", frmParent.CoyCode & "")
+            If Params.Rows.Count > 0 Then frmParent.BaseCurrencyCode = Params.Rows(0)("ParamValue") & ""
+            frmParent.CurrencyDs = New DataSet
+            frmParent.CurrencyDs.Tables.Add(ParamTableNamed("Currencies", Conn, Nothing, "select * from Entries where CompanyCode=? " &
+                                                            "and EntryType='Currency' order by Description", frmParent.CoyCode & ""))
+            For Each Row As DataRow In frmParent.CurrencyDs.Tables("Currencies").Rows
+                If Row("EntryCode") & "" = frmParent.BaseCurrencyCode Then
+                    frmParent.BaseCurrencyName = Row("Description") & ""
+                    frmParent.BaseFloatCurrencyName = Row("ExtraInfo1") & ""
+                End If
+            Next
+        Finally
+            Conn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After a login or a change of periods (the caller has made Conn2 with Cx2): with no year
+    ''' chosen yet ("yyyy") the latest year of PeriodDefinition becomes the accounting year, then
+    ''' that year's periods are loaded. AcctYear stays "yyyy" while the company has no periods.
+    ''' </summary>
+    Public Sub InitialiseAccountPeriods()
+        Dim Years As DataTable
+        frmParent.Conn2.Open()
+        Try
+            Years = ParamTable(frmParent.Conn2, "select distinct AcctYear from PeriodDefinition where CompanyCode=? order by AcctYear desc", frmParent.CoyCode & "")
+        Finally
+            frmParent.Conn2.Close()
+        End Try
+        If Years.Rows.Count = 0 Then
+            frmParent.AcctYear = "yyyy"
+        ElseIf frmParent.AcctYear & "" = "" Or frmParent.AcctYear & "" = "yyyy" Then
+            frmParent.AcctYear = Years.Rows(0)("AcctYear") & ""
+        End If
+        frmParent.lblyear.Text = frmParent.AcctYear
+        If frmParent.AcctYear <> "yyyy" Then LoadAccountPeriods()
+    End Sub
+
+    ''' <summary>
+    ''' Loads the periods of frmParent.AcctYear through Conn2 (made by the caller's Cx2) into
+    ''' frmParent.PeriodDs table "PeriodDefinition", and sets StartYearDate and EndYearDate to the
+    ''' start of its first and the end of its last period.
+    ''' </summary>
+    Public Sub LoadAccountPeriods()
+        Dim Periods As DataTable
+        frmParent.Conn2.Open()
+        Try
+            Periods = ParamTableNamed("PeriodDefinition", frmParent.Conn2, Nothing, "select * from PeriodDefinition where CompanyCode=? and AcctYear=? order by PeriodNo",
+                                      frmParent.CoyCode & "", frmParent.AcctYear & "")
+        Finally
+            frmParent.Conn2.Close()
+        End Try
+        frmParent.PeriodDs = New DataSet
+        frmParent.PeriodDs.Tables.Add(Periods)
+        If Periods.Rows.Count > 0 Then
+            frmParent.StartYearDate = CDate(Periods.Rows(0)("PeriodStart"))
+            frmParent.EndYearDate = CDate(Periods.Rows(Periods.Rows.Count - 1)("PeriodEnd"))
+        End If
     End Sub
 
 End Class

@@ -6,7 +6,7 @@ Partial Public Class frmPOSMenu
     ''' Runs when the form is first shown and fills the period grid, the today grid and the yearly
     ''' chart.
     ''' </summary>
-    Private Sub frmPOSMenu_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmPOSMenu_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         Dim DebitAmount, CreditAmount, StartDate, EndDate As Object
         Dim dstSale As DataSet
         Dim dstYear As Object

@@ -6,7 +6,11 @@ Imports System.Data.SqlClient
 Partial Public Class frmPOSMenu
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmPOSMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub frmPOSMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             FormDesign.formProperties(Me)
             Me.DoubleBuffered = True

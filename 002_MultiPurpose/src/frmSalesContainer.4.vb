@@ -90,11 +90,13 @@ Partial Public Class frmSalesContainer
         ' dialog never shows a previous split.
         grpPaymentModeAnalysis.Visible = False
         PaymentModeSplitStr = ""
-        ' Only combined modes, marked by "/", open the split dialog; it is expected to fill
-        ' PaymentModeSplitStr.
+        ' Only combined modes, marked by "/", open the split dialog. It reads the total from and
+        ' leaves the split in frmPOSQuickEntry, so both are handed across here.
         If cmbPaymentMode.SelectedValue.Contains("/") Then
+            frmPOSQuickEntry.txtNetSalesValue.Text = txtNetSalesValue.Text
             frmPaymentModeSplit.PaymentMode = cmbPaymentMode.SelectedValue
             frmPaymentModeSplit.ShowDialog()
+            PaymentModeSplitStr = frmPOSQuickEntry.PaymentModeSplitStr
         End If
         If PaymentModeSplitStr <> "" Then AnalysePaymentMode()          ' payment mode has benn split, show its correct proportion
     End Sub

@@ -160,11 +160,11 @@ noItem:
             If EditMode = "add" Then
                 Dim CalcDisc As Object = 0.0
                 RowNo = dgvSales.Rows.Count
-                ' Values are added by position, so their order must match the grid's column order.
-                ' DisplayItemInputs reads cells 5 to 8 and dgvSales_MouseClick reads cell 11 by
-                ' index.
+                ' Values are added by position, so their order must match the grid's column order
+                ' (the empty value is the GL account). DisplayItemInputs reads cells 5 to 8 and
+                ' dgvSales_MouseClick reads cell 11 by index.
                 dgvSales.Rows.Add(RowNo, lblStockName.Text, ScreenQty, ScreenPrice, Total, UnitQty, AltUnitQty, UnitPrice, AltUnitPrice, _
-                                  CInt(lblBulkRetFact.Text), CostPrice, lblStockCode.Text, CalcDisc, lblDscRate.Text)
+                                  CInt(lblBulkRetFact.Text), CostPrice, lblStockCode.Text, "", CalcDisc, lblDscRate.Text)
             Else
                 ' An edit overwrites the row in place. Its serial number and calculated-discount
                 ' cells keep their existing values.

@@ -53,9 +53,16 @@ Public Class frmSetupSync
             ' The values are positional, so their order must match the table's column order.
             ' Quotes are doubled in the typed fields only.
             DBCONN.DBAudTransQuery("insert into FlexSyncTblSettings values ('" & Replace(txtClientID.Text, "'", "''") & "','" & Replace(txtDbPass.Text, "'", "''") & "', " & "'" & cmbServer.SelectedItem & "','" & blah & "')")
+            frmParent.AudTx.Commit()
+            frmParent.AudConn.Close()
             MsgBox("Remote DB Parameters updated successfully", MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+            Try
+                frmParent.AudTx.Rollback()
+                frmParent.AudConn.Close()
+            Catch ex1 As Exception
+            End Try
         End Try
     End Sub
 End Class

@@ -6,7 +6,7 @@ Partial Public Class frmStaffMgt
     Friend WithEvents fdimage As System.Windows.Forms.OpenFileDialog
 
 #Region "Pay Items"
-    Private Sub dgvPayItems_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub dgvPayItems_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvPayItems.RowValidating
         Try
             ' Commits the pending cell edit so the typed text is what gets checked.
             dgvPayItems.EndEdit()
@@ -40,11 +40,11 @@ Partial Public Class frmStaffMgt
 
     End Sub
 
-    Private Sub dgvPayItems_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs)
+    Private Sub dgvPayItems_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPayItems.UserDeletedRow
         CalculateItemTotal()
     End Sub
 
-    Private Sub dgvPayItems_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs)
+    Private Sub dgvPayItems_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvPayItems.UserDeletingRow
         ' The new-row placeholder is removed without a prompt.
         If e.Row.IsNewRow = False Then
             Dim message, title As Object
@@ -63,10 +63,10 @@ Partial Public Class frmStaffMgt
 #End Region
 
 
-    Private Sub cmbSalaryLevel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSalaryLevel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSalaryLevel.SelectedIndexChanged
     End Sub
 
-    Private Sub cmbSalaryLevel_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSalaryLevel_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSalaryLevel.SelectionChangeCommitted
         ' Picking "New" creates a level first. If that reports an error, nothing is loaded.
         If cmbSalaryLevel.SelectedValue = "New" Then
             Dim ErrMsg As Object = ""
@@ -97,7 +97,7 @@ Partial Public Class frmStaffMgt
     End Sub
 #Region "Images Load"
 
-    Private Sub PicPicture1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PicPicture1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicPicture1.Click
         Dim MyValue As Integer
         Dim MyFilePath As Object = ""
         fdimage.Title = "Select Picture 1 Image"
@@ -117,7 +117,7 @@ Partial Public Class frmStaffMgt
         End If
     End Sub
 
-    Private Sub PicPicture2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PicPicture2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicPicture2.Click
         Dim MyValue As Integer
         Dim MyFilePath As Object = ""
         fdimage.Title = "Select Picture 2 Image"
@@ -136,7 +136,7 @@ Partial Public Class frmStaffMgt
         End If
     End Sub
 
-    Private Sub picSignature_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picSignature_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSignature.Click
         Dim MyValue As Integer
         Dim MyFilePath As Object = ""
         fdimage.Title = "Select Signature Image"

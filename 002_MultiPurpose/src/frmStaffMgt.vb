@@ -249,7 +249,7 @@ Partial Public Class frmStaffMgt
         ArrItemAmount.Clear()
     End Sub
 
-    Private Sub txtStaffNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtStaffNo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStaffNo.LostFocus
         Try
             ' An empty staff number leaves the form as it is.
             If Me.txtStaffNo.Text = "" Then
@@ -265,7 +265,7 @@ Partial Public Class frmStaffMgt
         End Try
     End Sub
 
-    Private Sub txtStaffNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtStaffNo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStaffNo.TextChanged
 
     End Sub
 End Class

@@ -141,7 +141,7 @@ Partial Public Class frmStockItem
             Call RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, vbInformation, Me.Text)
-            Try : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback() : frmParent.StockTx.Rollback() : Catch exp As Exception : MsgBox(exp.Message, vbInformation, Me.Text) : End Try
+            Try : frmParent.AudTx.Rollback() : frmParent.StockTx.Rollback() : Catch exp As Exception : MsgBox(exp.Message, vbInformation, Me.Text) : End Try
         End Try
     End Sub
     Private Sub cmbItemGroup_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbItemGroup.SelectedIndexChanged

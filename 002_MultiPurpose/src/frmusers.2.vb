@@ -1398,31 +1398,31 @@ Partial Public Class frmusers
                 End If
 
                 If m_dtrow("Operations") = "POSTrCustDebitNote" Then
-                    ' In the tree, CustCreditNote sits at 1 and CustDebitNote at 2, the reverse of
-                    ' the order tested here. The index, not the order of these tests, decides
+                    ' In the tree (POSNode) Debit Note sits at 1 and Credit Note at 2, as in
+                    ' AdminGlPermission. The index, not the order of these tests, decides
                     ' which box is ticked.
-                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Checked = True
-                End If
-                If m_dtrow("Operations") = "POSTrCustDebitNoteENQ" Then
-                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(0).Checked = True
-                End If
-                If m_dtrow("Operations") = "POSTrCustDebitNoteDAT" Then
-                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(1).Checked = True
-                End If
-                If m_dtrow("Operations") = "POSTrCustDebitNoteMOD" Then
-                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(2).Checked = True
-                End If
-                If m_dtrow("Operations") = "POSTrCustCreditNote" Then
                     TreeView1.Nodes(POSIndex).Nodes(1).Nodes(1).Checked = True
                 End If
-                If m_dtrow("Operations") = "POSTrCustCreditNoteENQ" Then
+                If m_dtrow("Operations") = "POSTrCustDebitNoteENQ" Then
                     TreeView1.Nodes(POSIndex).Nodes(1).Nodes(1).Nodes(0).Checked = True
                 End If
-                If m_dtrow("Operations") = "POSTrCustCreditNoteDAT" Then
+                If m_dtrow("Operations") = "POSTrCustDebitNoteDAT" Then
                     TreeView1.Nodes(POSIndex).Nodes(1).Nodes(1).Nodes(1).Checked = True
                 End If
-                If m_dtrow("Operations") = "POSTrCustCreditNoteMOD" Then
+                If m_dtrow("Operations") = "POSTrCustDebitNoteMOD" Then
                     TreeView1.Nodes(POSIndex).Nodes(1).Nodes(1).Nodes(2).Checked = True
+                End If
+                If m_dtrow("Operations") = "POSTrCustCreditNote" Then
+                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Checked = True
+                End If
+                If m_dtrow("Operations") = "POSTrCustCreditNoteENQ" Then
+                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(0).Checked = True
+                End If
+                If m_dtrow("Operations") = "POSTrCustCreditNoteDAT" Then
+                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(1).Checked = True
+                End If
+                If m_dtrow("Operations") = "POSTrCustCreditNoteMOD" Then
+                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(2).Nodes(2).Checked = True
                 End If
                 If m_dtrow("Operations") = "POSTrSales" Then
                     ' After the two note screens, Tr continues with Sales 3, Invoice 4, Receipt 5,
@@ -1441,7 +1441,7 @@ Partial Public Class frmusers
                 End If
 
                 If m_dtrow("Operations") = "POSTrSalesDiscountMOD" Then
-                    TreeView1.Nodes(POSIndex).Nodes(3).Nodes(1).Nodes(3).Checked = True
+                    TreeView1.Nodes(POSIndex).Nodes(1).Nodes(3).Nodes(3).Checked = True
                 End If
 
                 If m_dtrow("Operations") = "POSTrInvoice" Then

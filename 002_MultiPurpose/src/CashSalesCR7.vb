@@ -1,0 +1,19 @@
+''' <summary>
+''' Typed report over the CashSalesCR7.rpt layout, filled through SetDataSource by frmPOSQuickEntry, frmSalesCustom1, frmSalesTouchScreen.
+''' </summary>
+Public Class CashSalesCR7
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    ''' <summary>
+    ''' Always the embedded layout's name; values written here are ignored.
+    ''' </summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "CashSalesCR7.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

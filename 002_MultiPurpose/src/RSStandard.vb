@@ -1,0 +1,19 @@
+''' <summary>
+''' Typed report over the RSStandard.rpt layout, filled through SetDataSource by frmStudentResultRpt.
+''' </summary>
+Public Class RSStandard
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    ''' <summary>
+    ''' Always the embedded layout's name; values written here are ignored.
+    ''' </summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "RSStandard.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class
