@@ -38,11 +38,18 @@ Module DBCONN
         Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePath & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
     End Function
 
+    ''' <summary>
+    ''' Server and login of a SQL Server connection string: the RemUserId/RemPass of DBSettings
+    ''' (frmManageDatasource sets them) when a user is given; else, as first use stores none, the
+    ''' login FlexPlusSync reaches the local DBFlexOPeration with.
+    ''' </summary>
+    Public Function SqlLogin(ByVal ServerName As Object) As String
+        If Convert.ToString(frmParent.RemUserId) = "" Then Return "Data Source=" & ServerName & ";User ID=flex;Password=YOUR_DB_PASSWORD"
+        Return "Data Source=" & ServerName & ";User ID=" & frmParent.RemUserId & ";Password=" & frmParent.RemPass
+    End Function
+
     Public Function ConnectionString(ByVal Index As Object) As String
-        If frmParent.DBType = "MSSQL" Then
-            Return "Data Source=" & frmParent.ServerNameOrLocation & ";Initial Catalog=" & DatabaseName(Index) & _
-                   ";User ID=" & frmParent.RemUserId & ";Password=" & frmParent.RemPass
-        End If
+        If frmParent.DBType = "MSSQL" Then Return SqlLogin(frmParent.ServerNameOrLocation) & ";Initial Catalog=" & DatabaseName(Index)
         Return AccessConnectionString(AccessFolder() & DatabaseName(Index) & ".mdb")
     End Function
 

@@ -14,7 +14,8 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim SQLCon As String
-        SQLCon = "Data Source=db.example;Initial Catalog=InventoryDb;Persist Security Info=True;User ID=your_user;Pwd=your_password"
+        ' The server is the InventoryDbServer setting of App.config.
+        SQLCon = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("InventoryDbServer") & ";Initial Catalog=InventoryDb;Persist Security Info=True;User ID=your_user;Pwd=your_password"
         Dim Conn As New SqlClient.SqlConnection(SQLCon)
         Dim SQL As SqlClient.SqlCommand
         Dim da As SqlClient.SqlDataAdapter
@@ -108,10 +109,11 @@ Public Class Form1
                           "and AcctYear='" & SqlText(frmParent.AcctYear) & "' and TransSource='Opening Balance' " & _
                           "and ItemCode='" & SqlText(CoyDr("ItemCode")) & "' and StockLocations='main' ")
 
-            ' The insert has no column list, so the values must follow the table's column order.
+            ' The insert has no column list, so the values must follow the table's column order;
+            ' StockTakeIndex is 2, as for the opening balances of frmStockOpenBalances.
             Call DBStockPostTransQuery("insert into StockTransactions values('" & SqlText(frmParent.CoyCode) & "', " & _
                                            "'" & SqlText(frmParent.AcctYear) & "','" & SqlText(ItemStockLoc) & "','main','Opening Balance', " & _
-                                           "'" & SqlText(CoyDr("ItemCode")) & "','" & Cost & "','" & frmParent.StartYearDate & "','0','1','0','D')")
+                                           "'" & SqlText(CoyDr("ItemCode")) & "','" & Cost & "','" & frmParent.StartYearDate & "','0','1','0','D','2')")
 
         Next
 

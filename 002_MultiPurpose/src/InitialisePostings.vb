@@ -606,7 +606,7 @@ Module InitialisePostings
     ''' </summary>
     Private Function GLBalanced(ByVal Source As Object, ByVal VoucherNo As Object, ByRef Msg As Object, ByRef ErrorInd As Object) As Boolean
         If Math.Round(GLDebits, 2) <> Math.Round(GLCredits, 2) Then
-            Msg = Source & " Voucher-> " & VoucherNo & " does not balance: Total Debits=" & Format(GLDebits, "Standard") & _
+            Msg = "Voucher-> " & VoucherNo & " (" & Source & ") does not balance: Total Debits=" & Format(GLDebits, "Standard") & _
                   " and Total Credits=" & Format(GLCredits, "Standard") & ". Posting cancelled"
             ErrorInd = "Y"
             Return False

@@ -185,9 +185,7 @@ Module PostVouchers
     ''' A command on Conn inside Tx with Values bound in order to the ? marks.
     ''' </summary>
     Friend Function PostCommand(ByVal Conn As Object, ByVal Tx As Object, ByVal Sql As String, ByVal ParamArray Values() As Object) As Object
-        Dim cmd As Object = ParamCommand(Conn, Sql, Values)
-        If Tx IsNot Nothing Then cmd.Transaction = Tx
-        Return cmd
+        Return DBCONN.NewCommand(Sql, Conn, Tx, Values)
     End Function
 
     ''' <summary>
@@ -209,29 +207,10 @@ Module PostVouchers
     End Sub
 
     ''' <summary>
-    ''' Reads the rows of a query run on Conn inside Tx into a DataTable; the reader is closed
-    ''' before returning so the transaction can carry on.
+    ''' The rows of a query run on Conn inside Tx.
     ''' </summary>
     Friend Function PostRows(ByVal Conn As Object, ByVal Tx As Object, ByVal Sql As String, ByVal ParamArray Values() As Object) As DataTable
-        Dim cmd As Object = PostCommand(Conn, Tx, Sql, Values)
-        Dim rdr As Object = cmd.ExecuteReader()
-        Dim t As New DataTable
-        Try
-            Dim n As Integer = rdr.FieldCount
-            For c As Integer = 0 To n - 1
-                t.Columns.Add(CStr(rdr.GetName(c)), GetType(Object))
-            Next
-            While rdr.Read()
-                Dim r As DataRow = t.NewRow()
-                For c As Integer = 0 To n - 1
-                    r(c) = rdr.GetValue(c)
-                Next
-                t.Rows.Add(r)
-            End While
-        Finally
-            rdr.Close()
-        End Try
-        Return t
+        Return ParamTableNamed("", Conn, Tx, Sql, Values)
     End Function
 
 End Module

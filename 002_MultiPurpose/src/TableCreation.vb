@@ -234,7 +234,7 @@ Module TableCreation
             Dim Name As String = DatabaseName(1, DBType)
             Dim Conn As Object
             If DBType = "MSSQL" Then
-                Dim Login As String = "Data Source=" & ServerName & ";User ID=" & frmParent.RemUserId & ";Password=" & frmParent.RemPass
+                Dim Login As String = SqlLogin(ServerName)
                 Dim Master As New SqlConnection(Login & ";Initial Catalog=master")
                 Master.Open()
                 Try
@@ -321,8 +321,7 @@ Module TableCreation
     Public Sub DataBaseRestore(ByVal xPath As Object)
         Dim Name As String = DatabaseName(1)
         If frmParent.DBType = "MSSQL" Then
-            Dim Master As New SqlConnection("Data Source=" & frmParent.ServerNameOrLocation & ";Initial Catalog=master;User ID=" & _
-                                            frmParent.RemUserId & ";Password=" & frmParent.RemPass)
+            Dim Master As New SqlConnection(SqlLogin(frmParent.ServerNameOrLocation) & ";Initial Catalog=master")
             Master.Open()
             Try
                 NewCommand("RESTORE DATABASE [" & Name & "] FROM DISK=? WITH REPLACE", Master, Nothing, Path.Combine(Convert.ToString(xPath), Name & ".bak")).ExecuteNonQuery()

@@ -76,10 +76,10 @@ Public Class frmAssetComponent
         Dim Conn As Object = DBCONN.NewConnection(3)
         Conn.Open()
         Try
-            Dim Asset As DataTable = ParamTable("FixedAsset", Conn, Nothing, "select * from FixedAsset where CompanyCode=? and AssetNumber=?", frmParent.CoyCode & "", txtAssetNumber.Text)
+            Dim Asset As DataTable = PublicFunctions.ParamTable(Conn, "select * from FixedAsset where CompanyCode=? and AssetNumber=?", frmParent.CoyCode & "", txtAssetNumber.Text)
             If Asset.Rows.Count = 0 Then Return Nothing
             txtAssetDesc.Text = Asset.Rows(0)("AssetDesc") & ""
-            Dim AssetClass As DataTable = ParamTable("AssetClass", Conn, Nothing, "select DepLife from AssetClass where CompanyCode=? and AssetCode=?", frmParent.CoyCode & "", Asset.Rows(0)("AssetClass") & "")
+            Dim AssetClass As DataTable = PublicFunctions.ParamTable(Conn, "select DepLife from AssetClass where CompanyCode=? and AssetCode=?", frmParent.CoyCode & "", Asset.Rows(0)("AssetClass") & "")
             If AssetClass.Rows.Count > 0 Then FADepLife = CInt(Val(AssetClass.Rows(0)("DepLife") & ""))
             Return Asset.Rows(0)
         Finally
@@ -92,7 +92,7 @@ Public Class frmAssetComponent
         Dim Comp As DataTable
         Conn.Open()
         Try
-            Comp = ParamTable("FAComponent", Conn, Nothing, "select * from FAComponent where CompanyCode=? and ComponentNumber=?", frmParent.CoyCode & "", txtCompNumber.Text)
+            Comp = PublicFunctions.ParamTable(Conn, "select * from FAComponent where CompanyCode=? and ComponentNumber=?", frmParent.CoyCode & "", txtCompNumber.Text)
         Finally
             Conn.Close()
         End Try
@@ -290,9 +290,9 @@ Public Class frmAssetComponent
                 End If
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
-                DBCONN.NewCommand("insert into FAComponent(CompanyCode,ComponentNumber,AssetNumber,ComponentDesc,TransDate,ComponentCost) values(?,?,?,?,?,?)",
+                DBCONN.NewCommand("insert into FAComponent(CompanyCode,ComponentNumber,AssetNumber,ComponentDesc,TransDate,ComponentCost,DepLife) values(?,?,?,?,?,?,?)",
                                   frmParent.StockPostConn, frmParent.StockTx, frmParent.CoyCode & "", txtCompNumber.Text, txtAssetNumber.Text,
-                                  txtDescription.Text, CDate(dtpDate.Text), CDbl(txtCompCost.Text)).ExecuteNonQuery()
+                                  txtDescription.Text, CDate(dtpDate.Text), CDbl(txtCompCost.Text), FADepLife).ExecuteNonQuery()
                 frmAssetMgt.AddToFADepreciations(FADepLife, txtAssetNumber.Text, txtCompNumber.Text, dtpDate.Text, "Components", CDbl(txtCompCost.Text))
                 frmAssetMgt.AddToFATransactions(txtAssetNumber.Text, txtCompNumber.Text, "Components", PeriodNo, dtpDate.Text, CDbl(txtCompCost.Text), "D")
             End If
@@ -312,9 +312,12 @@ Public Class frmAssetComponent
             frmParent.ClassConn.Close()
             frmParent.AudConn.Close()
 
-            If VarAction = "ADD" Then MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Added Successfully", MsgBoxStyle.Information, Me.Text)
-            If VarAction = "MODIFY" Then MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Modified Successfully", MsgBoxStyle.Information, Me.Text)
-            If VarAction = "DELETE" Then MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Deleted Successfully", MsgBoxStyle.Information, Me.Text)
+            ' The action is read once: a message box moving the focus may call the record up again.
+            Select Case VarAction
+                Case "ADD" : MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Added Successfully", MsgBoxStyle.Information, Me.Text)
+                Case "MODIFY" : MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Modified Successfully", MsgBoxStyle.Information, Me.Text)
+                Case "DELETE" : MsgBox("Asset Component Number-> " & txtCompNumber.Text & " Deleted Successfully", MsgBoxStyle.Information, Me.Text)
+            End Select
 
             ClearControls()
             RetrieveData()

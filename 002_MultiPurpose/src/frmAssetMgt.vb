@@ -108,15 +108,6 @@ Public Class frmAssetMgt
         AccumLedgerOld = ""
 
     End Sub
-    Private Sub txtAssetNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAssetNumber.LostFocus
-        Try
-            If txtAssetNumber.Text = "" Then Exit Sub
-            ClearControls()
-            RetrieveData()
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-        End Try
-    End Sub
     Private Sub dtpDate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         Try
             If dtpDate.Value > Now Then

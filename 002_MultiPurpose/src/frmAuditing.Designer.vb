@@ -87,7 +87,7 @@ Partial Class frmAuditing
         '
         'clmShortDesc
         '
-        Me.clmShortDesc.DataPropertyName = "TransShortDesc"
+        Me.clmShortDesc.DataPropertyName = "OpMode"
         Me.clmShortDesc.HeaderText = "Description"
         Me.clmShortDesc.Name = "clmShortDesc"
         Me.clmShortDesc.ReadOnly = True

@@ -40,7 +40,6 @@ Partial Class frmAuthorisationTrans
         '
         Me.dgvAuthorise.AllowUserToAddRows = False
         Me.dgvAuthorise.AllowUserToDeleteRows = False
-        Me.dgvAuthorise.RowHeadersVisible = False
         Me.dgvAuthorise.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.clmSelect, Me.clmDate, Me.clmVoucherNumber, Me.clmAmount, Me.clmTransSource, Me.clmDescription})
         Me.dgvAuthorise.Location = New System.Drawing.Point(12, 32)
         Me.dgvAuthorise.Name = "dgvAuthorise"

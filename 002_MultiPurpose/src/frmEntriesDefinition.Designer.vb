@@ -66,7 +66,6 @@ Partial Class frmEntriesDefinition
         Me.dgvEntries.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.clmCode, Me.clmDesc, Me.clmExtra1, Me.clmExtra2, Me.clmExtra3})
         Me.dgvEntries.Location = New System.Drawing.Point(12, 42)
         Me.dgvEntries.Name = "dgvEntries"
-        Me.dgvEntries.RowHeadersVisible = False
         Me.dgvEntries.Size = New System.Drawing.Size(600, 220)
         Me.dgvEntries.TabIndex = 1
         '

@@ -718,4 +718,11 @@ Public Class frmGLAccounts
 
         Next
     End Sub
+    ''' <summary>
+    ''' Reads the first sheet of the chosen .xls/.xlsx workbook into ds.Tables(0).
+    ''' </summary>
+    Private Sub LoadExcel(ByVal Path As Object, ByRef ds As DataSet)
+        ds = New DataSet
+        ds.Tables.Add(frmLoadExcel.ReadWorkbook(Path & ""))
+    End Sub
 End Class

@@ -17,10 +17,10 @@ Public Class frmPAYROLLMenu
                 Call Cx()
                 frmParent.Conn.Open()
                 Call DBSelect("select * from Staff")
-                ' The connection is closed here only when Staff returns no rows.
-                If frmParent.display.Read = False Then
-                    frmParent.Conn.Close()
-                End If
+                ' Only the query's success matters; the reader and connection are closed either way,
+                ' so no open read is left on the database.
+                frmParent.display.Close()
+                frmParent.Conn.Close()
             Catch ex As Exception
                 'Create a new table strucuture
                 Call DBPayroll()

@@ -96,7 +96,11 @@ Public Class frmParentMgt
             PicParent.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
         ImageBytes = ms.GetBuffer()
+        ' The parent's picture goes in as the @Parent parameter of the insert.
+        frmParent.StockTabledata.Parameters.Clear()
+        frmParent.StockTabledata.Parameters.AddWithValue("@Parent", ImageBytes)
         DBCONN.DBStockPostTransQuery("insert into Parents values('" & frmParent.CoyCode & "','" & txtParentID.Text.Replace("'", "''") & "', " & "'" & frmParent.Crypt(txtPassword.Text) & "','" & txtsurname.Text.Replace("'", "''") & "','" & txtfirst.Text.Replace("'", "''") & "', " & "'" & txtotherName.Text.Replace("'", "''") & "','" & txtTitle.Text.Replace("'", "''") & "','" & cmbNationality.SelectedValue & "', " & "'" & cmbState.SelectedValue & "','" & cmbLg.SelectedValue & "','" & cmbMaritalStatus.SelectedItem & "', " & "'" & cmbReligion.SelectedValue & "','" & txtHomeAddress.Text.Replace("'", "''") & "','" & txtOfficeAddress.Text.Replace("'", "''") & "', " & "'" & txtphone.Text.Replace("'", "''") & "','" & txtphone2.Text.Replace("'", "''") & "','" & txtEmail.Text.Replace("'", "''") & "','" & txtEmail2.Text.Replace("'", "''") & "', " & "'" & txtFax.Text.Replace("'", "''") & "','" & txtBB.Text.Replace("'", "''") & "','" & txtFacebook.Text.Replace("'", "''") & "','" & txtTwitter.Text.Replace("'", "''") & "',@Parent)")
+        frmParent.StockTabledata.Parameters.Clear()
     End Sub
     Private Sub DeleteData()
         DBCONN.DBStockPostTransQuery("delete from Parents where CompanyCode='" & frmParent.CoyCode & "' " & _

@@ -211,6 +211,9 @@ Public Class frmPayProcess
                 ErrorInd = ""
                 PostToGLTransactions(GLPostDt, ErrorInd)
                 If ErrorInd = "Y" Then
+                    ' Nothing of the run is kept when a GL line is refused.
+                    frmParent.GLTx.Rollback() : frmParent.AudTx.Rollback() : frmParent.StockTx.Rollback()
+                    frmParent.GLPostConn.Close() : frmParent.AudConn.Close() : frmParent.StockPostConn.Close()
                     Exit Sub
                 End If
             End If
@@ -239,7 +242,7 @@ Public Class frmPayProcess
         End Try
     End Sub
 
-    Private Sub PostToGLTransactions(ByVal GLPostDt As DataTable, ByVal ErrorInd As String)
+    Private Sub PostToGLTransactions(ByVal GLPostDt As DataTable, ByRef ErrorInd As Object)
         Dim DrOrCrInd = "", NarrDesc, NarrSource, GlAccountInd
         NarrSource = "PAY/" & cmbPeriod.SelectedItem & "/" & frmParent.AcctYear
         NarrDesc = ""
@@ -257,6 +260,7 @@ Public Class frmPayProcess
             GLDebitCredit(frmParent.CoyCode, frmParent.AcctYear, NarrSource, dr.Item("GLAccount"), i, "", _
                             dr.Item("TotalAmount"), dtpDate.Text, DrOrCrInd, NarrDesc, "Payroll Salaries", frmParent.BaseCurrencyCode, 1, GlAccountInd, ErrorInd, Format(Now, "dd/MMM/yyyy"))
             If ErrorInd = "Y" Then
+                MsgBox(GlAccountInd, MsgBoxStyle.Information, Me.Text)
                 Exit Sub
             End If
         Next
@@ -275,6 +279,7 @@ Public Class frmPayProcess
         GLDebitCredit(frmParent.CoyCode, frmParent.AcctYear, NarrSource, PayingBankGLAccount, GLPostDt.Rows.Count, txtChequeNumber.Text, _
                        TotalPay, dtpDate.Text, "C", NarrDesc, "Payroll Salaries", frmParent.BaseCurrencyCode, 1, GlAccountInd, ErrorInd, Format(Now, "dd/MMM/yyyy"))
         If ErrorInd = "Y" Then
+            MsgBox(GlAccountInd, MsgBoxStyle.Information, Me.Text)
             Exit Sub
         End If
     End Sub

@@ -97,7 +97,7 @@ Partial Public Class frmReceipt
     End Sub
     ''' <summary>
     ''' This is handled on SelectionChangeCommitted so only a user's pick runs it, not the
-    ''' SelectedValue reset in LoadPayingBankComboBox.
+    ''' SelectedValue reset in LoadReceivingBankComboBox.
     ''' </summary>
     Private Sub CmbBankCash_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbBankCash.SelectionChangeCommitted
         Try
@@ -107,7 +107,7 @@ Partial Public Class frmReceipt
         End Try
     End Sub
 
-    Private Sub LoadPayingBankComboBox()
+    Private Sub LoadReceivingBankComboBox()
         ' The binding is cleared before the account table is reloaded.
         CmbBankCash.DataSource = Nothing
         LoadDataSets.PaymentModeAccounts("Load", CStr(CmbReceivingMode.SelectedValue), CStr(cmbCurrency.SelectedValue))

@@ -67,6 +67,7 @@ Partial Public Class frmSales
             cmbSalesMan.DisplayMember = "Description"
             cmbSalesMan.ValueMember = "EntryCode"
 
+            frmARPMenu.LoadReceivingModes()
             CmbReceivingMode.DataSource = frmParent.PaymentReceiptModeDS.Tables(0)
             CmbReceivingMode.DisplayMember = "Description"
             CmbReceivingMode.ValueMember = "EntryCode"

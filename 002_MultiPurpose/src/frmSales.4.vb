@@ -260,8 +260,21 @@ Partial Public Class frmSales
 
     Private Sub LoadReceivingBankComboBox()
         Me.CmbBankCash.DataSource = Nothing
-        ' The full receipt account table is bound here, whatever the mode or currency. Clearing
-        ' DataSource first makes the list bind again even when the same table is assigned.
+        ' The cash (mode "Cash") or bank accounts of the selected currency, given the names
+        ' CheckData looks them up by: EntryCode and Description, ExtraInfo1 the mode, ExtraInfo2
+        ' the currency and ExtraInfo3 the account's GL code.
+        LoadDataSets.PaymentModeAccounts("Load", CmbReceivingMode.SelectedValue & "", cmbCurrency.SelectedValue & "")
+        Dim Accounts As DataTable = frmParent.PaymentReceiptAccountDS.Tables(0)
+        For Each Column As String In New String() {"EntryCode", "Description", "ExtraInfo1", "ExtraInfo2", "ExtraInfo3"}
+            If Not Accounts.Columns.Contains(Column) Then Accounts.Columns.Add(Column)
+        Next
+        For Each Row As DataRow In Accounts.Rows
+            Row("EntryCode") = Row("AccontCode") : Row("Description") = Row("AccontName")
+            Row("ExtraInfo1") = CmbReceivingMode.SelectedValue & "" : Row("ExtraInfo2") = cmbCurrency.SelectedValue & ""
+            Row("ExtraInfo3") = Row("GLAccountCode")
+        Next
+        ' Clearing DataSource first makes the list bind again even when the same table is
+        ' assigned.
         Me.CmbBankCash.DataSource = frmParent.PaymentReceiptAccountDS.Tables(0)
         Me.CmbBankCash.DisplayMember = "Description"
         Me.CmbBankCash.ValueMember = "EntryCode"

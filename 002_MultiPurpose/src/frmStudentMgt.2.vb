@@ -293,12 +293,16 @@ Partial Public Class frmStudentMgt
         Dim imageData1() As Byte = inStream1.GetBuffer()
         Dim imageData2() As Byte = instream2.GetBuffer()
 
+        ' The student's picture goes in as the @Student parameter of the insert.
+        frmParent.StockTabledata.Parameters.Clear()
+        frmParent.StockTabledata.Parameters.AddWithValue("@Student", imageData1)
         DBCONN.DBStockPostTransQuery("insert into Students values('" & frmParent.CoyCode & "','" & txtStudentNo.Text.Replace("'", "''") & "', " & _
   "'" & txtsurname.Text.Replace("'", "''") & "','" & txtfirst.Text.Replace("'", "''") & "', " & "'" & txtotherName.Text.Replace("'", "''") & "','" & cmbclass.SelectedValue & "','" & cmbSubClass.SelectedValue & "', " & _
   "'0','" & dtpdob.Text & "','" & dtpRegDate.Text & "','" & cmbsex.SelectedItem & "','" & cmbNationality.SelectedValue & "', " & _
   "'" & cmbState.SelectedValue & "','" & cmbLg.SelectedValue & "','" & cmbdisability.SelectedItem & "', " & _
   "'" & txtPreviousSchool1.Text.Replace("'", "''") & "','" & txtPreviousSchool2.Text.Replace("'", "''") & "', " & _
   "@Student,'Present','','','" & txtParentID.Text.Replace("'", "''") & "')")
+        frmParent.StockTabledata.Parameters.Clear()
     End Sub
     Private Sub DeleteData()
         DBCONN.DBStockPostTransQuery("delete from Students where CompanyCode='" & frmParent.CoyCode & "' " & _

@@ -128,7 +128,9 @@ Partial Public Class frmmembers
 
         arrImage = strm.GetBuffer()
 
-
+        ' The picture goes in as the @Picture parameter of the insert.
+        frmParent.StockTabledata.Parameters.Clear()
+        frmParent.StockTabledata.Parameters.AddWithValue("@Picture", arrImage)
         DBStockPostTransQuery("insert into Members " & _
                                                 "values('" & frmParent.CoyCode & _
                                                 "','" & txtMemberNo.Text.Replace("'", "''") & "', " & _
@@ -150,6 +152,7 @@ Partial Public Class frmmembers
                                                 "','" & txtFax.Text.Replace("'", "''") & "', " & _
                                                 "'" & Format(dtpMembershipDate.Value, "dd/MMM/yyyy") & _
                                                 "','" & cmbBornAgain.SelectedItem & "',@Picture)")
+        frmParent.StockTabledata.Parameters.Clear()
 
         AddMultipleEntry()
 

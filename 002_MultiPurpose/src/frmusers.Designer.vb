@@ -45,7 +45,6 @@ Partial Class frmusers
         Me.dgvUsers.AllowUserToDeleteRows = False
         Me.dgvUsers.ReadOnly = True
         Me.dgvUsers.MultiSelect = False
-        Me.dgvUsers.RowHeadersVisible = False
         Me.dgvUsers.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvUsers.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.clmUserId, Me.clmUserName, Me.clmUserType})
         Me.dgvUsers.Location = New System.Drawing.Point(12, 12)

@@ -49,8 +49,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
             DataSource = dataSet
         End Sub
 
-        ' Without a layout there is nothing to print: the call returns at once.
+        ' Without a layout the receipt printer stand-in prints the data source's rows as text.
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
+            ReceiptPrinter.Print(PrintOptions.PrinterName, DataSource, nCopies)
         End Sub
     End Class
 

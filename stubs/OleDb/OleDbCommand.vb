@@ -1,6 +1,7 @@
 ' Stand-in for Jet (MS Access) OleDb, handing on to SQLite through Mono.Data.Sqlite.
 ' A command translates its Jet SQL (JetSql) and runs it on the connection's SQLite file; "?" placeholders
-' take the parameters by position, their names are ignored, as OleDb does.
+' take the parameters by position, their names are ignored, as OleDb does. On a connection handed on to
+' SqlClient the text goes as it is, its "?" placeholders (outside quotes and brackets) become @p1, @p2...
 Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
@@ -106,12 +107,25 @@ Namespace Global.System.Data.OleDb
             Return CreateParameter()
         End Function
 
-        ' The SQLite command for this command's text and parameters.
-        Private Function Build(ByVal what As String) As SqliteCommand
+        ' The SQLite (or SqlClient) command for this command's text and parameters.
+        Private Function Build(ByVal what As String) As DbCommand
             If _connection Is Nothing OrElse _connection.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException(what & " requires an open and available Connection. The connection's current state is closed.")
             End If
             Dim count As Integer
+            If _connection.Sql IsNot Nothing Then
+                Dim sc As SqlClient.SqlCommand = _connection.Sql.CreateCommand()
+                sc.CommandText = Text.RegularExpressions.Regex.Replace(_commandText, "'[^']*'|""[^""]*""|\[[^\]]*\]|\?",
+                    Function(m) If(m.Value = "?", "@p" & Threading.Interlocked.Increment(count), m.Value))
+                sc.CommandTimeout = CommandTimeout
+                If _connection.Transaction IsNot Nothing Then sc.Transaction = _connection.Transaction.SqlTx
+                If count > _parameters.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
+                For k As Integer = 1 To count
+                    Dim v As Object = _parameters.At(k - 1).Value
+                    sc.Parameters.AddWithValue("@p" & k, If(v Is Nothing, DBNull.Value, If(TypeOf v Is Char, v.ToString(), v)))
+                Next
+                Return sc
+            End If
             Dim cmd As SqliteCommand = _connection.File.Connection.CreateCommand()
             cmd.CommandText = JetSql.Translate(_commandText, count)
             cmd.CommandTimeout = CommandTimeout
@@ -123,13 +137,13 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Overrides Function ExecuteNonQuery() As Integer
-            Using cmd As SqliteCommand = Build("ExecuteNonQuery")
+            Using cmd As DbCommand = Build("ExecuteNonQuery")
                 Return cmd.ExecuteNonQuery()
             End Using
         End Function
 
         Public Overrides Function ExecuteScalar() As Object
-            Using cmd As SqliteCommand = Build("ExecuteScalar")
+            Using cmd As DbCommand = Build("ExecuteScalar")
                 Return cmd.ExecuteScalar()
             End Using
         End Function
@@ -140,7 +154,7 @@ Namespace Global.System.Data.OleDb
 
         Public Shadows Function ExecuteReader(ByVal behavior As CommandBehavior) As OleDbDataReader
             If _reader IsNot Nothing Then _reader.Close()
-            Dim cmd As SqliteCommand = Build("ExecuteReader")
+            Dim cmd As DbCommand = Build("ExecuteReader")
             _reader = New OleDbDataReader(cmd, cmd.ExecuteReader(behavior And Not CommandBehavior.CloseConnection), _connection,
                                           (behavior And CommandBehavior.CloseConnection) <> 0)
             Return _reader

@@ -5,6 +5,8 @@
 ' Jet lets several connections of one program keep transactions on one file at once; SQLite allows one
 ' writer per file. So the connections of one thread to one file share one SQLite connection, and their
 ' transactions run as one: it commits when the last of them commits, and a rollback rolls back all.
+' A SQL Server provider's connection string (Provider=SQLOLEDB, SQLNCLI..., MSOLEDBSQL) is handed on to
+' SqlClient: the same string without the Provider key, commands and transactions on that connection.
 Imports System.Data.Common
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -17,6 +19,7 @@ Namespace Global.System.Data.OleDb
         Private _connectionString As String = ""
         Private _state As ConnectionState = ConnectionState.Closed
         Friend File As SqliteFile
+        Friend Sql As SqlClient.SqlConnection
         Friend Transaction As OleDbTransaction
         Friend ReadOnly Readers As New List(Of OleDbDataReader)
 
@@ -72,6 +75,16 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Sub Open()
             If _state = ConnectionState.Open Then Throw New InvalidOperationException("The connection was not closed. The connection's current state is open.")
+            Dim keys As New DbConnectionStringBuilder() With {.ConnectionString = _connectionString}
+            Dim provider As Object = Nothing
+            keys.TryGetValue("Provider", provider)
+            If Text.RegularExpressions.Regex.IsMatch(Convert.ToString(provider), "^\s*(SQLOLEDB|SQLNCLI|MSOLEDBSQL)", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                keys.Remove("Provider")
+                Sql = New SqlClient.SqlConnection(keys.ConnectionString)
+                Sql.Open()
+                _state = ConnectionState.Open
+                Return
+            End If
             Dim dir As String = TryCast(AppDomain.CurrentDomain.GetData("DataDirectory"), String)
             If String.IsNullOrEmpty(dir) Then dir = AppDomain.CurrentDomain.BaseDirectory
             Dim path As String = DataSource
@@ -91,6 +104,7 @@ Namespace Global.System.Data.OleDb
             Next
             If Transaction IsNot Nothing Then Transaction.Rollback()
             _state = ConnectionState.Closed
+            If Sql IsNot Nothing Then Sql.Close() : Sql = Nothing : Return
             File.Release()
             File = Nothing
         End Sub
@@ -102,6 +116,10 @@ Namespace Global.System.Data.OleDb
         Public Shadows Function BeginTransaction(ByVal isolationLevel As IsolationLevel) As OleDbTransaction
             If _state <> ConnectionState.Open Then Throw New InvalidOperationException("BeginTransaction requires an open and available Connection.")
             If Transaction IsNot Nothing Then Throw New InvalidOperationException("OleDbConnection does not support parallel transactions.")
+            If Sql IsNot Nothing Then
+                Transaction = New OleDbTransaction(Me, isolationLevel) With {.SqlTx = Sql.BeginTransaction(isolationLevel)}
+                Return Transaction
+            End If
             File.BeginTx()
             Transaction = New OleDbTransaction(Me, isolationLevel)
             Return Transaction
@@ -132,6 +150,7 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly _connection As OleDbConnection
         Private ReadOnly _level As IsolationLevel
         Private _done As Boolean
+        Friend SqlTx As SqlClient.SqlTransaction
 
         Friend Sub New(ByVal connection As OleDbConnection, ByVal level As IsolationLevel)
             _connection = connection : _level = level
@@ -167,7 +186,13 @@ Namespace Global.System.Data.OleDb
             If _done Then Throw New InvalidOperationException("This OleDbTransaction has completed; it is no longer usable.")
             _done = True
             _connection.Transaction = Nothing
-            _connection.File.EndTx(commit)
+            If SqlTx Is Nothing Then
+                _connection.File.EndTx(commit)
+            ElseIf commit Then
+                SqlTx.Commit()
+            Else
+                SqlTx.Rollback()
+            End If
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -1,7 +1,9 @@
 ' SQL Server stand-in (see Program.vb): splits a T-SQL batch into statements and translates what
 ' the programs send and SQLite lacks: TOP n, N'..' literals, dbo. prefixes, GETDATE(), ISNULL, LEN,
-' @@IDENTITY / SCOPE_IDENTITY(), WITH (NOLOCK), and in CREATE TABLE: IDENTITY columns, (max),
-' CLUSTERED, ON [PRIMARY], and case-insensitive text columns (SQL Server's default collation).
+' @@IDENTITY / SCOPE_IDENTITY(), WITH (NOLOCK), INFORMATION_SCHEMA.TABLES, date texts (kept in the
+' OleDb stand-in's sortable form, so that they compare as the dates SQL Server converts them to), and
+' in CREATE TABLE and ALTER TABLE ... ADD: IDENTITY columns, (max), CLUSTERED, ON [PRIMARY], and
+' case-insensitive text columns (SQL Server's default collation).
 Friend Module TSql
     ' Kind: W word, Q quoted name, S string, N number, P punctuation, X space or comment.
     Friend Class Tok
@@ -109,6 +111,14 @@ Friend Module TSql
                     Case "SELECT" : Top(t, i)
                 End Select
             End If
+            If t(i).Kind = "S"c AndAlso t(i).Text.Length >= 2 Then
+                Dim iso = OleDb.JetSql.DateText(t(i).Text.Substring(1, t(i).Text.Length - 2).Replace("''", "'"))
+                If iso IsNot Nothing Then t(i).Text = "'" & iso & "'"
+            End If
+            If t(i).Kind = "W"c AndAlso t(i).Up() = "INFORMATION_SCHEMA" AndAlso IsP(t, i + 1, ".") AndAlso i + 2 < t.Count AndAlso t(i + 2).Up() = "TABLES" Then
+                Blank(t, i + 1, i + 2)
+                t(i).Text = "(SELECT name AS TABLE_NAME, 'dbo' AS TABLE_SCHEMA, 'BASE TABLE' AS TABLE_TYPE FROM sqlite_master WHERE type='table' AND name NOT LIKE 'sqlite%')"
+            End If
             If (t(i).Kind = "W"c OrElse t(i).Kind = "Q"c) AndAlso t(i).Up() = "DBO" AndAlso IsP(t, i + 1, ".") Then
                 Blank(t, i, i + 1)
                 If i >= 2 AndAlso IsP(t, i - 1, ".") Then Blank(t, i - 2, i - 1) ' database.dbo.table
@@ -117,6 +127,15 @@ Friend Module TSql
         End While
         Dim f = NextSig(t, -1)
         If f < t.Count AndAlso t(f).Up() = "CREATE" AndAlso NextSig(t, f) < t.Count AndAlso t(NextSig(t, f)).Up() = "TABLE" Then CreateTable(t)
+        If f < t.Count AndAlso t(f).Up() = "ALTER" Then
+            ' ALTER TABLE name ADD [COLUMN] definition: one column, as SQLite takes it.
+            Dim a = t.FindIndex(Function(x) x.Kind = "W"c AndAlso x.Up() = "ADD")
+            If a > 0 Then
+                Dim c = NextSig(t, a)
+                If c < t.Count AndAlso t(c).Up() = "COLUMN" Then c = NextSig(t, c)
+                If c < t.Count Then Definition(t, c, t.Count - 1, False, c - 1)
+            End If
+        End If
         Return String.Concat(t.Select(Function(x) x.Text))
     End Function
 

@@ -1,0 +1,111 @@
+''' <summary>
+''' The stock items' selling prices in one grid: unit price, second unit price and alternate unit
+''' price. Update writes the prices that were changed to StockItems, with an audit entry.
+''' </summary>
+Public Class frmManagePriceList
+    Dim ItemDt As DataTable
+
+    Private Sub frmManagePriceList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            formProperties(Me)
+            Me.DoubleBuffered = True
+            LoadItems()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub LoadItems()
+        Dim Conn As Object = NewConnection(3)
+        Conn.Open()
+        ItemDt = ParamTable(Conn, "select ItemCode,StockDesc,UnitOfMeasure,AltUnitOfMeasure,UnitPrice,UnitPrice2,AltUnitPrice from StockItems " & _
+                            "where CompanyCode=? order by StockDesc", frmParent.CoyCode & "")
+        Conn.Close()
+        SearchItems()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the items whose code or description contains the search text, ignoring case.
+    ''' </summary>
+    Private Sub SearchItems()
+        Dim Search As String = txtSearch.Text.Trim().ToUpper()
+        dgvPriceList.Rows.Clear()
+        For Each Row As DataRow In ItemDt.Rows
+            If Search = "" OrElse (Row("ItemCode") & "").ToUpper().Contains(Search) OrElse (Row("StockDesc") & "").ToUpper().Contains(Search) Then
+                dgvPriceList.Rows.Add(Row("ItemCode") & "", Row("StockDesc") & "", Row("UnitOfMeasure") & "", Format(Val(Row("UnitPrice") & ""), "Standard"), _
+                                      Format(Val(Row("UnitPrice2") & ""), "Standard"), Row("AltUnitOfMeasure") & "", Format(Val(Row("AltUnitPrice") & ""), "Standard"))
+            End If
+        Next
+    End Sub
+
+    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
+        Try
+            If ItemDt IsNot Nothing Then SearchItems()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    Private Sub dgvPriceList_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvPriceList.CellValidating
+        If dgvPriceList.Columns(e.ColumnIndex).ReadOnly Then Exit Sub
+        If Not IsNumeric(e.FormattedValue) OrElse CDbl(e.FormattedValue) < 0 Then
+            MsgBox("Prices must be numeric and not less than zero", MsgBoxStyle.Information, Me.Text)
+            e.Cancel = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the listed items whose prices differ from the stored ones, in one transaction.
+    ''' </summary>
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
+        Try
+            dgvPriceList.EndEdit()
+            frmParent.DBIndex = 3
+            DBCONN.StockPostCx()
+            frmParent.StockPostConn.Open()
+            frmParent.StockTx = frmParent.StockPostConn.BeginTransaction
+            DBCONN.DBStockPostTransactions()
+            frmParent.DBIndex = 1
+            DBCONN.AudCx()
+            frmParent.AudConn.Open()
+            frmParent.AudTx = frmParent.AudConn.BeginTransaction
+            DBCONN.DBAudTransactions()
+
+            Dim Changed As Integer = 0
+            Dim Details As String = ""
+            For Each GridRow As DataGridViewRow In dgvPriceList.Rows
+                Dim ItemCode As String = GridRow.Cells("clmItemCode").Value & ""
+                Dim UnitPrice As Double = CDbl(GridRow.Cells("clmUnitPrice").Value)
+                Dim UnitPrice2 As Double = CDbl(GridRow.Cells("clmUnitPrice2").Value)
+                Dim AltUnitPrice As Double = CDbl(GridRow.Cells("clmAltUnitPrice").Value)
+                For Each Row As DataRow In ItemDt.Select("ItemCode='" & Replace(ItemCode, "'", "''") & "'")
+                    If Val(Row("UnitPrice") & "") <> UnitPrice Or Val(Row("UnitPrice2") & "") <> UnitPrice2 Or Val(Row("AltUnitPrice") & "") <> AltUnitPrice Then
+                        PostVouchers.PostExec(frmParent.StockPostConn, frmParent.StockTx, "update StockItems set UnitPrice=?,UnitPrice2=?,AltUnitPrice=? " & _
+                                              "where CompanyCode=? and ItemCode=?", UnitPrice, UnitPrice2, AltUnitPrice, frmParent.CoyCode & "", ItemCode)
+                        Details = Details & "/ItemCode=" & ItemCode & "/UnitPrice=" & UnitPrice & "/UnitPrice2=" & UnitPrice2 & "/AltUnitPrice=" & AltUnitPrice
+                        Changed += 1
+                    End If
+                Next
+            Next
+            If Changed > 0 Then AutoVoucherNo.AuditTransaction("Manage Price List", "Modified Stock Item Prices", Mid(Details, 2))
+            frmParent.StockTx.Commit()
+            frmParent.AudTx.Commit()
+            frmParent.StockPostConn.Close()
+            frmParent.AudConn.Close()
+            MsgBox(Changed & " Stock Item Price(s) Updated Successfully", MsgBoxStyle.Information, Me.Text)
+            LoadItems()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+            Try
+                frmParent.StockTx.Rollback()
+                frmParent.AudTx.Rollback()
+            Catch ex2 As Exception
+                MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
+            End Try
+        End Try
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+End Class
