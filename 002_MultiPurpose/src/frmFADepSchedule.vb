@@ -61,7 +61,7 @@ Public Class frmFADepSchedule
             trowx = ds2.Tables("CompanyName").Rows.Add
             trowx("CoyName") = frmParent.CoyName
 
-            trowx = ds2.Tables("OtherInfo").Rows.Add
+            ' The selection text goes on the CompanyName row, beside the company name, as in the other reports.
             trowx("OtherInfo") = "Depreciation  Schedule  for  Asset  Number  between  " & txtStartAssetNumber.Text _
                                & "  and  " & txtEndAssetNumber.Text & "  and  Depreciation  Year  between  " _
                                & txtStartDepYear.Text & "  and  " & txtEndDepYear.Text
