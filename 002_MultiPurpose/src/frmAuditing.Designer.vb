@@ -41,11 +41,11 @@ Partial Class frmAuditing
         '
         'dgvAudit
         '
-        Me.dgvAudit.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
-        Me.dgvAudit.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.dgvAudit.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.dgvAudit.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvAudit.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.clmOpDate, Me.clmUserId, Me.clmTransSource, Me.clmSysName, Me.clmShortDesc, Me.clmMemo})
+        Me.dgvAudit.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.dgvAudit.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.dgvAudit.Location = New System.Drawing.Point(12, 95)
         Me.dgvAudit.Name = "dgvAudit"
         Me.dgvAudit.Size = New System.Drawing.Size(814, 365)

@@ -6,6 +6,7 @@
 Public Class frmCashMgt
     Public AddItem, AddItemCurrencyCode
     Dim CashNameOld, GlAccountOld, CurrencyOld, CaptionOld
+    Dim Loading As Boolean
 
     Private Sub frmCashMgt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -79,6 +80,7 @@ Public Class frmCashMgt
             btnAction.Visible = True
         End If
         Dim r As DataRow = Rows.Rows(0)
+        Loading = True
         cmbCurrency.SelectedValue = r("CurrencyCode") & ""
         LoadList()
         txtCashName.Text = r("CashName") & ""
@@ -86,13 +88,14 @@ Public Class frmCashMgt
         cmbCaption.SelectedItem = r("TransRefCaption") & ""
         CashNameOld = txtCashName.Text : GlAccountOld = r("GLAccountCode") & ""
         CurrencyOld = r("CurrencyCode") & "" : CaptionOld = r("TransRefCaption") & ""
+        Loading = False
     End Sub
 
     ''' <summary>
     ''' A loaded record (DELETE) becomes MODIFY once any field differs from what was read.
     ''' </summary>
     Private Sub FieldChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCashName.TextChanged, cmbGlAccount.SelectionChangeCommitted, cmbCaption.SelectionChangeCommitted
-        If btnAction.Text <> "DELETE" Then Exit Sub
+        If Loading Or btnAction.Text <> "DELETE" Then Exit Sub
         If txtCashName.Text <> CashNameOld Or cmbGlAccount.SelectedValue & "" <> GlAccountOld Or cmbCaption.SelectedItem & "" <> CaptionOld Then btnAction.Text = "MODIFY"
     End Sub
 

@@ -176,7 +176,7 @@ Public Class frmRecordScores
         Dim wricode As DataRow
         For j = 0 To GradeDS.Tables("ScoreGrade").Rows.Count - 1
             wricode = GradeDS.Tables("ScoreGrade").Rows(j)
-            If wricode.Item("ScoreFrom") >= StudentScore And wricode.Item("ScoreTo") <= StudentScore Then
+            If wricode.Item("ScoreFrom") <= StudentScore And wricode.Item("ScoreTo") >= StudentScore Then
                 ScoreGrade = wricode.Item("GradePrefix") : Exit For
             End If
         Next

@@ -26,6 +26,8 @@ Public Class frmSoftwareMode
         ' Set before ShowDialog so the first-use dialog opens for company "01".
         frmFirstUse.CompanyCode = "01"
         frmFirstUse.ShowDialog()
+        ' First use only hides this dialog; closing it ends the mode choice, as the PDA path does.
+        Me.Close()
 
     End Sub
 

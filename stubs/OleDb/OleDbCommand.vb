@@ -116,7 +116,11 @@ Namespace Global.System.Data.OleDb
             If _connection.Sql IsNot Nothing Then
                 Dim sc As SqlClient.SqlCommand = _connection.Sql.CreateCommand()
                 sc.CommandText = Text.RegularExpressions.Regex.Replace(_commandText, "'[^']*'|""[^""]*""|\[[^\]]*\]|\?",
-                    Function(m) If(m.Value = "?", "@p" & Threading.Interlocked.Increment(count), m.Value))
+                    Function(m As Text.RegularExpressions.Match)
+                        If m.Value <> "?" Then Return m.Value
+                        count += 1
+                        Return "@p" & count
+                    End Function)
                 sc.CommandTimeout = CommandTimeout
                 If _connection.Transaction IsNot Nothing Then sc.Transaction = _connection.Transaction.SqlTx
                 If count > _parameters.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")

@@ -75,10 +75,8 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Sub Open()
             If _state = ConnectionState.Open Then Throw New InvalidOperationException("The connection was not closed. The connection's current state is open.")
-            Dim keys As New DbConnectionStringBuilder() With {.ConnectionString = _connectionString}
-            Dim provider As Object = Nothing
-            keys.TryGetValue("Provider", provider)
-            If Text.RegularExpressions.Regex.IsMatch(Convert.ToString(provider), "^\s*(SQLOLEDB|SQLNCLI|MSOLEDBSQL)", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+            If Text.RegularExpressions.Regex.IsMatch(_connectionString, "(^|;)\s*Provider\s*=\s*""?(SQLOLEDB|SQLNCLI|MSOLEDBSQL)", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                Dim keys As New DbConnectionStringBuilder() With {.ConnectionString = _connectionString}
                 keys.Remove("Provider")
                 Sql = New SqlClient.SqlConnection(keys.ConnectionString)
                 Sql.Open()
