@@ -135,7 +135,7 @@ Partial Public Class AutoVoucherNo
         Dim myHttpWebResponse As System.Net.HttpWebResponse
         Dim myHttpWebRequest As System.Net.HttpWebRequest
         Dim readStream As StreamReader
-        SMSPosting = Uri.EscapeUriString("http://sms.example/smssending.aspx?ClientID=" & ClientID & "&ClientPassword=" & ClientPassword & "&Sender=" & Sender & "&MsgDetails=" & MsgDetails & "&ReqType=send")
+        SMSPosting = Uri.EscapeUriString(System.Configuration.ConfigurationManager.AppSettings("SmsGateway") & "smssending.aspx?ClientID=" & ClientID & "&ClientPassword=" & ClientPassword & "&Sender=" & Sender & "&MsgTo=" & MsgTo & "&MsgDetails=" & MsgDetails & "&ReqType=send")
 
         myHttpWebRequest = System.Net.HttpWebRequest.Create(String.Format(SMSPosting))
         myHttpWebRequest.Method = "GET"
@@ -155,7 +155,7 @@ Partial Public Class AutoVoucherNo
         Dim myHttpWebResponse As System.Net.HttpWebResponse
         Dim myHttpWebRequest As System.Net.HttpWebRequest
         Dim readStream As StreamReader
-        SMSPosting = "http://sms.example/smssending.aspx?ClientID=" & ClientID & "&ClientPassword=" & ClientPassword & "&ReqType=balance"
+        SMSPosting = System.Configuration.ConfigurationManager.AppSettings("SmsGateway") & "smssending.aspx?ClientID=" & ClientID & "&ClientPassword=" & ClientPassword & "&ReqType=balance"
 
         myHttpWebRequest = System.Net.HttpWebRequest.Create(String.Format(SMSPosting))
         myHttpWebRequest.Method = "GET"

@@ -233,6 +233,26 @@ Partial Public Class AutoVoucherNo
                 frmMobileMoney.Close()
                 frmMobileMoney.VoucherNo = VoucherNo
                 frmMobileMoney.Show()
+            Case "GRN"
+                frmGoodsReceived.Close()
+                frmGoodsReceived.VoucherNo = VoucherNo
+                frmGoodsReceived.Show()
+            Case "Stock Take"
+                frmStockTake.Close()
+                frmStockTake.VoucherNo = VoucherNo
+                frmStockTake.Show()
+            Case "Delivery Note"
+                frmDeliveryNote.Close()
+                frmDeliveryNote.VoucherNo = VoucherNo
+                frmDeliveryNote.Show()
+            Case "Payment"
+                frmPayments.Close()
+                frmPayments.VoucherNo = VoucherNo
+                frmPayments.Show()
+            Case "Cash Lodgement"
+                frmCashLodgement.Close()
+                frmCashLodgement.VoucherNo = VoucherNo
+                frmCashLodgement.Show()
             Case Else
                 MsgBox("Transaction Source-> " & TransSource & " with Voucher Number-> " & VoucherNo & " cannot be displayed from here", MsgBoxStyle.Information, "TRANSACTION DETAILS")
         End Select

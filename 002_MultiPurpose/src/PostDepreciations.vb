@@ -51,7 +51,8 @@ Module DepreciationPosting
 
     ''' <summary>
     ''' Posts every month that is due since the last posting date (the current month once its
-    ''' posting day has come): each asset's scheduled depreciation for the month (FADepreciations)
+    ''' posting day has come): each asset's scheduled depreciation for the month (FADepreciations,
+    ''' the asset's own row and its components' rows summed)
     ''' goes to FATransactions and to the GL (debit the depreciation account, credit the asset's
     ''' accumulated depreciation account), then LastDepreciationPost moves to that month. A month
     ''' outside the defined accounting periods stops the run.
@@ -89,11 +90,11 @@ Module DepreciationPosting
                 Dim GLTx As OleDbTransaction = GLConn.BeginTransaction()
                 Dim SysTx As OleDbTransaction = SysConn.BeginTransaction()
                 Try
-                    Dim Schedule As DataTable = ParamTableNamed("", FAConn, FATx, "select AssetNumber,MonthlyDep from FADepreciations where CompanyCode=? and DepYear=? and DepMonth=?",
+                    Dim Schedule As DataTable = ParamTableNamed("", FAConn, FATx, "select AssetNumber,sum(MonthlyDep) as AssetDep from FADepreciations where CompanyCode=? and DepYear=? and DepMonth=? group by AssetNumber",
                                                        DepCoyCode, CStr(PostDate.Year), CStr(PostDate.Month))
                     Dim SerialNo As Integer = 0
                     For Each Dep As DataRow In Schedule.Rows
-                        Dim Amount As Double = Val(Dep("MonthlyDep") & "")
+                        Dim Amount As Double = Val(Dep("AssetDep") & "")
                         If Amount = 0 Then Continue For
                         Dim Asset As DataTable = ParamTableNamed("", FAConn, FATx, "select AccumLedger,AssetStatus from FixedAsset where CompanyCode=? and AssetNumber=?", DepCoyCode, Dep("AssetNumber") & "")
                         If Asset.Rows.Count = 0 OrElse Asset.Rows(0)("AssetStatus") & "" = "Disposed" Then Continue For

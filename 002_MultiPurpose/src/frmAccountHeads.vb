@@ -239,10 +239,10 @@ Public Class frmAccountHeads
                 & "and AcctYear='" & frmParent.AcctYear & "' and AcctCode='" & txtAcctCodeHead.Text.Replace("'", "''") & "'")
 
             ' MODIFY also copies the new group to every GLAccounts row whose SumAcct is this head,
-            ' in the same transaction.
+            ' in the same transaction (GLAccounts, unlike GLAccountHeads, has no AcctYear).
             DBTransQuery("update GLAccounts set AccountGroup='" & cmbAcctGroup.SelectedItem & "' " _
                & "where CompanyCode='" & frmParent.CoyCode & "' " _
-               & "and AcctYear='" & frmParent.AcctYear & "' and SumAcct='" & txtAcctCodeHead.Text.Replace("'", "''") & "'")
+               & "and SumAcct='" & txtAcctCodeHead.Text.Replace("'", "''") & "'")
         End If
     End Sub
 

@@ -34,7 +34,12 @@ Partial Public Class frmAuthorisationTrans
         "and ItemCode='" & Replace(VoucherNumber, "'", "''") & "'")
 
         If frmParent.StockPostdisplay.Read = True Then
-            DBStockPostTransQuery("insert into StockItems values('" & frmParent.CoyCode & "','" & _
+            ' The staged picture goes in as the @Stocks parameter of the insert.
+            frmParent.StockTabledata.Parameters.Clear()
+            frmParent.StockTabledata.Parameters.AddWithValue("@Stocks", frmParent.StockPostdisplay("ItemImages"))
+            DBStockPostTransQuery("insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure,BulkRetFactor,ReorderLevel," & _
+                                 "ReserveLevel,DangerLevel,MaximumLevel,ItemImages,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UPC,ManufactureDate,ExpiryDate,RemoveFromReport," & _
+                                 "ItemBrand,Authorise,Credtedby,DiscountRate,ImageString) values('" & frmParent.CoyCode & "','" & _
                                  SqlLiteral(frmParent.StockPostdisplay("ItemCode")) & "', " & _
                                  "'" & SqlLiteral(frmParent.StockPostdisplay("StockDesc")) & "','Merchandise', " & _
                                  "'" & SqlLiteral(frmParent.StockPostdisplay("ItemGroup")) & "','" & SqlLiteral(frmParent.StockPostdisplay("ItemSubGroup")) & "','" & SqlLiteral(frmParent.StockPostdisplay("UnitOfMeasure")) & "','" & _
@@ -50,6 +55,9 @@ Partial Public Class frmAuthorisationTrans
                                  "'" & SqlLiteral(frmParent.StockPostdisplay("ItemBrand")) & "','" & frmParent.UID & "','" & SqlLiteral(frmParent.StockPostdisplay("Credtedby")) & "', " & _
                                  "'" & SqlLiteral(frmParent.StockPostdisplay("DiscountRate")) & "','" & _
                                  SqlLiteral(frmParent.StockPostdisplay("ImageString")) & "')")
+            frmParent.StockTabledata.Parameters.Clear()
+            PostVouchers.PostExec(frmParent.StockPostConn, frmParent.StockTx, "update StockItems set UnitPrice2=?,BulkQty=? where CompanyCode=? and ItemCode=?", _
+                                  Val(frmParent.StockPostdisplay("UnitPrice2") & ""), Val(frmParent.StockPostdisplay("BulkQty") & ""), frmParent.CoyCode & "", frmParent.StockPostdisplay("ItemCode") & "")
         End If
 
         frmParent.StockSelectConn.Close()

@@ -28,9 +28,10 @@ Partial Public Class frmAuthorisationTrans
         DBCONN.DBStockPostSelect("select * from Customers2 where CompanyCode='" & frmParent.CoyCode & "' " _
                                  & "and CustomerNo='" & SqlLiteral(VoucherNumber) & "'")
         If frmParent.StockPostdisplay.Read() = True Then
-            ' The insert has no column list, so the values must stay in the exact column order of
-            ' the Customers table.
-            SQL1 = "insert into Customers values('" & frmParent.CoyCode & "','" & SqlLiteral(VoucherNumber) & "', " & "'" & SqlLiteral(frmParent.StockPostdisplay("Title")) & "','" & SqlLiteral(frmParent.StockPostdisplay("Surname")) & "', " _
+            ' The insert names its columns; the sub-accounts, category and loyalty code follow in
+            ' the update below.
+            SQL1 = "insert into Customers(CompanyCode,CustomerNo,Title,Surname,FirstName,OtherName,DateOfBirth,Sex,MaritalStatus,Religion,Nationality,StateOfOrigin,LocalGovt," _
+            & "WeddAniversary,ColourPref,PrefSizes,CustomerRating,CurrencyCode,OtherInfo,HomeAddress,OfficeAddress,ContactPhone,ContactPhone2,Email,Email2,Fax,BB,Facebook,Twitter,Authorise,Credtedby) values('" & frmParent.CoyCode & "','" & SqlLiteral(VoucherNumber) & "', " & "'" & SqlLiteral(frmParent.StockPostdisplay("Title")) & "','" & SqlLiteral(frmParent.StockPostdisplay("Surname")) & "', " _
             & "'" & SqlLiteral(frmParent.StockPostdisplay("FirstName")) & "', " _
             & "'" & SqlLiteral(frmParent.StockPostdisplay("OtherName")) & "', " _
             & "'" & Format(frmParent.StockPostdisplay("DateOfBirth"), "dd/MMM/yyyy") & "','" & SqlLiteral(frmParent.StockPostdisplay("Sex")) & "', " _
@@ -47,6 +48,9 @@ Partial Public Class frmAuthorisationTrans
             & "'" & frmParent.UID & "','" & SqlLiteral(frmParent.StockPostdisplay("Credtedby")) & "')"
 
             DBCONN.DBStockPostTransQuery(SQL1)
+            PostVouchers.PostExec(frmParent.StockPostConn, frmParent.StockTx, "update Customers set SubAcct1=?,SubAcct2=?,CustomerCategory=?,LoyaltyCode=? where CompanyCode=? and CustomerNo=?", _
+                                  frmParent.StockPostdisplay("SubAcct1") & "", frmParent.StockPostdisplay("SubAcct2") & "", frmParent.StockPostdisplay("CustomerCategory") & "", _
+                                  frmParent.StockPostdisplay("LoyaltyCode") & "", frmParent.CoyCode & "", VoucherNumber)
         End If
 
         frmParent.StockSelectConn.Close()
@@ -84,13 +88,13 @@ Partial Public Class frmAuthorisationTrans
         DBCONN.DBGlPostSelect("select * from GLAccounts2 where CompanyCode='" & frmParent.CoyCode & "' " _
                                & "and AccountHead='N' and AcctCode='" & SqlLiteral(VoucherNumber) & "'")
         If frmParent.GlPostdisplay.Read() = True Then
-            ' This insert is positional too. The literal 'N' matches the AccountHead filter used
-            ' in the select.
+            ' This insert is positional too, in the seven columns of GLAccounts (which, as
+            ' frmGLAccounts writes it, keeps no Authorise or Credtedby). The literal 'N' matches
+            ' the AccountHead filter used in the select.
             SQL1 = "insert into GLAccounts values('" & frmParent.CoyCode & "', " _
             & "'" & SqlLiteral(VoucherNumber) & "','" & SqlLiteral(frmParent.GlPostdisplay("AcctName")) & "', " _
             & "'" & SqlLiteral(frmParent.GlPostdisplay("SumAcct")) & "','" & SqlLiteral(frmParent.GlPostdisplay("CurrencyCode")) & "', " _
-            & "'" & SqlLiteral(frmParent.GlPostdisplay("AccountGroup")) & "','N','" & frmParent.UID & "','" _
-            & SqlLiteral(frmParent.GlPostdisplay("Credtedby")) & "')"
+            & "'" & SqlLiteral(frmParent.GlPostdisplay("AccountGroup")) & "','N')"
 
             DBCONN.DBGLPostTransQuery(SQL1)
         End If

@@ -24,7 +24,7 @@ Public Class frmGenerateWeightBill
             tbrButtons.ImageList = frmParent.ImageList1
 
             VarAction = ""
-            If frmParent.POSTrSalesDAT = 1 Then
+            If frmParent.WeightBridgeTrGenWeightBillDAT = 1 Then
                 VarAction = "ADD"
             End If
             dtpLoadingPermitDate.Format = DateTimePickerFormat.Custom
@@ -548,14 +548,14 @@ Public Class frmGenerateWeightBill
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 ErrInd = ""
                 CheckData(ErrInd)
-                If ErrInd = "Y" Then Exit Sub
+                If ErrInd = "Y" Then CancelTransactions() : Exit Sub
             End If
 
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                 If VarAction = "DELETE" Then
                     Msg = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Text)
                     If Msg = MsgBoxResult.Cancel Then
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     End If
                 End If
                 DeleteData()
@@ -563,6 +563,7 @@ Public Class frmGenerateWeightBill
 
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("WeightBill", "LoadingPermitNumber", txtLoadingPermitNumber.Text, "WBLastLoadPermNumber", ErrInd, Prefix, "Y", Text, "Weight Bill Generation Program", frmParent.MaxVoucherNo, 3, "No")
+                If ErrInd = "Y" Then CancelTransactions() : Exit Sub
             End If
 
             QtyDescription = CStr(Math.Round(txtNetWeight.Text / 1000, 2)) & " " & UnitOfMeasure
@@ -600,12 +601,12 @@ Public Class frmGenerateWeightBill
                     OpDate, QtyDescription, frmParent.ReceivablesAccount, frmParent.CostOfSalesAccount, 0.0, "No", 0.0, "", "", "", 0.0, 0.0, "", "")
                     If ErrInd = "Y" Then
                         MsgBox(RetStr, MsgBoxStyle.Information, Text)
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     End If
                     InitialisePostings.DeliveryNote(VarAction, RetStr, ErrInd, RetVal, dtpWBDate.Text)
                     If ErrInd = "Y" Then
                         MsgBox(RetStr, MsgBoxStyle.Information, Text)
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     End If
                     RecordDiscount()
                 Else
@@ -613,7 +614,7 @@ Public Class frmGenerateWeightBill
                         frmParent.BaseCurrencyCode, 1, cmbCustomer.SelectedValue, OpDate, QtyDescription, frmParent.ReceivablesAccount, cmbAllocationGlAccount.SelectedValue, StockGLAccount, CostPrice)
                     If ErrInd = "Y" Then
                         MsgBox(RetStr, MsgBoxStyle.Information, Text)
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     End If
 
                 End If
@@ -679,6 +680,20 @@ Public Class frmGenerateWeightBill
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Rolls back and closes the connections ManageData opened, when it stops before saving.
+    ''' </summary>
+    Private Sub CancelTransactions()
+        Try
+            frmParent.GLTx.Rollback() : frmParent.StockTx.Rollback()
+            frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+            frmParent.GLPostConn.Close() : frmParent.StockPostConn.Close()
+            frmParent.ClassConn.Close() : frmParent.AudConn.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Text)
+        End Try
+    End Sub
+
     Private Sub RecordDiscount()
         'delete all entries with the Loading permit Number
         DBCONN.DBStockPostTransQuery("delete from CustomerDiscount where CompanyCode='" & frmParent.CoyCode & "' " & _
@@ -720,7 +735,7 @@ Public Class frmGenerateWeightBill
         If ToolbarBtn.Equals(tbrSave) Then
             If VarAction = "DELETE" Then
                 ModifyCheck(ModInd)
-                If ModInd = "Y" Then VarAction = "MODIFY" Else : MsgBox("There are no changes made to the record, Save operation cancelled", MsgBoxStyle.Information, Text) : Exit Sub
+                If ModInd = "Y" Then VarAction = "MODIFY" Else MsgBox("There are no changes made to the record, Save operation cancelled", MsgBoxStyle.Information, Text) : Exit Sub
             End If
             ManageData()
         End If

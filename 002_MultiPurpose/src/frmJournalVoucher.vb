@@ -370,7 +370,8 @@ Public Class frmJournalVoucher
 
     ''' <summary>
     ''' Writes the header row with SerialNo 0. Authorise is filled with the current user only when
-    ''' no separate authorisation is required. PreparedBy is always the current user.
+    ''' no separate authorisation is required; with it, a modified voucher keeps the Authorise it had.
+    ''' PreparedBy is always the current user.
     ''' </summary>
     Private Sub AddData()
         Dim UpdID
@@ -378,6 +379,7 @@ Public Class frmJournalVoucher
         UpdID = ""
 
         If frmParent.AuthJournalVoucher <> 1 Then UpdID = frmParent.UID
+        If frmParent.AuthJournalVoucher = 1 And VarAction = "MODIFY" Then UpdID = Authorise & ""
 
         DBGLPostTransQuery("insert into JournalVoucher(CompanyCode,AcctYear,VoucherNumber,SerialNo," _
          & "CurrencyCode,ExchangeRate, Description,TransDate,Authorise,PreparedBy) " _
@@ -794,10 +796,10 @@ ByVal e As DataGridViewRowEventArgs) Handles dgvJV.UserDeletedRow
 
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 AddData()
-                ' When an added voucher needs authorisation (AuthJournalVoucher = 1), the posting
-                ' table and the JVs call are skipped. Only the voucher rows and the audit entry
-                ' are written.
-                If VarAction = "ADD" And frmParent.AuthJournalVoucher = 1 Then GoTo GoOn
+                ' When an added voucher, or a modified one still waiting, needs authorisation
+                ' (AuthJournalVoucher = 1), the posting table and the JVs call are skipped. Only the
+                ' voucher rows and the audit entry are written.
+                If (VarAction = "ADD" Or Authorise & "" = "") And frmParent.AuthJournalVoucher = 1 Then GoTo GoOn
 
                 ' The posting table is rebuilt fresh from the grid on each save and filled before
                 ' JVs is called.

@@ -692,6 +692,8 @@ Public Class frmParentMgt
                 AutoVoucherNo.ValidateVoucherNumber("Parents", "UserId", txtParentID.Text, _
                 "LastParentNo", ErrorInd, prefix, "N", Me.Text, "Parents", 0, 6, "No")
                 If ErrorInd = "Y" Then
+                    frmParent.StockTx.Rollback() : frmParent.Tx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+                    frmParent.StockPostConn.Close() : frmParent.Conn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
                     Exit Sub
                 End If
             End If

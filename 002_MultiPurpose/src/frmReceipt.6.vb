@@ -142,11 +142,12 @@ Partial Public Class frmReceipt
         Conn.Open()
         Dim Payers As DataTable
         If DBIndex = 3 Then
-            Payers = ParamTableNamed("Payers", Conn, Sql, frmParent.CoyCode & "", cmbCurrency.SelectedValue & "")
+            Payers = ParamTable(Conn, Sql, frmParent.CoyCode & "", cmbCurrency.SelectedValue & "")
         Else
-            Payers = ParamTableNamed("Payers", Conn, Sql, frmParent.CoyCode & "")
+            Payers = ParamTable(Conn, Sql, frmParent.CoyCode & "")
         End If
         Conn.Close()
+        Payers.TableName = "Payers"
         Payers.Columns.Add("CustName")
         For Each Row As DataRow In Payers.Rows
             Row("CustName") = (Row("Surname") & " " & Row("FirstName") & " " & Row("OtherName")).Trim()
@@ -575,37 +576,48 @@ Partial Public Class frmReceipt
     End Sub
 
     ''' <summary>
+    ''' A pick in the invoice list is committed at once, so CellValueChanged fills the line.
+    ''' </summary>
+    Private Sub InvoiceNumber_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        dgvReceipt.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
+    Private Sub dgvReceipt_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvReceipt.CellValueChanged
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> clmInvoiceNumber.Index Then Exit Sub
+        Try
+            ' Mono raises this before the cell holds the new value; the edited value is used then.
+            Dim Cell As DataGridViewCell = dgvReceipt.Rows(e.RowIndex).Cells(e.ColumnIndex)
+            Dim InvoiceNo As Object = Cell.Value & ""
+            If InvoiceNo = "" AndAlso Cell.IsInEditMode Then InvoiceNo = Cell.EditedFormattedValue & ""
+            FillInvoiceLine(dgvReceipt.Rows(e.RowIndex), InvoiceNo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Choosing an invoice fills the line with the invoice amount and what is still owed on it
     ''' (the amount less the receipts against it, this receipt's own line not counted), which the
     ''' line then pays unless changed.
     ''' </summary>
-    Private Sub InvoiceNumber_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
-        Try
-            Dim cbo As ComboBox = TryCast(sender, ComboBox)
-            If cbo Is Nothing Or dgvReceipt.CurrentRow Is Nothing Then Exit Sub
-            Dim InvoiceNo As Object = cbo.SelectedItem & ""
-            Dim Row As DataGridViewRow = dgvReceipt.CurrentRow
-            Row.Cells("clmInvoiceNumber").Value = InvoiceNo
-            If InvoiceNo = "" Then
-                Row.Cells("clmInvoiceAmount").Value = 0
-                Row.Cells("clmInvoiceBalance").Value = 0
-                Exit Sub
-            End If
-            Dim Amount As Double = 0
-            For Each Inv As DataRow In InvoiceNoDS.Tables(0).Select("InvoiceNo='" & Replace(InvoiceNo, "'", "''") & "'")
-                Amount = Val(Inv("InvoiceAmount") & "")
-            Next
-            Dim Paid As Object = 0
-            GetTotalReceiptOnInvoice(Paid, InvoiceNo)
-            Dim Balance As Double = Amount - Val(Paid & "") + Val(Row.Cells("clmOldReceiptAmount").Value & "")
-            Row.Cells("clmInvoiceAmount").Value = Amount
-            Row.Cells("clmInvoiceBalance").Value = Balance
-            Row.Cells("clmTotal").Value = Format(Balance, "Standard")
-            If Row.Cells("clmDesc").Value & "" = "" Then Row.Cells("clmDesc").Value = "PAYMENT FOR INVOICE " & InvoiceNo
-            CalculateItemTotal()
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-        End Try
+    Private Sub FillInvoiceLine(ByVal Row As DataGridViewRow, ByVal InvoiceNo As Object)
+        If InvoiceNo = "" Then
+            Row.Cells("clmInvoiceAmount").Value = 0
+            Row.Cells("clmInvoiceBalance").Value = 0
+            Exit Sub
+        End If
+        Dim Amount As Double = 0
+        For Each Inv As DataRow In InvoiceNoDS.Tables(0).Select("InvoiceNo='" & Replace(InvoiceNo, "'", "''") & "'")
+            Amount = Val(Inv("InvoiceAmount") & "")
+        Next
+        Dim Paid As Object = 0
+        GetTotalReceiptOnInvoice(Paid, InvoiceNo)
+        Dim Balance As Double = Amount - Val(Paid & "") + Val(Row.Cells("clmOldReceiptAmount").Value & "")
+        Row.Cells("clmInvoiceAmount").Value = Amount
+        Row.Cells("clmInvoiceBalance").Value = Balance
+        Row.Cells("clmTotal").Value = Format(Balance, "Standard")
+        If Row.Cells("clmDesc").Value & "" = "" Then Row.Cells("clmDesc").Value = "PAYMENT FOR INVOICE " & InvoiceNo
+        CalculateItemTotal()
     End Sub
 
     Private Sub dgvReceipt_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvReceipt.RowValidating

@@ -216,6 +216,19 @@ Public Class frmRemittance
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Rolls back and closes the audit and remittance transactions when a save or delete stops
+    ''' before writing.
+    ''' </summary>
+    Private Sub CancelTransactions()
+        Try
+            frmParent.AudTx.Rollback() : frmParent.Tx.Rollback()
+            frmParent.AudConn.Close() : frmParent.Conn.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
     Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrButtons.ButtonClick
         Dim AuditNarration, AuditDes, CkDataErrorInd, response
         Dim BtnClick = e.Button
@@ -242,12 +255,12 @@ Public Class frmRemittance
                 If BtnClick.Equals(tbrSave) Then
                     If Not frmParent.ChurchIncomeRemittanceSAV = 1 Then
                         MsgBox("User not allowed do SAVE operation", vbOKOnly + vbInformation, Me.Text)
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     Else
                         CkDataErrorInd = ""
                         CheckData(CkDataErrorInd)
                         If CkDataErrorInd = "Y" Then
-                            Exit Sub
+                            CancelTransactions() : Exit Sub
                         End If
                         AddData()
                     End If
@@ -256,12 +269,12 @@ Public Class frmRemittance
                 If BtnClick.Equals(tbrDelete) Then
                     If Not frmParent.ChurchIncomeRemittanceDEL = 1 Then
                         MsgBox("User not allowed do Delete operation", vbOKOnly + vbInformation, Me.Text)
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     End If
 
                     response = MsgBox("Are you sure you want to delete the Record", vbOKCancel, Me.Text)
                     If response = vbCancel Then
-                        Exit Sub
+                        CancelTransactions() : Exit Sub
                     Else
                         DeleteData()
 

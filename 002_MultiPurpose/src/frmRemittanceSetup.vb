@@ -110,11 +110,13 @@ Public Class frmRemittanceSetup
             Dim ErrorInd As Object = ""
             CheckData(ErrorInd)
             If ErrorInd = "Y" Then
+                frmParent.AudTx.Rollback() : frmParent.Tx.Rollback() : frmParent.AudConn.Close() : frmParent.Conn.Close()
                 Exit Sub
             End If
 
             Dim YesNo As Object = MsgBox("Are you sure you want to update Remittance Setup?", vbOKCancel, Me.Text)
             If YesNo = vbCancel Then
+                frmParent.AudTx.Rollback() : frmParent.Tx.Rollback() : frmParent.AudConn.Close() : frmParent.Conn.Close()
                 Exit Sub
             End If
 

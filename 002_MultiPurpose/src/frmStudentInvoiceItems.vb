@@ -402,6 +402,8 @@ Public Class frmStudentInvoiceItems
                         Else
                             MsgBox("There are no records in the Invoice Parameter Table", MsgBoxStyle.Information, Me.Text)
                             frmParent.Conn2.Close()
+                            frmParent.AudTx.Rollback() : frmParent.Tx.Rollback() : frmParent.GLTx.Rollback()
+                            frmParent.AudConn.Close() : frmParent.Conn.Close() : frmParent.GLPostConn.Close()
                             Exit Sub
                         End If
                         ' Advances past numbers already present in StudentInvoice. For example,
@@ -470,6 +472,8 @@ Public Class frmStudentInvoiceItems
                         Call InitialisePostings.StudentInvoice("ADD", Sqlstring, ErrorInd, InvoiceNo, "Student Invoice", CDbl(txtInvoiceAmount.Text), dtpInvoiceDate.Text, ArrStudentNo(j).ToString, ArrStudentName(j).ToString, frmParent.AcademicSession, StudentClass, StudentTerm, frmParent.BaseCurrencyCode, 1.0, frmParent.PostStudentInvRec, CmbReceivables.SelectedValue)
                         If ErrorInd = "Y" Then
                             MsgBox(Sqlstring, MsgBoxStyle.Information, Me.Text)
+                            frmParent.AudTx.Rollback() : frmParent.Tx.Rollback() : frmParent.GLTx.Rollback()
+                            frmParent.AudConn.Close() : frmParent.Conn.Close() : frmParent.GLPostConn.Close()
                             Exit Sub
                         End If
                         StudentReadCount = StudentReadCount + 1

@@ -91,7 +91,11 @@ Partial Public Class frmStudentMgt
                 ' Runs only for a new student, after the delete step. A "Y" in CheckInd ends the
                 ' routine before AddData runs.
                 ValidateVoucherNumber("Students", "StudentNo", txtStudentNo.Text, "LastStudentNo", CheckInd, prefix, "N", Text, "Students", 0, 6, "No")
-                If CheckInd = "Y" Then Exit Sub
+                If CheckInd = "Y" Then
+                    frmParent.StockTx.Rollback() : frmParent.Tx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+                    frmParent.StockPostConn.Close() : frmParent.Conn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
+                    Exit Sub
+                End If
             End If
 
             If VarAction = "ADD" Or VarAction = "MODIFY" Then AddData()

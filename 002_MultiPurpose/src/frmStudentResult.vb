@@ -141,6 +141,7 @@ Public Class frmStudentResult
             If ds.Tables("AverageScore").Rows.Count = 0 Then
                 MsgBox("No Recorded Scores found for parameters selected", MsgBoxStyle.Information, Nothing)
                 ErrorInd = "Y"
+                frmParent.AudTx.Rollback() : frmParent.Tx.Rollback() : frmParent.AudConn.Close() : frmParent.Conn.Close()
                 Exit Sub
             End If
 

@@ -78,7 +78,7 @@ Namespace Global.System.Data.OleDb
             Return v
         End Function
 
-        ''' <summary>Jet SQL to SQLite SQL; paramCount gets the number of "?" placeholders.</summary>
+        ''' <summary>Jet SQL to SQLite SQL; paramCount gets the number of "?" (and @name) placeholders.</summary>
         Friend Shared Function Translate(ByVal sql As String, ByRef paramCount As Integer) As String
             Dim statements As New List(Of String)
             Dim sb As New StringBuilder()
@@ -119,6 +119,13 @@ Namespace Global.System.Data.OleDb
                     sb.Append(sql, i, j - i + 1) : i = j + 1
                 ElseIf c = "?"c Then
                     paramCount += 1 : sb.Append("@p").Append(paramCount) : i += 1
+                ElseIf c = "@"c AndAlso i + 1 < n AndAlso Char.IsLetter(sql(i + 1)) Then
+                    ' Jet takes a name it doesn't know, such as @Picture, as a parameter bound by position.
+                    Dim j As Integer = i + 1
+                    While j < n AndAlso (Char.IsLetterOrDigit(sql(j)) OrElse sql(j) = "_"c)
+                        j += 1
+                    End While
+                    paramCount += 1 : sb.Append("@p").Append(paramCount) : i = j
                 ElseIf c = "+"c AndAlso afterString Then
                     sb.Append("||") : i += 1
                 ElseIf c = ";"c Then
