@@ -10,6 +10,7 @@ Public Class POSSales
             If SalesInvTransSource = "Sales Order" Then
                 If AttachTo <> "" Then
                     msg = "This Sales Order has been used up for a Sale, please delete Sale before working on this Sales Order"
+                    MsgBox(msg, MsgBoxStyle.Information, SalesTitle)
                     Exit Sub
                 End If
             End If
@@ -910,9 +911,10 @@ AnotherOne:
         Return ("" & Value).Replace("'", "''")
     End Function
     ''' <summary>
-    ''' Undoes the transactions ManageData opened when it stops before committing.
+    ''' Undoes the GL, stock, class and audit transactions a save (ManageData, a sales return) opened
+    ''' when it stops before committing.
     ''' </summary>
-    Private Shared Sub RollbackPosting()
+    Public Shared Sub RollbackPosting()
         For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
             Try
                 If Tx IsNot Nothing Then Tx.Rollback()

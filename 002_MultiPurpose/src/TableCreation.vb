@@ -98,7 +98,7 @@ Module TableCreation
         "InvoiceParameters|CompanyCode T,LastInvNo T,InvPrefix T,LastRecNo T,RecPrefix T,InvFooter M,RecFooter M,PageFooter M",
         "InvoiceListFormat|CompanyCode T,SN I,ItemDesc M,Qty F,UnitCost F",
         "Scores|CompanyCode T,StudentNo T,AcademicSession T,StudentClass T,Term T,subjects T,CAScore F,ExamScore F,CAObtain F,ExamObtain F,Grades T",
-        "AverageScore|CompanyCode T,StudentNo T,AcademicSession T,StudentClass T,Term T,StudentSubClass T,StudentAverageScore F,StudentPosition I,TotalStudentNo I,TeachersComment M,HeadComment M,HousemasterComment M,SportCmt M,HandlingTool M,Musical M,Punctuality M,AttPresent T,AttAbsent T,NextTermBegins T,NextTermEnds T",
+        "AverageScore|CompanyCode T,StudentNo T,AcademicSession T,StudentClass T,Term T,StudentSubClass T,StudentAverageScore F,StudentPosition T,TotalStudentNo I,TeachersComment M,HeadComment M,HousemasterComment M,SportCmt M,HandlingTool M,Musical M,Punctuality M,AttPresent T,AttAbsent T,NextTermBegins T,NextTermEnds T",
         "ScoreGrade|CompanyCode T,TermMode T,GradePrefix T,ScoreFrom F,ScoreTo F",
         "LinkUIDToClass|CompanyCode T,UserID T,ClassCode T"
     }

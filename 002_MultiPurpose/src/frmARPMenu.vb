@@ -23,14 +23,15 @@ Public Class frmARPMenu
 
     ''' <summary>
     ''' Reads the ARP rows of SystemParameters (AutoVoucherNo.ARPArrayFill names them) into the
-    ''' frmParent values the receivable and payable screens use. A parameter without a row keeps
-    ''' its earlier value.
+    ''' frmParent values the receivable and payable screens use, and the sales income account,
+    ''' which the program keeps only as the POS parameter POSSalesGLAccount (InitialisePostings.Sales
+    ''' credits it). A parameter without a row keeps its earlier value.
     ''' </summary>
     Public Sub LoadParameters()
         Dim ParamConn As Object = NewConnection(1)
         ParamConn.Open()
-        Dim Params As DataTable = ParamTable(ParamConn, "select FieldName,ParamValue from SystemParameters where CompanyCode=? and ModuleName=?", _
-                                             frmParent.CoyCode & "", "ARP")
+        Dim Params As DataTable = ParamTable(ParamConn, "select FieldName,ParamValue from SystemParameters where CompanyCode=? and (ModuleName=? or FieldName=?)", _
+                                             frmParent.CoyCode & "", "ARP", "POSSalesGLAccount")
         ParamConn.Close()
 
         For Each Row As DataRow In Params.Rows
@@ -54,6 +55,8 @@ Public Class frmARPMenu
                     frmParent.MobMoneySalesAcct = Value
                 Case "MobileMoneyAcct"
                     frmParent.MobileMoneyAcct = Value
+                Case "POSSalesGLAccount"
+                    frmParent.POSSalesGLAccount = Value
             End Select
         Next
     End Sub

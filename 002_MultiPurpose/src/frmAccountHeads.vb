@@ -138,7 +138,7 @@ Public Class frmAccountHeads
 
             Call CheckData(ErrorInd)
 
-            If ErrorInd = "Y" Then Exit Sub
+            If ErrorInd = "Y" Then frmParent.Tx.Rollback() : frmParent.Conn.Close() : Exit Sub
 
 
             Call AddData()

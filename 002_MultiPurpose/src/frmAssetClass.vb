@@ -264,6 +264,12 @@ Public Class frmAssetClass
         Me.Close()
     End Sub
 
+    ''' <summary>Rolls back and closes what btnAction_Click opened when it stops before saving.</summary>
+    Private Sub CancelTransactions()
+        frmParent.Tx.Rollback() : frmParent.AudTx.Rollback()
+        frmParent.Conn.Close() : frmParent.AudConn.Close()
+    End Sub
+
     ''' <summary>
     ''' Opens the audit connection and transaction first, then the asset connection and transaction.
     ''' Both commit only after the audit row is written. On any exception both are rolled back, and
@@ -294,12 +300,14 @@ Public Class frmAssetClass
                 Call CheckData(ErrorInd)
             End If
             If ErrorInd = "Y" Then
+                CancelTransactions()
                 Exit Sub
             End If
 
             If btnAction.Text = "DELETE" Then
                 Response = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text)
                 If Response = MsgBoxResult.Cancel Then
+                    CancelTransactions()
                     Exit Sub
                 End If
             End If

@@ -458,17 +458,17 @@ Public Class frmAssetMgt
 
                 Errors = ""
                 CheckData(Errors)
-                If Errors = "Y" Then Exit Sub
+                If Errors = "Y" Then CancelManageData() : Exit Sub
             End If
 
             'Delete of Asset in FixedAsset
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                 If VarAction = "DELETE" Then
                     Answer = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text)
-                    If Answer = vbCancel Then Exit Sub
+                    If Answer = vbCancel Then CancelManageData() : Exit Sub
                 End If
                 RestrictModification(ErrorMessage)
-                If ErrorMessage <> "" Then MsgBox(ErrorMessage, MsgBoxStyle.Information, Me.Text) : Exit Sub
+                If ErrorMessage <> "" Then MsgBox(ErrorMessage, MsgBoxStyle.Information, Me.Text) : CancelManageData() : Exit Sub
                 DeleteData()
                 DeleteFADepreciations(txtAssetNumber.Text, txtAssetNumber.Text, "New Asset")
                 DeleteFATransactions(txtAssetNumber.Text, txtAssetNumber.Text, "New Asset")
@@ -478,7 +478,7 @@ Public Class frmAssetMgt
             If VarAction = "ADD" Then
                 Errors = ""
                 AutoVoucherNo.ValidateVoucherNumber("FixedAsset", "AssetNumber", txtAssetNumber.Text, "LastFANumber", Errors, Prefix, "N", Me.Text, "Fixed Asset", frmParent.MaxVoucherNo, 3, "No")
-                If Errors = "Y" Then Exit Sub
+                If Errors = "Y" Then CancelManageData() : Exit Sub
             End If
 
             ' Adding Assets into Fixed_Assets
@@ -527,6 +527,11 @@ Public Class frmAssetMgt
             End Try
             Exit Sub
         End Try
+    End Sub
+    ''' <summary>Rolls back and closes what ManageData opened when it stops before saving.</summary>
+    Private Sub CancelManageData()
+        frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+        frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
     End Sub
     Public Sub AddToFADepreciations(ByVal DepLife, ByVal AssetNo, ByVal VoucherNo, ByVal TransDate, ByVal TransSource, ByVal TransAmount)
         Dim DepAmount As Object = 0, pno As Object = 0, yno As Object = ""

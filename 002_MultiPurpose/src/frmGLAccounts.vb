@@ -156,10 +156,10 @@ Public Class frmGLAccounts
 
             ErrorInd = ""
             CheckData(ErrorInd)
-            If ErrorInd = "Y" Then Exit Sub
+            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
 
             AddData(ErrorInd)
-            If ErrorInd = "Y" Then Exit Sub
+            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
 
             Dim DescString = "", LogString = ""
 
@@ -210,6 +210,18 @@ Public Class frmGLAccounts
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
             End Try
         End Try
+    End Sub
+    ''' <summary>
+    ''' Ends the GL and audit transactions of a save that stops without saving.
+    ''' </summary>
+    Private Sub RollbackAll()
+        Try
+            frmParent.Tx.Rollback()
+            frmParent.AudTx.Rollback()
+        Catch
+        End Try
+        frmParent.Conn.Close()
+        frmParent.AudConn.Close()
     End Sub
     Private Sub CheckData(ByRef ErrorInd)
         Dim MsgBoxAnswer
@@ -521,7 +533,7 @@ Public Class frmGLAccounts
 
             ErrorInd = ""
             CheckDataHead(ErrorInd)
-            If ErrorInd = "Y" Then Exit Sub
+            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
 
             AddDataHead()
 

@@ -253,7 +253,11 @@ Public Class frmMonthlyPayment
             If VarAction = "ADD" Then
                 ErrMsg = ""
                 AutoVoucherNo.ValidateVoucherNumber("MonthPayDeduct", "TransNo", txtTransNo.Text, "LastPayDeductNumber", ErrMsg, Prefix, "Y", Me.Text, "Monthly Payments / Deductions", frmParent.MaxVoucherNo, 4, "No")
-                If ErrMsg = "Y" Then Exit Sub
+                If ErrMsg = "Y" Then
+                    frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+                    frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
+                    Exit Sub
+                End If
             End If
 
             If VarAction = "ADD" Or VarAction = "MODIFY" Then AddData()

@@ -48,7 +48,7 @@ Public Class frmParentMgt
             dtpFinEndDate.CustomFormat = frmParent.Dateformat
             Dim StartYrDate As Object = ""
             Dim EndYrDate As Object = ""
-            If frmParent.StartYearDate <> "" Then
+            If frmParent.StartYearDate & "" <> "" Then
                 StartYrDate = frmParent.StartYearDate
                 EndYrDate = frmParent.EndYearDate
             Else
@@ -730,13 +730,16 @@ Public Class frmParentMgt
             frmParent.Conn.Close()
             frmParent.ClassConn.Close()
             frmParent.AudConn.Close()
-            If VarAction = "ADD" Then
+            ' The message box takes the focus, and txtParentID's LostFocus reloads the parent and
+            ' resets VarAction, so the action done is kept first.
+            Dim Done As Object = VarAction
+            If Done = "ADD" Then
                 MsgBox("Parent ID-> " + txtParentID.Text + " Added Successfully", MsgBoxStyle.Information, Me.Text)
             End If
-            If VarAction = "MODIFY" Then
+            If Done = "MODIFY" Then
                 MsgBox("Parent ID-> " + txtParentID.Text + " Modified Successfully", MsgBoxStyle.Information, Me.Text)
             End If
-            If VarAction = "DELETE" Then
+            If Done = "DELETE" Then
                 MsgBox("Parent ID-> " + txtParentID.Text + " Deleted Successfully", MsgBoxStyle.Information, Me.Text)
             End If
             ClearControls()

@@ -329,6 +329,8 @@ Public Class frmRemittance
     End Function
 
     Private Sub AddData()
+        ' A day saved again (called up by its date and changed) replaces its earlier rows.
+        DeleteData()
         ' The header row is written first with SerialNo 0 and a blank offering type, matching how
         ' RetrieveData reads it back. Values are positional, so they must follow the Remittance
         ' table's column order.

@@ -16,7 +16,7 @@ Partial Public Class frmSalesTouchScreen
             txtExtraChargePer.Text = txtExtraCharge.Text * 100 / txtLessDiscount.Text
             'Check if prices include VAT
             If frmParent.IncludeVATOnPrices = "No" Then
-                lblNetSalesValue.Text = Format(txtLessDiscount.Text + txtVAT.Text + txtExtraCharge.Text, "Standard")
+                lblNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text) + CDbl(txtVAT.Text) + CDbl(txtExtraCharge.Text), "Standard")
             Else
                 ' When prices already include VAT, VAT and the extra charge are not added on top,
                 ' so net equals the amount after discount.

@@ -221,11 +221,9 @@ Partial Public Class frmStockItem
         If VarAction = "ADD" Then
             If IsNumeric(txtAltOpenQty.Text) = True Then
                 If CInt(txtAltOpenQty.Text) >= CInt(txtBulkRetFactor.Text) Then
-                    If IsNumeric(txtAltOpenQty.Text) = False Then
-                        MsgBox("Alternative Unit Qty for Opening Balance must not be greater than or equal to Bulk Retail Factor", MsgBoxStyle.Information, Me.Text)
-                        ErrorInd = "Y"
-                        Exit Sub
-                    End If
+                    MsgBox("Alternative Unit Qty for Opening Balance must not be greater than or equal to Bulk Retail Factor", MsgBoxStyle.Information, Me.Text)
+                    ErrorInd = "Y"
+                    Exit Sub
                 End If
             End If
             ' The opening location is required only when a quantity was typed. If both quantity

@@ -225,7 +225,7 @@ Private Sub frmStockOpenBalances_Load(ByVal sender As System.Object, ByVal e As 
             Dim ErrInd, AMsg, TrxDesc As Object
             ErrInd = ""
             CheckData(ErrInd, "M")
-            If ErrInd = "Y" Then Exit Sub
+            If ErrInd = "Y" Then frmParent.AudTx.Rollback() : frmParent.StockTx.Rollback() : frmParent.AudConn.Close() : frmParent.StockPostConn.Close() : Exit Sub
 
             ' All opening balances for the company and year are deleted before the inserts, inside
             ' the same stock transaction. A failure during the inserts therefore rolls back the
@@ -342,7 +342,7 @@ Private Sub frmStockOpenBalances_Load(ByVal sender As System.Object, ByVal e As 
             Dim ErrInd, AMsg, TrxDesc As Object
             ErrInd = ""
             CheckData(ErrInd, "S")
-            If ErrInd = "Y" Then Exit Sub
+            If ErrInd = "Y" Then frmParent.AudTx.Rollback() : frmParent.StockTx.Rollback() : frmParent.AudConn.Close() : frmParent.StockPostConn.Close() : Exit Sub
             ' Unlike the group update, this deletes only the chosen item and location.
             DBConn.DBStockPostTransQuery("delete from StockTransactions where CompanyCode='" & _
             frmParent.CoyCode & "' " & "and AcctYear='" & frmParent.AcctYear & "' and TransSource='Opening Balance' " & _

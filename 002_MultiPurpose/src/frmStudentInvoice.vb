@@ -130,6 +130,7 @@ Public Class frmStudentInvoice
             End If
             ' The class, term and checked students are handed over before the modal dialog opens.
             frmStudentInvoiceItems.ArrStudentNo.Clear()
+            frmStudentInvoiceItems.ArrStudentName.Clear()
             frmStudentInvoiceItems.StudentClass = cmbClass.SelectedValue
             frmStudentInvoiceItems.StudentClassName = Me.cmbClass.Text
             frmStudentInvoiceItems.StudentTerm = Me.cmbTerm.SelectedItem

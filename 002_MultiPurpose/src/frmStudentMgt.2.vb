@@ -49,7 +49,7 @@ Partial Public Class frmStudentMgt
 
             StartYearDateVal = ""
             EndYearDateVal = ""
-            If frmParent.StartYearDate <> "" Then
+            If frmParent.StartYearDate & "" <> "" Then
                 StartYearDateVal = frmParent.StartYearDate
                 EndYearDateVal = frmParent.EndYearDate
             Else

@@ -162,9 +162,12 @@ Partial Public Class frmStudentMgt
             frmParent.ClassConn.Close()
             frmParent.AudConn.Close()
 
-            If VarAction = "ADD" Then MsgBox("Student No-> " & txtStudentNo.Text & " Added Successfully", vbInformation, Me.Text)
-            If VarAction = "MODIFY" Then MsgBox("Student No-> " & txtStudentNo.Text & " Modified Successfully", vbInformation, Me.Text)
-            If VarAction = "DELETE" Then MsgBox("Student No-> " & txtStudentNo.Text & " Deleted Successfully", vbInformation, Me.Text)
+            ' The message box takes the focus, and txtStudentNo's LostFocus reloads the student and
+            ' resets VarAction, so the action done is kept first.
+            Dim Done As Object = VarAction
+            If Done = "ADD" Then MsgBox("Student No-> " & txtStudentNo.Text & " Added Successfully", vbInformation, Me.Text)
+            If Done = "MODIFY" Then MsgBox("Student No-> " & txtStudentNo.Text & " Modified Successfully", vbInformation, Me.Text)
+            If Done = "DELETE" Then MsgBox("Student No-> " & txtStudentNo.Text & " Deleted Successfully", vbInformation, Me.Text)
             ClearControls()
             RetrieveData()
         Catch ex As Exception

@@ -76,6 +76,11 @@ Public Class frmSystemParameters
                 Case "CheckBox"
                     dgvParameters.Rows(RowCount).Cells("clmValue") = New DataGridViewCheckBoxCell()
             End Select
+            ' Mono's cell collection inserts a cell set in place instead of replacing the old one,
+            ' which then sits under the next column; it is dropped so each column keeps its value.
+            While dgvParameters.Rows(RowCount).Cells.Count > dgvParameters.Columns.Count
+                dgvParameters.Rows(RowCount).Cells.RemoveAt(dgvParameters.Columns("clmValue").Index + 1)
+            End While
             RowCount += 1
             Index = frmParent.display("GroupIndexNo")
         End While

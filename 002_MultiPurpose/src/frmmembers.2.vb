@@ -43,7 +43,7 @@ Partial Public Class frmmembers
             dtpMembershipDate.CustomFormat = frmParent.Dateformat
             WithStart = ""
             WithEnd = ""
-            If frmParent.StartYearDate <> "" Then
+            If frmParent.StartYearDate & "" <> "" Then
                 WithStart = frmParent.StartYearDate
                 WithEnd = frmParent.EndYearDate
             Else
