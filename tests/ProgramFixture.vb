@@ -40,7 +40,7 @@ Public Module ProgramFixture
                             End Sub}}
     Private Const Passed As String = "== body passed =="
     Private InProgram As Boolean
-    Private ReadOnly Seen As New HashSet(Of Form)
+    Private ReadOnly Seen As New Dictionary(Of Form, Date)
     Private RunRoot As String
 
     ''' <summary>The program's folder (in the program process).</summary>
@@ -127,11 +127,9 @@ Public Module ProgramFixture
     <STAThread>
     Public Function Main(ByVal Args As String()) As Integer
         InProgram = True
-        Dim Code As Integer = 1
         Dim Watchdog As New Thread(Sub()
                                        Thread.Sleep(240000)
-                                       Console.Error.WriteLine("Timed out. Open windows: " & String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & If(f.Visible, "", " (hidden)"))) & vbLf & "Messages: " & String.Join(vbLf, Messages))
-                                       Environment.Exit(3)
+                                       GiveUp("Timed out.", 3)
                                    End Sub) With {.IsBackground = True}
         Watchdog.Start()
         Try
@@ -142,25 +140,39 @@ Public Module ProgramFixture
             Dim Body As MethodBase = GetType(ProgramFixture).Assembly.ManifestModule.ResolveMethod(CInt(Args(0)))
             Body.Invoke(If(Body.IsStatic, Nothing, Activator.CreateInstance(Body.DeclaringType, True)), Nothing)
             Console.WriteLine(Passed)
-            Code = 0
-        Catch ex As TargetInvocationException
-            Console.Error.WriteLine(ex.InnerException.ToString())
         Catch ex As Exception
-            Console.Error.WriteLine(ex.ToString())
+            GiveUp(If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex).ToString(), 1)
         End Try
-        If Code <> 0 AndAlso Messages.Count > 0 Then Console.Error.WriteLine("Messages: " & String.Join(vbLf, Messages))
-        Console.Out.Flush() : Console.Error.Flush()
-        Environment.Exit(Code)
-        Return Code
+        GiveUp(Nothing, 0)
+        Return 0
     End Function
+
+    ''' <summary>Ends the program process, telling why (when Reason is given), which windows are open and the messages.</summary>
+    Private Sub GiveUp(ByVal Reason As String, ByVal Code As Integer)
+        Try
+            Dim Open As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+            If Reason IsNot Nothing Then
+                Console.Error.WriteLine(Reason & vbLf & "Open windows: " & String.Join(", ", Open.Select(Function(f) f.GetType().Name & If(f.Visible, "", " (hidden)"))) &
+                                        vbLf & "Messages:" & vbLf & String.Join(vbLf, Messages.ToArray()))
+            End If
+            ' Mono's finalizer of an undisposed owned form lays out its owner, whose font may be gone at exit.
+            For Each f In Seen.Keys.Concat(Open).ToArray()
+                GC.SuppressFinalize(f)
+            Next
+        Finally
+            Console.Out.Flush() : Console.Error.Flush()
+            Environment.Exit(Code)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Each visible modal window is answered once, through a posted call, so that the windows the answer opens
-    ''' get their own answers while it runs.
+    ''' get their own answers while it runs. When the newest of them still waits 30 seconds on, the test fails.
     ''' </summary>
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
+            If Not f.Visible OrElse Not f.Modal OrElse Seen.ContainsKey(f) Then Continue For
+            Seen(f) = Now
             Dim Name As String = f.GetType().Name
             Dim Act As Action(Of Form) = Nothing
             If Name = "MessageBoxForm" Then
@@ -172,7 +184,6 @@ Public Module ProgramFixture
             ElseIf Not Dialogs.TryGetValue(Name, Act) Then
                 Continue For
             End If
-            Seen.Add(f)
             f.BeginInvoke(Sub()
                               Try
                                   Act(f)
@@ -181,6 +192,10 @@ Public Module ProgramFixture
                               End Try
                           End Sub)
         Next
+        Dim Waiting = Seen.Where(Function(x) x.Key.Visible AndAlso x.Key.Modal).OrderBy(Function(x) x.Value).LastOrDefault()
+        If Waiting.Key IsNot Nothing AndAlso Now - Waiting.Value > TimeSpan.FromSeconds(30) Then
+            GiveUp("The window " & Waiting.Key.GetType().Name & " (""" & Waiting.Key.Text & """) still waits for an answer.", 4)
+        End If
     End Sub
 
     '---------------------------------------------------------------------------------------------------------

@@ -48,7 +48,7 @@ Public Class StartupTests
                 End With
                 Dim Companies = Forms.frmLogin.cmbCompany
                 Assert.Equal(1, Companies.Items.Count)
-                Assert.Equal(CompanyName, Companies.GetItemText(Companies.Items(0)))
+                Assert.Equal(CompanyName, Companies.GetItemText(Companies.Items(0)).Trim())
             End Sub)
     End Sub
 

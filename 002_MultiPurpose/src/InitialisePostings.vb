@@ -190,7 +190,7 @@ Module InitialisePostings
             ' Sales lines: the header and one row per item, each carrying the header's fields.
             Dim SalesSql As String = "insert into SalesTransactions(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransSource,TransDate,Description," & _
                 "CustomerType,CustomerCode,PaymentMode,SalesMan,UserID,Discount,VAT,Commission,TotalAmount,ItemAmount,StockItem," & _
-                "SalesLocations,ItemQty,BulkRetFact,CostPrice,CurrencyCode,ExchangeRate,OPDate,PaymentModeStr) " & _
+                "SalesLocations,ItemQty,BulkRetFact,CostPrice,CurrencyCode,ExchangeRate,OPDateTime,PaymentModeStr) " & _
                 "values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             PostExec(frmParent.StockPostConn, frmParent.StockTx, SalesSql, frmParent.CoyCode, frmParent.AcctYear, VoucherNo, 0, Source, CDate(TransDate), _
                      Text0(Desc), Text0(CustomerType), Text0(CustomerCode), Text0(PaymentMode), Text0(ServiceMan), Text0(UserID), PostNum(Discount), _
@@ -208,8 +208,9 @@ Module InitialisePostings
                 Dim DC As String = "D"
                 If Source = "Sales" Then DC = "S"
                 PartyLine("CustomerTransactions", "CustomerNo", CustomerCode, VoucherNo, Source, TransDate, DC, Amount, Desc, QtyDescription)
-                If PostNum(TotalPoints) > 0 Then LoyaltyLine(CustomerCode, VoucherNo, Source, TransDate, "D", TotalPoints)
-                If Wanted(ReceiptPrint) And PostNum(RewardPoints) > 0 Then LoyaltyLine(CustomerCode, VoucherNo, Source, TransDate, "C", RewardPoints)
+                ' Points earned are credited to the customer and points spent debited, as POSSales.GetCustLoyaltyBalance counts them.
+                If PostNum(TotalPoints) > 0 Then LoyaltyLine(CustomerCode, VoucherNo, Source, TransDate, "C", TotalPoints)
+                If Wanted(ReceiptPrint) And PostNum(RewardPoints) > 0 Then LoyaltyLine(CustomerCode, VoucherNo, Source, TransDate, "D", RewardPoints)
             End If
 
             ' Stock leaves the location on sale when POS delivers items on sales.

@@ -195,8 +195,15 @@ OverPostings:
                     Dim customerFilter() As DataRow = frmParent.CustomerDs.Tables(0).Select("CustomerNo='" & cmbCustomer.SelectedValue & "'")
                     If customerFilter.GetUpperBound(0) >= 0 Then MobilePhoneNo = customerFilter(0)("ContactPhone")
                     If MobilePhoneNo <> "" Then
-                        AutoVoucherNo.SendSMS(msg, frmParent.display("ClientID"), MobilePhoneNo, frmParent.display("Password"), frmParent.display("Sender"), frmParent.display("DefaultSalesMessage"))
-                        If msg = "Text100" Then
+                        ' The gateway's answer is kept apart from msg, which tells the window whether the sale was saved;
+                        ' a gateway that cannot be reached has the message scheduled like one that refuses it.
+                        Dim SMSReply As String = ""
+                        Try
+                            AutoVoucherNo.SendSMS(SMSReply, frmParent.display("ClientID"), MobilePhoneNo, frmParent.display("Password"), frmParent.display("Sender"), frmParent.display("DefaultSalesMessage"))
+                        Catch ex As Exception
+                            SMSReply = ex.Message
+                        End Try
+                        If SMSReply = "Text100" Then
                             MsgBox("SMS also Sent Successfully", MsgBoxStyle.Information, SalesTitle)
                         Else
                             Dim SystemConn As New OleDbConnection(frmParent.SystemQueryString)
@@ -211,7 +218,7 @@ OverPostings:
                             SystemComm.Parameters.AddWithValue("@Sender", CStr(frmParent.display("Sender")))
                             SystemComm.ExecuteNonQuery()
                             SystemConn.Close()
-                            MsgBox(msg & ". Error with SMS sending and has been scheduled for future processing", MsgBoxStyle.Information, SalesTitle)
+                            MsgBox(SMSReply & ". Error with SMS sending and has been scheduled for future processing", MsgBoxStyle.Information, SalesTitle)
                         End If
                     End If
                 End If

@@ -78,9 +78,13 @@ Partial Public Class frmAuthorisationTrans
         'OPENING THE RECEIVABLES CONTROL ACCOUNT
         DBStockPostSelect("select * from SystemParameters where CompanyCode='" & frmParent.CoyCode & "' " & _
                           "and ModuleName='ARP' and FieldName='ReceivablesAccount'")
-        ' If no ReceivablesAccount parameter exists for the company, Acct stays empty and that is
-        ' what is passed to Sales.
+        ' If no ReceivablesAccount parameter exists for the company, Acct stays empty and Sales
+        ' falls back to frmParent.ReceivablesAccount.
         If frmParent.StockPostdisplay.Read = True Then Acct = frmParent.StockPostdisplay("ParamValue")
+        ' The sales account is the POS parameter the sales windows post to.
+        Dim SalesAcct As Object = ""
+        Dim SalesParam As DataTable = PublicFunctions.ParamTable(frmParent.StockSelectConn, "select ParamValue from SystemParameters where CompanyCode=? and ModuleName='POS' and FieldName='POSSalesGLAccount'", frmParent.CoyCode & "")
+        If SalesParam.Rows.Count > 0 Then SalesAcct = SalesParam.Rows(0)("ParamValue")
         ' The select connection is closed and reopened so the next select starts on a fresh
         ' connection.
         frmParent.StockSelectConn.Close()
@@ -155,8 +159,8 @@ Partial Public Class frmAuthorisationTrans
                         TransDate, GLDescrip.Replace("'", "''"), CurrencyCode, ExchangeRate, _
                         "", "", "Yes", "Registered", CustomerCode, Salesman, _
                         "", Discount, VAT, Commission, TotalInvoiceAmount - Discount + VAT, _
-                        Acct, Format(Now, "dd/MMM/yyyy HH:mm:ss"), _
-                        "", "", "", 0.0#, "No", 0.0#, "", "", "", 0.0#, 0.0#, "", "")
+                        SalesAcct, Format(Now, "dd/MMM/yyyy HH:mm:ss"), _
+                        "", Acct, "", 0.0#, "No", 0.0#, "", "", "", 0.0#, 0.0#, "", "")
 
         ' When Sales reports an error through ErrorInd = "Y", Sign holds the text shown to the
         ' user and nothing is committed here.

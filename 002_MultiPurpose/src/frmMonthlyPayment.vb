@@ -216,7 +216,7 @@ Public Class frmMonthlyPayment
                 For i = 0 To dgvMonthlyPayment.Rows.Count - 2
                     frmParent.StockSelectConn.Open()
                     DBStockPostSelect("select StaffNo from StaffTransactions where CompanyCode='" & frmParent.CoyCode & "' " & _
-                    "and TransSource='Monthly Pay/Deduct' and StaffNo='" & dgvMonthlyPayment.Rows(i).Cells("clmStaff").Value & "'")
+                    "and TransSource='Mothly PayDeduct' and StaffNo='" & dgvMonthlyPayment.Rows(i).Cells("clmStaff").Value & "'")
                     If frmParent.StockPostdisplay.HasRows Then
                         MsgBox("You can not " & VarAction & " this transaction as it has been processed as End of Month Payroll " & _
                                ". To Achieve this, you will need to first reverse " & _

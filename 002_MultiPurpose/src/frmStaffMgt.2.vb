@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class frmStaffMgt
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents fdimage As New System.Windows.Forms.OpenFileDialog
+    Friend WithEvents fdimage As System.Windows.Forms.OpenFileDialog
 
 #Region "Pay Items"
     Private Sub dgvPayItems_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvPayItems.RowValidating

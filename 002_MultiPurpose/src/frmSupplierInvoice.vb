@@ -299,7 +299,26 @@ Public Class frmSupplierInvoice
             Catch ex2 As Exception
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Text)
             End Try
+        Finally
+            EndOpenTransactions()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A save that stops half way (a refused check or posting, or a cancelled delete) leaves its
+    ''' transactions open; they are rolled back and closed here so the next save starts clean.
+    ''' Ones already committed are passed over.
+    ''' </summary>
+    Private Sub EndOpenTransactions()
+        Dim Steps As New List(Of Action) From {
+            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.GLTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
+            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.GLPostConn.Close(), Sub() frmParent.AudConn.Close()}
+        For Each DoStep As Action In Steps
+            Try
+                DoStep()
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
     Private Sub AddData(ByRef ErrorInd)
@@ -561,6 +580,7 @@ Public Class frmSupplierInvoice
             ClearControls()
             CurrencyCode = Currencycde
             LoadList()
+            If CurrencyCode = frmParent.BaseCurrencyCode Then txtExchangeRate.Text = Format(1, "Standard")
             cmbVendor.SelectedItem = Items
             cmbCurrency.SelectedItem = Currency
             RetrieveData()
