@@ -15,14 +15,21 @@ Public Class FlexPlusSyncTests
         End Using
     End Sub
 
+    Private Shared Sub Tick()
+        Using form As New FlexPlusSync.Form1()
+            GetType(FlexPlusSync.Form1).GetMethod("Timer1_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+        End Using
+    End Sub
+
     Private Shared Function Exec(ByVal conn As SqlConnection, ByVal sql As String) As Integer
         Using cmd As New SqlCommand(sql, conn)
             Return cmd.ExecuteNonQuery()
         End Using
     End Function
 
-    ' J107: one tick replays the queued statements (plain and with an image) on the remote database
-    ' named by SyncParameters, then empties the local queue.
+    ' J107: while the remote server named by SyncParameters can't be reached a tick leaves the queue as
+    ' it is; once it can, a tick replays the queued statements (plain and with an image) there, then
+    ' empties the local queue.
     <Fact>
     Public Sub TickReplaysQueueOnRemoteServer()
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
@@ -54,14 +61,23 @@ Public Class FlexPlusSyncTests
             File.Delete(mdb)
             Using c As New SqliteConnection("Data Source=" & mdb)
                 c.Open()
-                Using cmd As New SqliteCommand("CREATE TABLE SyncParameters(DataSource text, DBName text, DBUser text, DBPassword text); INSERT INTO SyncParameters VALUES('127.0.0.1','FlexRemote','sa','x')", c)
+                Using cmd As New SqliteCommand("CREATE TABLE SyncParameters(DataSource text, DBName text, DBUser text, DBPassword text); INSERT INTO SyncParameters VALUES('127.0.0.1,1','FlexRemote','sa','x')", c)
                     cmd.ExecuteNonQuery()
                 End Using
             End Using
-
-            Using form As New FlexPlusSync.Form1()
-                GetType(FlexPlusSync.Form1).GetMethod("Timer1_Tick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+            Tick()
+            Using local As New SqlConnection("Data Source=.;Initial Catalog=DBFlexOPeration;User ID=flex;Pwd=x")
+                local.Open()
+                Assert.Equal(3, CInt(New SqlCommand("select count(*) from FlexSyncTbl", local).ExecuteScalar()))
             End Using
+
+            Using c As New SqliteConnection("Data Source=" & mdb)
+                c.Open()
+                Using cmd As New SqliteCommand("UPDATE SyncParameters SET DataSource='127.0.0.1'", c)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+            Tick()
 
             Using remote As New SqlConnection("Data Source=127.0.0.1;Initial Catalog=FlexRemote;User ID=sa;Pwd=x")
                 remote.Open()
