@@ -528,4 +528,72 @@ Public Class AdminTests
             End Sub)
     End Sub
 
+    ' J16, J17 for an invoice: with Invoice set to need authorisation, an invoice from the ARP menu's sales window
+    ' waits in Invoices2 without posting; authorised, it moves to Invoices and posts receivables (ARP parameter)
+    ' against the sales account (POS parameter POSSalesGLAccount).
+    <Fact>
+    Public Sub AuthorisingAPendingInvoicePostsReceivablesAgainstSales()
+        Run(Sub()
+                LoggedIn()
+                Rows("logs/DBAdmin.mdb", "insert into Entries values('01','Item Group','GEN','General','1301','',''),('01','Item SubGroup','GEN','General','','',''),('01','Sales Man','SM1','Sola','','','')")
+                Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure,BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) " &
+                                         "values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
+                Dim Cust As New List(Of Object) From {"01", "C1", "", "Okafor", "Ada", "", Now.Date, "", "", "", "", "", "", Now.Date, "", "", "", "NGN"}
+                Cust.AddRange(Enumerable.Repeat(Of Object)("", 17))
+                Rows("logs/DBAdmin.mdb", "insert into Customers values(" & String.Join(",", Cust.Select(Function(x) "?")) & ")", Cust.ToArray())
+                Rows("logs/DBAdmin.mdb", "update SystemParameters set ParamValue='1201' where FieldName='ReceivablesAccount'")
+                Rows("logs/DBAdmin.mdb", "update SystemParameters set ParamValue='4001' where FieldName='POSSalesGLAccount'")
+                Menu().mnAuthSetup.PerformClick()
+                Forms.frmAuthorisation.TreeView1.Nodes(0).Nodes(6).Checked = True
+                Click(Forms.frmAuthorisation.btnUpdate)
+                Messages.Clear()
+                Assert.Equal({"Invoice"}, Admin("select Operations from Authorisations"))
+                Assert.Equal(1, Forms.frmParent.AuthInvoices)
+
+                ' The invoice as ARPTests enters one: the item picked in the grid (frmChooseItemQty asks the quantity).
+                Click(Forms.frmParent.PicActRecPay)
+                Forms.frmARPMenu.mnInvoices.PerformClick()
+                Dim s = Forms.frmSales
+                Dim g = s.dgvSales
+                g.Focus()
+                Dim Line = g.Rows(g.Rows.Add())
+                g.CurrentCell = Line.Cells("clmStockItem")
+                g.BeginEdit(True)
+                Dim Box = DirectCast(g.EditingControl, ComboBox)
+                If Box.DataSource Is Nothing Then Box.DataSource = s.clmStockItem.DataSource : Box.DisplayMember = "StockDesc" : Box.ValueMember = "ItemCode"
+                Dialogs("frmChooseItemQty") = Sub(d)
+                                                  DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
+                                                  Click(DirectCast(d, frmChooseItemQty).btnOK)
+                                              End Sub
+                Dim Pick = Sub(c As ComboBox, v As String)
+                               c.Focus() : c.SelectedValue = v : Raise(c, "OnSelectionChangeCommitted", EventArgs.Empty)
+                           End Sub
+                Pick(Box, "A001")
+                g.EndEdit()
+                Line.Cells("clmStockItem").Value = "A001" : Line.Cells("clmLocation").Value = "main"
+                Raise(g, "OnRowValidating", New DataGridViewCellCancelEventArgs(1, Line.Index))
+                Pick(s.cmbCustomer, "C1")
+                Pick(s.cmbSalesMan, "SM1")
+                s.txtDescription.Focus() : s.txtDescription.Text = "Juice"
+                s.txtTotalSalesValue.Focus() : s.txtTotalSalesValue.Text = s.txtNetSalesValue.Text
+                Press(s.tbrSave)
+                Assert.Equal({"Invoice with Invoice Number-> INV1 Added Successfully"}, Messages.ToArray())
+                Messages.Clear()
+                Assert.Equal({"0 300 ", "1 300 A001"}, Admin("select SerialNo||' '||cast(coalesce(TotalInvoiceAmount,ItemAmount) as int)||' '||coalesce(StockItem,'') from Invoices2 where VoucherNumber='INV1' order by SerialNo"))
+                Assert.Empty(Admin("select VoucherNumber from Invoices"))
+                Assert.Empty(Admin("select AccountNumber from GLTransactions where VoucherNo='INV1'"))
+
+                Menu().mnAuthTrans.PerformClick()
+                Dim f = Forms.frmAuthorisationTrans
+                Assert.Equal({"INV1", "Invoice"}, {f.dgvAuthorise.Rows(0).Cells("clmVoucherNumber").Value, f.dgvAuthorise.Rows(0).Cells("clmTransSource").Value})
+                f.dgvAuthorise.Rows(0).Cells("clmSelect").Value = True
+                Click(f.btnAuthorise)
+                Assert.Equal({"Authorisation done Successfully for 1 vouchers"}, Messages.ToArray())
+                Assert.Equal({"1201 D 300", "4001 C 300"}, Admin("select AccountNumber||' '||DebitCredit||' '||cast(TransAmount as int) from GLTransactions where VoucherNo='INV1' order by DebitCredit desc"))
+                Assert.Empty(Admin("select VoucherNumber from Invoices2"))
+                Assert.Equal({"0 Admin C1", "1 A001 3"}, Admin("select SerialNo||' '||coalesce(Authorise||' '||CustomerCode,StockItem||' '||cast(ItemQty as int)) from Invoices where VoucherNumber='INV1' order by SerialNo"))
+                Assert.Equal({"C1 D 300"}, Admin("select CustomerNo||' '||DebitCredit||' '||cast(TransAmount as int) from CustomerTransactions where VoucherNumber='INV1' and TransSource='Invoice'"))
+            End Sub)
+    End Sub
+
 End Class

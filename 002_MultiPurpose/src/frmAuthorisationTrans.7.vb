@@ -81,14 +81,15 @@ Partial Public Class frmAuthorisationTrans
         ' If no ReceivablesAccount parameter exists for the company, Acct stays empty and Sales
         ' falls back to frmParent.ReceivablesAccount.
         If frmParent.StockPostdisplay.Read = True Then Acct = frmParent.StockPostdisplay("ParamValue")
-        ' The sales account is the POS parameter the sales windows post to.
-        Dim SalesAcct As Object = ""
-        Dim SalesParam As DataTable = PublicFunctions.ParamTable(frmParent.StockSelectConn, "select ParamValue from SystemParameters where CompanyCode=? and ModuleName='POS' and FieldName='POSSalesGLAccount'", frmParent.CoyCode & "")
-        If SalesParam.Rows.Count > 0 Then SalesAcct = SalesParam.Rows(0)("ParamValue")
         ' The select connection is closed and reopened so the next select starts on a fresh
         ' connection.
         frmParent.StockSelectConn.Close()
         frmParent.StockSelectConn.Open()
+        ' The sales account is the POS parameter the sales windows post to, read once the
+        ' receivables reader is closed (SqlClient takes one open reader a connection).
+        Dim SalesAcct As Object = ""
+        Dim SalesParam As DataTable = PublicFunctions.ParamTable(frmParent.StockSelectConn, "select ParamValue from SystemParameters where CompanyCode=? and ModuleName='POS' and FieldName='POSSalesGLAccount'", frmParent.CoyCode & "")
+        If SalesParam.Rows.Count > 0 Then SalesAcct = SalesParam.Rows(0)("ParamValue")
         'AUTHORISING THE SALES TRANSACTION
         DBStockPostSelect("select * from Invoices2 where CompanyCode='" & frmParent.CoyCode & "' " & _
                                "and AcctYear='" & frmParent.AcctYear & "' and VoucherNumber='" & Replace(VoucherNumber, "'", "''") & "' order by SerialNo asc")
