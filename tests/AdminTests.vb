@@ -17,22 +17,32 @@ Public Class AdminTests
         Return Application.OpenForms.Cast(Of Form).Any(Function(f) f.Name = Name AndAlso f.Visible)
     End Function
 
-    ' Statements run in one committed transaction through the program's data layer (seeding what other jobs make).
-    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As String())
+    ' Statements run in one committed transaction through the program's data layer (seeding what other jobs make);
+    ' a statement is SQL text or Stmt(SQL, values for its ? marks).
+    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As Object())
         With Forms.frmParent
             .DBIndex = Index : DBCONN.Cx() : .Conn.Open() : .Tx = .Conn.BeginTransaction : DBCONN.DBTransactions()
             For Each q In Sql
-                DBCONN.DBTransQuery(q)
+                If TypeOf q Is String Then
+                    DBCONN.DBTransQuery(q)
+                Else
+                    Dim t = DirectCast(q, Tuple(Of String, Object()))
+                    DBCONN.NewCommand(t.Item1, .Conn, .Tx, t.Item2).ExecuteNonQuery()
+                End If
             Next
             .Tx.Commit() : .Conn.Close()
         End With
     End Sub
 
+    Private Shared Function Stmt(ByVal Sql As String, ByVal ParamArray Values As Object()) As Tuple(Of String, Object())
+        Return Tuple.Create(Sql, Values)
+    End Function
+
     ' A stock item with 10 bags in the main store since the first day of the year.
     Private Shared Sub StockItemWithBalance()
         Dim Y = Forms.frmParent.AcctYear
         Post(3, "insert into StockItems(CompanyCode,ItemCode,StockDesc,UnitOfMeasure,AltUnitOfMeasure,BulkRetFactor) values('01','ITM1','Rice bag','Bag','Bag',1)",
-                "insert into StockTransactions values('01','" & Y & "','OB1','main','Opening Balance','ITM1',10,'01/Jan/" & Y & "',1,1,0,'D',2)")
+                Stmt("insert into StockTransactions values('01',?,'OB1','main','Opening Balance','ITM1',10,?,1,1,0,'D',2)", CStr(Y), "01/Jan/" & Y))
     End Sub
 
     ' J08: the old password must match; the new one is stored encoded and is the one the next login takes.
@@ -452,7 +462,7 @@ Public Class AdminTests
                 LoggedIn()
                 StockItemWithBalance()
                 Dim Y = CInt(Forms.frmParent.AcctYear)
-                Post(3, "insert into StockTransactions values('01','" & Y & "','IS1','main','Stock Issue','ITM1',4,'02/Jan/" & Y & "',1,1,0,'C',2)")
+                Post(3, Stmt("insert into StockTransactions values('01',?,'IS1','main','Stock Issue','ITM1',4,?,1,1,0,'C',2)", CStr(Y), "02/Jan/" & Y))
                 Click(Forms.frmParent.PicInventory)
                 Forms.frmInventoryMenu.mnEndOfYearWizard.PerformClick()
                 Dim f = Forms.frmNewYearWizard
@@ -467,7 +477,7 @@ Public Class AdminTests
                 Dim Carried = "select ItemCode||' '||StockLocations||' '||cast(ItemQty as int)||' '||DebitCredit from StockTransactions where AcctYear=? and TransSource='Opening Balance'"
                 Assert.Equal({"ITM1 main 6 D"}, Admin(Carried, (Y + 1).ToString()))
                 Messages.Clear()
-                Post(3, "insert into StockTransactions values('01','" & Y & "','IS2','main','Stock Issue','ITM1',1,'03/Jan/" & Y & "',1,1,0,'C',2)")
+                Post(3, Stmt("insert into StockTransactions values('01',?,'IS2','main','Stock Issue','ITM1',1,?,1,1,0,'C',2)", CStr(Y), "03/Jan/" & Y))
                 Click(f.btnRun)
                 Assert.StartsWith("The periods of " & (Y + 1) & " were already defined and are kept.", Messages(1))
                 Assert.Equal(12L, Admin("select count(*) from PeriodDefinition where AcctYear=?", (Y + 1).ToString())(0))

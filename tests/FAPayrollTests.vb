@@ -10,19 +10,28 @@ Public Class FAPayrollTests
     ' Program side: set-up and steps.
     '---------------------------------------------------------------------------------------------------------
 
-    ''' <summary>Statements run in one transaction on the database of Index and committed.</summary>
-    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As String())
+    ''' <summary>Statements run in one transaction on the database of Index and committed; a statement is SQL text or Stmt(SQL, values for its ? marks).</summary>
+    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As Object())
         With Forms.frmParent
             .DBIndex = Index : DBCONN.Cx() : .Conn.Open() : .Tx = .Conn.BeginTransaction : DBCONN.DBTransactions()
             For Each s In Sql
-                DBCONN.DBTransQuery(s)
+                If TypeOf s Is String Then
+                    DBCONN.DBTransQuery(s)
+                Else
+                    Dim t = DirectCast(s, Tuple(Of String, Object()))
+                    DBCONN.NewCommand(t.Item1, .Conn, .Tx, t.Item2).ExecuteNonQuery()
+                End If
             Next
             .Tx.Commit() : .Conn.Close()
         End With
     End Sub
 
+    Private Shared Function Stmt(ByVal Sql As String, ByVal ParamArray Values As Object()) As Tuple(Of String, Object())
+        Return Tuple.Create(Sql, Values)
+    End Function
+
     Private Shared Sub SetParam(ByVal ModuleName As String, ByVal FieldName As String, ByVal Value As String)
-        Post(1, "update SystemParameters set ParamValue='" & Value & "' where ModuleName='" & ModuleName & "' and FieldName='" & FieldName & "'")
+        Post(1, Stmt("update SystemParameters set ParamValue=? where ModuleName=? and FieldName=?", Value, ModuleName, FieldName))
     End Sub
 
     ''' <summary>
@@ -329,8 +338,8 @@ Public Class FAPayrollTests
         PayItems()
         Dim Y = Now.Year
         Dim Staff = Function(No As String, Surname As String, Appointed As String, Attach As String, Level As String, Dept As String) _
-            "insert into Staff(CompanyCode,StaffNo,Surname,FirstName,OtherName,StaffStatus,AppointDate,Department,Designation,AttachSpriviRix,SalaryLevel,DateOfBirth) " &
-            "values('01','" & No & "','" & Surname & "','Ade','','Active','" & Appointed & "','" & Dept & "','','" & Attach & "','" & Level & "','01/Jan/1990')"
+            Stmt("insert into Staff(CompanyCode,StaffNo,Surname,FirstName,OtherName,StaffStatus,AppointDate,Department,Designation,AttachSpriviRix,SalaryLevel,DateOfBirth) " &
+                 "values('01',?,?,'Ade','','Active',?,?,'',?,?,'01/Jan/1990')", No, Surname, Appointed, Dept, Attach, Level)
         Post(4, "insert into SalaryLevel values('01','L1','Level One','BASIC',1,1200000)",
                 "insert into SalaryLevel values('01','L1','Level One','HOUSING',2,600000)",
                 "insert into SalaryLevel values('01','L2','Level Two','BASIC',1,2400000)",
@@ -338,8 +347,8 @@ Public Class FAPayrollTests
                 Staff("S3", "Dada", "01/Mar/2020", "Yes", "L2", "ADM"), Staff("S4", "Eze", "01/Mar/2020", "No", "", "OPS"),
                 Staff("S5", "Fash", "02/Jan/" & Y, "Yes", "L1", "ADM"),
                 "insert into StaffPayItems values('01','S4',1,'BASIC',360000)",
-                "insert into MonthPayDeduct values('01','" & Y & "','MPD1','PAYE',10000,'05/Jan/" & Y & "','S1','Jan')",
-                "insert into MonthPayDeduct values('01','" & Y & "','MPD1','BONUS',5000,'05/Jan/" & Y & "','S4','Jan')")
+                Stmt("insert into MonthPayDeduct values('01',?,'MPD1','PAYE',10000,?,'S1','Jan')", CStr(Y), "05/Jan/" & Y),
+                Stmt("insert into MonthPayDeduct values('01',?,'MPD1','BONUS',5000,?,'S4','Jan')", CStr(Y), "05/Jan/" & Y))
     End Sub
 
     ''' <summary>frmPayProcess for January, paid through the First Bank account by cheque.</summary>
@@ -466,7 +475,7 @@ Public Class FAPayrollTests
                 Assert.Equal({"Okafor", "Male", "ADM", "2"}, {f.txtsurname.Text, f.cmbsex.SelectedItem, f.cmbDept.SelectedValue, CStr(f.dgvPayItems.Rows.Count - 1)})
                 Assert.Equal(New Drawing.Size(24, 18), f.PicPicture1.Image.Size)
                 Assert.Equal(Drawing.Color.Red.ToArgb(), DirectCast(f.PicPicture1.Image, Drawing.Bitmap).GetPixel(12, 9).ToArgb(), New ColourNear())
-                Post(4, "insert into StaffTransactions values('01','2026','Jan','" & Number & "',1,'Payment','BASIC',30000,'Payroll Item','01/Jan/2026')")
+                Post(4, Stmt("insert into StaffTransactions values('01','2026','Jan',?,1,'Payment','BASIC',30000,'Payroll Item','01/Jan/2026')", Number))
                 Press(f.tbrDelete)
                 Expect("Are you sure you want to delete the Record" & vbLf & "You can not DELETE a Staff that has payroll transactions")
                 Assert.Equal(1L, Rows("logs/DBAdmin.mdb", "select count(*) from Staff").Rows(0)(0))

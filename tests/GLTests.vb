@@ -21,22 +21,31 @@ Public Class GLTests
         Assert.Empty(Messages)
     End Sub
 
-    ''' <summary>Statements written to the business database in one committed transaction.</summary>
-    Private Shared Sub Seed(ByVal ParamArray Sql As String())
+    ''' <summary>Statements written to the business database in one committed transaction; a statement is SQL text or Stmt(SQL, values for its ? marks).</summary>
+    Private Shared Sub Seed(ByVal ParamArray Sql As Object())
         With Forms.frmParent
             .DBIndex = 2 : DBCONN.Cx() : .Conn.Open() : .Tx = .Conn.BeginTransaction : DBCONN.DBTransactions()
             For Each s In Sql
-                DBCONN.DBTransQuery(s)
+                If TypeOf s Is String Then
+                    DBCONN.DBTransQuery(s)
+                Else
+                    Dim t = DirectCast(s, Tuple(Of String, Object()))
+                    DBCONN.NewCommand(t.Item1, .Conn, .Tx, t.Item2).ExecuteNonQuery()
+                End If
             Next
             .Tx.Commit() : .Conn.Close()
         End With
     End Sub
 
+    Private Shared Function Stmt(ByVal Sql As String, ByVal ParamArray Values As Object()) As Tuple(Of String, Object())
+        Return Tuple.Create(Sql, Values)
+    End Function
+
     ''' <summary>A GL line of this year (date "MM/dd") as the postings write it.</summary>
-    Private Shared Function Line(ByVal Account As String, ByVal DC As String, ByVal Amount As Double, ByVal Voucher As String, ByVal Source As String, ByVal Day As String) As String
+    Private Shared Function Line(ByVal Account As String, ByVal DC As String, ByVal Amount As Double, ByVal Voucher As String, ByVal Source As String, ByVal Day As String) As Tuple(Of String, Object())
         Dim Period As Integer = If(Source = "Opening Balance", 0, CInt(Day.Substring(0, 2)))
-        Return "insert into GLTransactions values('01','" & Year & "'," & Period & ",'" & Account & "','" & Voucher & "',1,'','" & Year & "/" & Day & "','" &
-               Year & "/" & Day & "','" & DC & "'," & Amount & ",'" & Source & "','" & Source & "','NGN',1,'Admin')"
+        Return Stmt("insert into GLTransactions values('01',?,?,?,?,1,'',?,?,?,?,?,?,'NGN',1,'Admin')",
+                    Year, Period, Account, Voucher, Year & "/" & Day, Year & "/" & Day, DC, Amount, Source, Source)
     End Function
 
     Private Const Bank As String = "insert into GLBanks values('01','B1','First Bank','0123456789','Marina, Lagos','Current','1102','NGN','Ade',0,'Admin','Admin','Cheque Number')"
@@ -415,8 +424,8 @@ Public Class GLTests
         Run(Sub()
                 LoggedIn()
                 Seed(Bank, Line("1102", "D", 400, "V1", "Cash Lodgement", "01/10"), Line("1102", "C", 300, "V2", "Payment", "01/12"),
-                     "insert into BankTransactions values('01','" & Year & "','B1','V1','','Cash Lodgement','" & Year & "/01/10',400,0,'False')",
-                     "insert into BankTransactions values('01','" & Year & "','B1','V2','777','Payment','" & Year & "/01/12',0,300,'False')")
+                     Stmt("insert into BankTransactions values('01',?,'B1','V1','','Cash Lodgement',?,400,0,'False')", Year, Year & "/01/10"),
+                     Stmt("insert into BankTransactions values('01',?,'B1','V2','777','Payment',?,0,300,'False')", Year, Year & "/01/12"))
                 GLMenu(Function(m) m.mnBankRec)
                 Dim f = Forms.frmBankReconciliation
                 Pick(f.cmbBank, "B1")
@@ -442,7 +451,7 @@ Public Class GLTests
                 LoggedIn()
                 Seed(Bank, Line("1102", "D", 1000, "1102", "Opening Balance", "01/01"), Line("1102", "D", 400, "V1", "Journal Voucher", "01/10"),
                      Line("1102", "C", 300, "V2", "Payment", "01/12"),
-                     "insert into BankTransactions values('01','" & Year & "','B1','V2','777','Payment','" & Year & "/01/12',0,300,'False')")
+                     Stmt("insert into BankTransactions values('01',?,'B1','V2','777','Payment',?,0,300,'False')", Year, Year & "/01/12"))
                 GLMenu(Function(m) m.mnBankTransactions)
                 Dim f = Forms.frmBankTransactions
                 Pick(f.cmbBank, "B1")

@@ -8,16 +8,26 @@ Imports MultiPurpose
 <Collection("Program")>
 Public Class POSTests
 
-    ' Statements run in one committed transaction on the database of Index, as the forms post.
-    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As String())
+    ' Statements run in one committed transaction on the database of Index, as the forms post; a statement is SQL text
+    ' or Stmt(SQL, values for its ? marks).
+    Private Shared Sub Post(ByVal Index As Integer, ByVal ParamArray Sql As Object())
         With Forms.frmParent
             .DBIndex = Index : DBCONN.Cx() : .Conn.Open() : .Tx = .Conn.BeginTransaction : DBCONN.DBTransactions()
             For Each s In Sql
-                DBCONN.DBTransQuery(s)
+                If TypeOf s Is String Then
+                    DBCONN.DBTransQuery(s)
+                Else
+                    Dim t = DirectCast(s, Tuple(Of String, Object()))
+                    DBCONN.NewCommand(t.Item1, .Conn, .Tx, t.Item2).ExecuteNonQuery()
+                End If
             Next
             .Tx.Commit() : .Conn.Close()
         End With
     End Sub
+
+    Private Shared Function Stmt(ByVal Sql As String, ByVal ParamArray Values As Object()) As Tuple(Of String, Object())
+        Return Tuple.Create(Sql, Values)
+    End Function
 
     ' Logged in with the stock, customer and payment modes; the POS parameters given as "FieldName=Value"; the POS menu open.
     Private Shared Function Menu(ByVal Window As String, ByVal ParamArray Params As String()) As frmPOSMenu
@@ -31,9 +41,9 @@ Public Class POSTests
                 Item & "'RICE','Rice Bag','Bag','',1,250,0,200,0,'222',10,'GRP','FOOD',0,0,'No')",
                 Item & "'SOAP','Bath Soap','Pcs','',1,100,0,60,0,'111',0,'GRP','FOOD',0,0,'No')",
                 "insert into Customers(CompanyCode,CustomerNo,Surname,FirstName,OtherName,CurrencyCode,HomeAddress,ContactPhone,Email) values('01','C001','Okafor','Ada','','NGN','2 Market Road','08030000001','')")
-        Post(1, "update SystemParameters set ParamValue='" & Window & "' where FieldName='POSPosSalesWindow'")
+        Post(1, Stmt("update SystemParameters set ParamValue=? where FieldName='POSPosSalesWindow'", Window))
         For Each p In Params
-            Post(1, "update SystemParameters set ParamValue='" & p.Split("="c)(1) & "' where FieldName='" & p.Split("="c)(0) & "'")
+            Post(1, Stmt("update SystemParameters set ParamValue=? where FieldName=?", p.Split("="c)(1), p.Split("="c)(0)))
         Next
         Rows("logs/DBSystem.mdb", "insert into ReceiptPrinterSettings values('Standard POS 58(48) X 3276','','Use Selected POS Receipt Printer','Thank you')")
         Click(Forms.frmParent.PicPOS)
@@ -92,8 +102,8 @@ Public Class POSTests
         Run(Sub()
                 LoggedIn()
                 Dim Today As String = Format(Now, "dd/MMM/yyyy"), Other As New Date(Now.Year, Now.Month Mod 12 + 1, 1)
-                Post(3, "insert into SalesTransactions(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransSource,TransDate,ItemAmount) values('01','" & Now.Year & "','POS7',0,'Sales','" & Today & "',480)",
-                        "insert into SalesTransactions(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransSource,TransDate,ItemAmount) values('01','" & Now.Year & "','POS8',0,'Sales','" & Format(Other, "dd/MMM/yyyy") & "',120)")
+                Post(3, Stmt("insert into SalesTransactions(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransSource,TransDate,ItemAmount) values('01',?,'POS7',0,'Sales',?,480)", CStr(Now.Year), Today),
+                        Stmt("insert into SalesTransactions(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransSource,TransDate,ItemAmount) values('01',?,'POS8',0,'Sales',?,120)", CStr(Now.Year), Format(Other, "dd/MMM/yyyy")))
                 Click(Forms.frmParent.PicPOS)
                 Dim M = Forms.frmPOSMenu
                 Assert.Empty(Messages)
@@ -555,7 +565,7 @@ Public Class POSTests
     ' Ledger accounts of the payment modes, item group and POS parameters, for sales posted to the GL.
     Private Const GLParams As String = "POSPostSales=Yes|POSSalesGLAccount=4000|POSCostOfSalesAccount=5000|POSReceivablesAccount=1400"
     Private Shared Sub GLAccounts()
-        Post(2, {"1100|Cash", "1200|Bank", "1300|Inventory", "1400|Receivables", "4000|Sales", "5000|Cost of Sales"}.Select(Function(a) "insert into GLAccounts values('01','" & a.Split("|"c)(0) & "','" & a.Split("|"c)(1) & "','','NGN','Assets','N')").ToArray())
+        Post(2, {"1100|Cash", "1200|Bank", "1300|Inventory", "1400|Receivables", "4000|Sales", "5000|Cost of Sales"}.Select(Function(a) Stmt("insert into GLAccounts values('01',?,?,'','NGN','Assets','N')", a.Split("|"c)(0), a.Split("|"c)(1))).ToArray())
     End Sub
 
     ' A credit invoice of Rice and Soap to the registered customer with Paid paid at once.
@@ -576,8 +586,8 @@ Public Class POSTests
         Run(Sub()
                 Dim M = Menu("Classic")
                 ClassicSale(M)
-                Post(3, "insert into ExpensesManager(CompanyCode,AcctYear,VoucherNumber,TransDate,PayeesName,TotalAmountPaid) values('01','" & Now.Year & "','EXP1','" & Format(Now, "dd/MMM/yyyy") & "','Power',1500)",
-                        "insert into SalesExclude values('01','" & Now.Year & "','Yes','" & Format(Now, "dd/MMM/yyyy") & "','POS1',325,0)")
+                Post(3, Stmt("insert into ExpensesManager(CompanyCode,AcctYear,VoucherNumber,TransDate,PayeesName,TotalAmountPaid) values('01',?,'EXP1',?,'Power',1500)", CStr(Now.Year), Format(Now, "dd/MMM/yyyy")),
+                        Stmt("insert into SalesExclude values('01',?,'Yes',?,'POS1',325,0)", CStr(Now.Year), Format(Now, "dd/MMM/yyyy")))
                 Messages.Clear()
                 Dim Report = Function(Item As ToolStripMenuItem) As DataSet
                                  Item.PerformClick()
@@ -604,8 +614,8 @@ Public Class POSTests
         Run(Sub()
                 Dim M = Menu("Classic")
                 Dim Today As String = Format(Now, "dd/MMM/yyyy")
-                Post(3, "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01','" & Now.Year & "','GRN1',0,'" & Today & "')",
-                        "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,StockItem,ItemAmount) values('01','" & Now.Year & "','GRN1',1,'RICE',2000)")
+                Post(3, Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01',?,'GRN1',0,?)", CStr(Now.Year), Today),
+                        Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,StockItem,ItemAmount) values('01',?,'GRN1',1,'RICE',2000)", CStr(Now.Year)))
                 M.mnExcludeSales2.PerformClick()
                 Dim f = Forms.frmExcludeSales
                 Assert.Equal({"False|" & Today & "|GRN1|2,000.00|100.00"}, f.dgvExclude.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
@@ -700,11 +710,11 @@ Public Class POSTests
                 Dim M = Menu("Classic", "POSDefaultVATPer=7.5")
                 Dim Today As String = Format(Now, "dd/MMM/yyyy")
                 Dim Year As String = Now.Year.ToString()
-                Post(3, "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01','" & Year & "','GRN1',0,'" & Today & "')",
-                        "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemAmount) values('01','" & Year & "','GRN1',1,2000)",
-                        "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01','" & Year & "','GRN2',0,'" & Today & "')",
-                        "insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemAmount) values('01','" & Year & "','GRN2',1,1000)",
-                        "insert into SalesExclude values('01','" & Year & "','Yes','" & Today & "','GRN2',1000,50)")
+                Post(3, Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01',?,'GRN1',0,?)", Year, Today),
+                        Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemAmount) values('01',?,'GRN1',1,2000)", Year),
+                        Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,TransDate) values('01',?,'GRN2',0,?)", Year, Today),
+                        Stmt("insert into GoodsReceived(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemAmount) values('01',?,'GRN2',1,1000)", Year),
+                        Stmt("insert into SalesExclude values('01',?,'Yes',?,'GRN2',1000,50)", Year, Today))
                 ClassicSale(M)
                 M.mnVATReport.PerformClick()
                 Click(Forms.frmPOSVATReport.btnDisplay)

@@ -10,11 +10,9 @@ Public Class frmCustomerOpenBalances
         Try
             formProperties(Me)
             Me.DoubleBuffered = True
-            Dim CurrencyDs As DataSet = Nothing
-            LoadDataset(" 01select EntryCode,Description from Entries where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                        "and EntryType='Currency' order by Description", CurrencyDs, "", "M")
+            Dim Currencies As DataTable = PostVouchers.PostQuery(1, "select EntryCode,Description from Entries where CompanyCode=? and EntryType='Currency' order by Description", frmParent.CoyCode & "")
             PageLoad = "Y"
-            cmbCurrency.DataSource = CurrencyDs.Tables(0)
+            cmbCurrency.DataSource = Currencies
             cmbCurrency.DisplayMember = "Description"
             cmbCurrency.ValueMember = "EntryCode"
             cmbCurrency.SelectedValue = frmParent.BaseCurrencyCode

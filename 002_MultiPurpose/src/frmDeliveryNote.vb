@@ -32,10 +32,9 @@ Public Class frmDeliveryNote
             clmLocation.DataSource = frmParent.StockLocationDs.Tables(0)
             clmLocation.DisplayMember = "Description"
             clmLocation.ValueMember = "EntryCode"
-            Dim SourceDs As DataSet = Nothing
-            DBCONN.LoadDataset(" 03SELECT distinct(TransSource) from SalesTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "'", SourceDs, "", "M")
+            Dim Sources As DataTable = PostVouchers.PostQuery(3, "SELECT distinct(TransSource) from SalesTransactions where CompanyCode=?", frmParent.CoyCode & "")
             cmbSalesSource.Items.Clear()
-            For Each Rw As DataRow In SourceDs.Tables(0).Rows
+            For Each Rw As DataRow In Sources.Rows
                 If Rw(0) & "" <> "" Then cmbSalesSource.Items.Add(Rw(0) & "")
             Next
             AutoVoucherNo.NextNumber("LastDelNoteNumber", "DelNotePrefix", txtDeliveryNoteNumber.Text, Prefix)
@@ -80,12 +79,11 @@ Public Class frmDeliveryNote
     ''' </summary>
     Public Sub PrintDeliveryItems()
         Try
-            Dim NoteDs As DataSet = Nothing
-            DBCONN.LoadDataset(" 03select * from DeliveryNote where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                               "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by SerialNo; " & _
-                               "03select ItemCode,StockDesc,UnitOfMeasure,AltUnitOfMeasure from StockItems where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "'; " & _
-                               "03select CustomerNo,Surname,FirstName,OtherName,HomeAddress from Customers where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "'; " & _
-                               "01select * from InvoiceSettings where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "'", NoteDs, "", "M")
+            Dim NoteDs As New DataSet
+            NoteDs.Tables.Add(PostVouchers.PostQuery(3, "select * from DeliveryNote where CompanyCode=? and AcctYear=? order by SerialNo", frmParent.CoyCode & "", frmParent.AcctYear & ""))
+            NoteDs.Tables.Add(PostVouchers.PostQuery(3, "select ItemCode,StockDesc,UnitOfMeasure,AltUnitOfMeasure from StockItems where CompanyCode=?", frmParent.CoyCode & ""))
+            NoteDs.Tables.Add(PostVouchers.PostQuery(3, "select CustomerNo,Surname,FirstName,OtherName,HomeAddress from Customers where CompanyCode=?", frmParent.CoyCode & ""))
+            NoteDs.Tables.Add(PostVouchers.PostQuery(1, "select * from InvoiceSettings where CompanyCode=?", frmParent.CoyCode & ""))
             Dim Lines() As DataRow = NoteDs.Tables(0).Select("VoucherNumber='" & Replace(PrintVoucherNo & "", "'", "''") & "'", "SerialNo asc")
             If Lines.Length = 0 Then MsgBox("Delivery Note not found", MsgBoxStyle.Information, Text) : Exit Sub
             ds = New InventoryDataset
@@ -140,12 +138,10 @@ Public Class frmDeliveryNote
     Private Sub LoadSalesItems()
         dgvDeliveryNote.Rows.Clear()
         lblCustomer.Text = "" : CustomerCode = "" : SalesDate = Nothing
-        Dim SalesDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 03select * from SalesTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by SerialNo; " & _
-                           "03select * from DeliveryNote where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' and SerialNo<>0; " & _
-                           "03select CustomerNo,Surname,FirstName,OtherName from Customers where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "'", SalesDs, "", "M")
+        Dim SalesDs As New DataSet
+        SalesDs.Tables.Add(PostVouchers.PostQuery(3, "select * from SalesTransactions where CompanyCode=? and AcctYear=? order by SerialNo", frmParent.CoyCode & "", frmParent.AcctYear & ""))
+        SalesDs.Tables.Add(PostVouchers.PostQuery(3, "select * from DeliveryNote where CompanyCode=? and AcctYear=? and SerialNo<>0", frmParent.CoyCode & "", frmParent.AcctYear & ""))
+        SalesDs.Tables.Add(PostVouchers.PostQuery(3, "select CustomerNo,Surname,FirstName,OtherName from Customers where CompanyCode=?", frmParent.CoyCode & ""))
         Dim Filter = "TransSource='" & Replace(cmbSalesSource.Text, "'", "''") & "' and VoucherNumber='" & Replace(txtSalesVoucherNo.Text, "'", "''") & "'"
         Dim SaleRows() As DataRow = SalesDs.Tables(0).Select(Filter, "SerialNo asc")
         If SaleRows.Length = 0 Then MsgBox(cmbSalesSource.Text & " Number-> " & txtSalesVoucherNo.Text & " not found", MsgBoxStyle.Information, Text) : Exit Sub
@@ -238,9 +234,8 @@ Public Class frmDeliveryNote
         PostVouchers.GetPeriodNo(frmParent.AcctYear, dtpDate.Text, "0", Msg, ErrorInd)
         If ErrorInd = "Y" Then MsgBox(Msg, MsgBoxStyle.Information, Me.Text) : Exit Sub
         If CustomerCode & "" = "" And dgvDeliveryNote.Rows.Count = 0 Then MsgBox("Please load the Sales Voucher to deliver", MsgBoxStyle.Information, Text) : ErrorInd = "Y" : Exit Sub
-        Dim TransDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 03Select * from StockTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by TransDate,StockTakeIndex", TransDs, "", "M")
+        Dim TransDs As New DataSet
+        TransDs.Tables.Add(PostVouchers.PostQuery(3, "Select * from StockTransactions where CompanyCode=? and AcctYear=? order by TransDate,StockTakeIndex", frmParent.CoyCode & "", frmParent.AcctYear & ""))
         Dim Lines = 0
         For i = 0 To dgvDeliveryNote.Rows.Count - 1
             Dim Rw = dgvDeliveryNote.Rows(i)
@@ -282,9 +277,8 @@ Public Class frmDeliveryNote
     ''' Loads the note: its header, then the sale's lines with this note's quantities in them.
     ''' </summary>
     Private Sub RetrieveData()
-        Dim NoteDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 03select * from DeliveryNote where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by SerialNo asc", NoteDs, "", "M")
+        Dim NoteDs As New DataSet
+        NoteDs.Tables.Add(PostVouchers.PostQuery(3, "select * from DeliveryNote where CompanyCode=? and AcctYear=? order by SerialNo asc", frmParent.CoyCode & "", frmParent.AcctYear & ""))
         StockDs = NoteDs.Tables(0).Clone
         For Each Rw As DataRow In NoteDs.Tables(0).Select("VoucherNumber='" & txtDeliveryNoteNumber.Text.Replace("'", "''") & "'", "SerialNo asc")
             StockDs.ImportRow(Rw)

@@ -215,9 +215,8 @@ Public Class frmGoodsReceived
             Next
         End If
         If VarAction = "MODIFY" Or VarAction = "DELETE" Then
-            Dim TransDs As DataSet = Nothing
-            DBCONN.LoadDataset(" 03Select * from StockTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                               "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by TransDate,StockTakeIndex", TransDs, "", "M")
+            Dim TransDs As New DataSet
+            TransDs.Tables.Add(PostVouchers.PostQuery(3, "Select * from StockTransactions where CompanyCode=? and AcctYear=? order by TransDate,StockTakeIndex", frmParent.CoyCode & "", frmParent.AcctYear & ""))
             For Each OldRw As DataRow In StockDs.Select("SerialNo<>0")
                 Dim NewQty As Double = 0, Balance As Object = 0
                 If VarAction = "MODIFY" Then
@@ -251,9 +250,8 @@ Public Class frmGoodsReceived
     ''' not found gives "ADD" with entry permission.
     ''' </summary>
     Private Sub RetrieveData()
-        Dim TransDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 03select * from GoodsReceived where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by SerialNo asc", TransDs, "", "M")
+        Dim TransDs As New DataSet
+        TransDs.Tables.Add(PostVouchers.PostQuery(3, "select * from GoodsReceived where CompanyCode=? and AcctYear=? order by SerialNo asc", frmParent.CoyCode & "", frmParent.AcctYear & ""))
         StockDs = TransDs.Tables(0).Clone
         For Each Rw As DataRow In TransDs.Tables(0).Select("VoucherNumber='" & txtVoucherNumber.Text.Replace("'", "''") & "'", "SerialNo asc")
             StockDs.ImportRow(Rw)

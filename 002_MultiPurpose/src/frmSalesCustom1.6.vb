@@ -24,9 +24,7 @@ Partial Public Class frmSalesCustom1
             POSSales.LoadPrintSettings(PhoneNo, Image, InvHeaderImage, InvFooterImage, InvoiceFormat, InvoiceFooter, ProformaInvoiceFormat, ProformaInvoiceFooter, TopAddr, Branch1, Branch2, Branch3)
             POSSales.LoadDisplayPole(EnableDisplayPole, PortName, BaudRate, PortParity, DataBit, StopBit, showError, EnableCharacterRestriction, NoOfCharacter, EnableNumericOnly, AmountPrefix, NoofLines)
 
-            Dim Currencies As DataSet = Nothing
-            DBCONN.LoadDataset(" 01select * from Entries where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' and EntryType='Currency' order by Description", Currencies, "", "M")
-            cmbCurrency.DataSource = Currencies.Tables(0)
+            cmbCurrency.DataSource = PostVouchers.PostQuery(1, "select * from Entries where CompanyCode=? and EntryType='Currency' order by Description", frmParent.CoyCode & "")
             cmbCurrency.DisplayMember = "Description"
             cmbCurrency.ValueMember = "EntryCode"
             cmbCurrency.SelectedValue = frmParent.BaseCurrencyCode

@@ -91,12 +91,11 @@ Partial Public Class frmSalesReport
     ''' ranges list the users, with a blank row for "all".
     ''' </summary>
     Private Function UsersTable() As DataTable
-        Dim UsersDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 01select distinct UserID from Users where CompanyCode='" & SqlText(frmParent.CoyCode) & "'", UsersDs, "", "M")
+        Dim Users As DataTable = PostVouchers.PostQuery(1, "select distinct UserID from Users where CompanyCode=?", frmParent.CoyCode & "")
         Dim dt As New DataTable
         dt.Columns.Add("EntryCode") : dt.Columns.Add("Description")
         dt.Rows.Add("", " ")
-        For Each r As DataRow In UsersDs.Tables(0).Rows
+        For Each r As DataRow In Users.Rows
             dt.Rows.Add(r("UserID") & "", r("UserID") & "")
         Next
         Return dt

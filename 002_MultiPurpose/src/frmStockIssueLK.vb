@@ -19,11 +19,8 @@ Public Class frmStockIssueLK
             radDescription.Checked = False
             radDate.Checked = False
             ' The year's issues are read once; the filters below work on this table.
-            Dim StrSql = " 03select VoucherNumber,TransDate,ItemDesc,IssueTo from StockIssue where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                         "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' and SerialNo=0 order by TransDate ASC"
-            Dim IssueDs As DataSet = Nothing
-            DBCONN.LoadDataset(StrSql, IssueDs, "", "M")
-            IssueDT = IssueDs.Tables(0)
+            IssueDT = PostVouchers.PostQuery(3, "select VoucherNumber,TransDate,ItemDesc,IssueTo from StockIssue where CompanyCode=? and AcctYear=? and SerialNo=0 order by TransDate ASC", _
+                                             frmParent.CoyCode & "", frmParent.AcctYear & "")
             SearchStockIssue("")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)

@@ -212,10 +212,8 @@ Partial Public Class frmStockItem
             Label12.Text = ""
             If txtItemCode.Text = "" Then MsgBox("Please supply the Stock Item Code", MsgBoxStyle.Information, Me.Text) : Exit Sub
             If cmbLocations.SelectedValue & "" = "" Then MsgBox("Stock Locations must be selected", MsgBoxStyle.Information, Me.Text) : Exit Sub
-            Dim StrSql = " 03Select * from StockTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                         "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by TransDate,StockTakeIndex"
-            Dim TransDs As DataSet = Nothing
-            DBCONN.LoadDataset(StrSql, TransDs, "", "M")
+            Dim TransDs As New DataSet
+            TransDs.Tables.Add(PostVouchers.PostQuery(3, "Select * from StockTransactions where CompanyCode=? and AcctYear=? order by TransDate,StockTakeIndex", frmParent.CoyCode & "", frmParent.AcctYear & ""))
             Dim Rows() As DataRow = TransDs.Tables(0).Select("ItemCode='" & txtItemCode.Text.Replace("'", "''") & "' and StockLocations='" & _
                                                           Replace(cmbLocations.SelectedValue & "", "'", "''") & "'")
             Dim Balance As Double = 0

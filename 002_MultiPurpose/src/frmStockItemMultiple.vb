@@ -10,10 +10,8 @@ Public Class frmStockItemMultiple
         Try
             FormDesign.formProperties(Me)
             Me.DoubleBuffered = True
-            Dim ItemsDs As DataSet = Nothing
-            DBCONN.LoadDataset(" 03select ItemCode,StockDesc,UnitPrice,UnitCostPrice,AltUnitPrice,AltUnitCostPrice,ReorderLevel,DiscountRate from StockItems " & _
-                               "where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' order by StockDesc", ItemsDs, "", "M")
-            ItemsDT = ItemsDs.Tables(0)
+            ItemsDT = PostVouchers.PostQuery(3, "select ItemCode,StockDesc,UnitPrice,UnitCostPrice,AltUnitPrice,AltUnitCostPrice,ReorderLevel,DiscountRate from StockItems " & _
+                                             "where CompanyCode=? order by StockDesc", frmParent.CoyCode & "")
             ItemsDT.AcceptChanges()
             dgvStockItems.DataSource = ItemsDT
             dgvStockItems.Columns("ItemCode").ReadOnly = True

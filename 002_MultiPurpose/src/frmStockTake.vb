@@ -204,9 +204,8 @@ Public Class frmStockTake
     End Sub
 
     Private Sub RetrieveData()
-        Dim TransDs As DataSet = Nothing
-        DBCONN.LoadDataset(" 03select * from StockTake where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and AcctYear='" & Replace(frmParent.AcctYear & "", "'", "''") & "' order by SerialNo asc", TransDs, "", "M")
+        Dim TransDs As New DataSet
+        TransDs.Tables.Add(PostVouchers.PostQuery(3, "select * from StockTake where CompanyCode=? and AcctYear=? order by SerialNo asc", frmParent.CoyCode & "", frmParent.AcctYear & ""))
         StockDs = TransDs.Tables(0).Clone
         For Each Rw As DataRow In TransDs.Tables(0).Select("VoucherNumber='" & txtVoucherNumber.Text.Replace("'", "''") & "'", "SerialNo asc")
             StockDs.ImportRow(Rw)

@@ -19,10 +19,8 @@ Public Class frmVendors
             formProperties(Me)
             Me.DoubleBuffered = True
             tbrButtons.ImageList = frmParent.ImageList1
-            Dim CurrencyDs As DataSet = Nothing
-            LoadDataset(" 01select EntryCode,Description from Entries where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                        "and EntryType='Currency' order by Description", CurrencyDs, "", "M")
-            cmbCurrency.DataSource = CurrencyDs.Tables(0)
+            Dim Currencies As DataTable = PostVouchers.PostQuery(1, "select EntryCode,Description from Entries where CompanyCode=? and EntryType='Currency' order by Description", frmParent.CoyCode & "")
+            cmbCurrency.DataSource = Currencies
             cmbCurrency.DisplayMember = "Description"
             cmbCurrency.ValueMember = "EntryCode"
             If AddItem = "Y" Then cmbCurrency.Enabled = False

@@ -17,9 +17,8 @@ Partial Public Class frmmembers
         If VarAction = "DELETE" Then
             If MsgBox("Are you sure you want to delete the Record", vbOKCancel, Me.Text) = vbCancel Then Exit Sub
             frmParent.DBIndex = 5
-            Dim Count As Object = 0
-            GetDbScalar("select count(*) from MemberTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                        "and MemberNo='" & Replace(txtMemberNo.Text, "'", "''") & "'", Count)
+            Dim Count As Object = PostVouchers.PostQuery(5, "select count(*) from MemberTransactions where CompanyCode=? and MemberNo=?", _
+                                                         frmParent.CoyCode & "", txtMemberNo.Text).Rows(0)(0)
             If Val(Count & "") > 0 Then
                 MsgBox("You can not DELETE a Member with transactions in the system. To Achieve this, you will need to first delete " & _
                        "all the transactions relating to this member in the system", vbInformation, Me.Text)
@@ -120,11 +119,9 @@ Partial Public Class frmmembers
             MsgBox("End Transaction Date must not be lower than Start Transaction Date")
             Exit Sub
         End If
-        ds = Nothing
-        DBCONN.LoadDataset(" 05select * from MemberTransactions where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & _
-                           "and MemberNo='" & Replace(txtMemberNo.Text, "'", "''") & "' " & _
-                           "and TransDate>= " & AutoVoucherNo.ConvertDate(Format(dtpFinStartDate.Value, "yyyy/MM/dd")) & " " & _
-                           "and TransDate<= " & AutoVoucherNo.ConvertDate(Format(dtpFinEndDate.Value, "yyyy/MM/dd")) & " order by TransDate", ds, "", "M")
+        ds = New DataSet
+        ds.Tables.Add(PostVouchers.PostQuery(5, "select * from MemberTransactions where CompanyCode=? and MemberNo=? and TransDate>=? and TransDate<=? order by TransDate", _
+                                             frmParent.CoyCode & "", txtMemberNo.Text, dtpFinStartDate.Value.Date, dtpFinEndDate.Value.Date))
         If ds.Tables(0).Rows.Count = 0 Then
             MsgBox("There are no transactions for the selected range")
             Exit Sub
