@@ -196,6 +196,27 @@ Module DBCONN
         frmParent.StockTabledata = NewCommand("", frmParent.StockPostConn, frmParent.StockTx)
     End Sub
 
+    ''' <summary>
+    ''' Ends a save that stops before its commits: rolls back frmParent's transactions (Tx, StockTx,
+    ''' GLTx, ClassTx, AudTx) and closes their connections and StockSelectConn. A transaction
+    ''' already committed, rolled back or never begun throws on Rollback (or is Nothing), and a
+    ''' connection never made is Nothing; those are passed over.
+    ''' </summary>
+    Public Sub RollbackOpen()
+        For Each Tx As Object In New Object() {frmParent.StockTx, frmParent.GLTx, frmParent.Tx, frmParent.ClassTx, frmParent.AudTx}
+            Try
+                Tx.Rollback()
+            Catch
+            End Try
+        Next
+        For Each Conn As Object In New Object() {frmParent.StockPostConn, frmParent.GLPostConn, frmParent.Conn, frmParent.ClassConn, frmParent.AudConn, frmParent.StockSelectConn}
+            Try
+                Conn.Close()
+            Catch
+            End Try
+        Next
+    End Sub
+
     Private Sub RunOn(ByVal Command As Object, ByVal SQL As Object)
         Command.CommandText = Convert.ToString(SQL)
         Command.ExecuteNonQuery()

@@ -53,32 +53,32 @@ Public Class POSSales
                 CheckData(SalesDs, VarAction, ErrorInd, SalesTitle, SalesInvTransSource, txtSalesNumber, dtpDate, cmbPaymentMode, cmbCustomerType, txtCustomer, cmbCustomer, chkRewardPoints, txtTotalRewardPoints, PaymentModeSplitStr, NetSalesValue, txtDescription, cmbServiceMan, dgvSales, SalesLocation, BankOrCashAmount1, BankOrCashAmount2, BankOrCashCheque1, BankOrCashCheque2, BankOrCashGLAcct1, BankOrCashGLAcct2, dtpDueDate, txtPaid)
                 If ErrorInd = "Y" Then
                     msg = "Error Validating records"
-                    RollbackPosting() : Exit Sub
+                    DBCONN.RollbackOpen() : Exit Sub
                 End If
             End If
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                 If VarAction = "DELETE" Then
                     Dim Prompt = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, SalesTitle)
-                    If Prompt = MsgBoxResult.Cancel Then msg = "Operation cancelled" : RollbackPosting() : Exit Sub
+                    If Prompt = MsgBoxResult.Cancel Then msg = "Operation cancelled" : DBCONN.RollbackOpen() : Exit Sub
                 End If
                 DeleteData(SalesInvTransSource, txtSalesNumber, VarAction)
             End If
             If VarAction = "ADD" Then
                 If SalesInvTransSource = "Sales" Then
                     AutoVoucherNo.ValidateVoucherNumber("Sales", "VoucherNumber", txtSalesNumber.Text, "POSLastSalesNumber", ErrorInd, Prefix, "Y", SalesTitle, "Cash Sales", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : DBCONN.RollbackOpen() : Exit Sub
                 End If
                 If SalesInvTransSource = "Invoice" Then
                     AutoVoucherNo.ValidateVoucherNumber("Invoices", "VoucherNumber", txtSalesNumber.Text, "POSLastInvoiceNumber", ErrorInd, Prefix, "Y", SalesTitle, "Credit Sale Invoices", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : DBCONN.RollbackOpen() : Exit Sub
                 End If
                 If SalesInvTransSource = "Proforma Invoice" Then
                     AutoVoucherNo.ValidateVoucherNumber("ProformaInvoice", "VoucherNumber", txtSalesNumber.Text, "POSLastProformaInvoiceNumber", ErrorInd, Prefix, "Y", SalesTitle, "Proforma Invoice", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : DBCONN.RollbackOpen() : Exit Sub
                 End If
                 If SalesInvTransSource = "Sales Order" Then
                     AutoVoucherNo.ValidateVoucherNumber("SalesOrder", "VoucherNumber", txtSalesNumber.Text, "POSLastSalesOrderNumber", ErrorInd, Prefix, "Y", SalesTitle, "Sales Order", frmParent.MaxVoucherNo, 3, "No")
-                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : RollbackPosting() : Exit Sub
+                    If ErrorInd = "Y" Then msg = "Invalid voucher number" : DBCONN.RollbackOpen() : Exit Sub
                 End If
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
@@ -129,7 +129,7 @@ Public Class POSSales
             InitialisePostings.Sales(VarAction, msg, ErrorInd, "", txtSalesNumber.Text, SalesInvTransSource, NetSalesValue, dtpDate.Text, txtDescription.Text, frmParent.BaseCurrencyCode, 1, cmbPaymentMode.SelectedValue, "", frmParent.PostSales, CustomerType, CustomerValue, frmParent.UID, cmbServiceMan.SelectedValue, CDbl(txtDiscount.Text), CDbl(txtVAT.Text), CDbl(txtCommission.Text), TotalItems, frmParent.POSSalesGLAccount, OpDate, "", frmParent.ReceivablesAccount, frmParent.CostOfSalesAccount, CDbl(txtTotalPoints.Text), ReceiptPrint, CDbl(txtTotalRewardPoints.Text), PaymentModeSplitStr, BankOrCashGLAcct1, BankOrCashGLAcct2, BankOrCashAmount1, BankOrCashAmount2, BankOrCashCheque1, BankOrCashCheque2)
             If ErrorInd = "Y" Then
                 MsgBox(msg, MsgBoxStyle.Information, SalesTitle)
-                RollbackPosting() : Exit Sub
+                DBCONN.RollbackOpen() : Exit Sub
             End If
             If VarAction = "ADD" Then
                 If SalesInvTransSource = "Invoice" Then
@@ -153,7 +153,7 @@ Public Class POSSales
                         InitialisePostings.Receipts(VarAction, msg, ErrorInd, "", txtSalesNumber.Text, "Receipt", "POS", CDbl(txtPaid.Text), dtpDate.Text, txtDescription.Text.Replace("'", "''"), frmParent.BaseCurrencyCode, 1, "", "", "No", cmbCustomer.SelectedValue, "", "", "", "")
                         If ErrorInd = "Y" Then
                             MsgBox(msg, MsgBoxStyle.Information, SalesTitle)
-                            RollbackPosting() : Exit Sub
+                            DBCONN.RollbackOpen() : Exit Sub
                         End If
                     End If
                 End If
@@ -917,25 +917,6 @@ AnotherOne:
     Private Shared Function SqlText(ByVal Value As Object) As String
         Return ("" & Value).Replace("'", "''")
     End Function
-    ''' <summary>
-    ''' Undoes the GL, stock, class and audit transactions a save (ManageData, a sales return) opened
-    ''' when it stops before committing.
-    ''' </summary>
-    Public Shared Sub RollbackPosting()
-        For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
-            Try
-                If Tx IsNot Nothing Then Tx.Rollback()
-            Catch
-            End Try
-        Next
-        For Each Conn As Object In New Object() {frmParent.GLPostConn, frmParent.StockPostConn, frmParent.ClassConn, frmParent.AudConn}
-            Try
-                If Conn IsNot Nothing Then Conn.Close()
-            Catch
-            End Try
-        Next
-    End Sub
-
     ''' <summary>
     ''' Runs a select on the database of DBIndex with its values as positional ? parameters
     ''' (named @p0, @p1... for SQL Server) and returns the rows.

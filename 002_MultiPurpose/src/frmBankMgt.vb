@@ -177,7 +177,7 @@ Public Class frmBankMgt
             Dim ErrorInd As Object
             ErrorInd = ""
             CheckData(ErrorInd)
-            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+            If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
 
             AddData()
 
@@ -232,19 +232,6 @@ Public Class frmBankMgt
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
             End Try
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Ends the GL and audit transactions of a save that stops without saving.
-    ''' </summary>
-    Private Sub RollbackAll()
-        Try
-            frmParent.Tx.Rollback()
-            frmParent.AudTx.Rollback()
-        Catch
-        End Try
-        frmParent.Conn.Close()
-        frmParent.AudConn.Close()
     End Sub
 
     Private Sub CheckData(ByRef ErrorInd)

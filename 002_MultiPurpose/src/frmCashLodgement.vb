@@ -261,7 +261,7 @@ Public Class frmCashLodgement
 
             If Action = "ADD" Then
                 ValidateVoucherNumber("CashLodgement", "VoucherNumber", txtVoucherNumber.Text, "LastCashLodgeNumber", ErrorInd, Prefix, "Y", Me.Text, "Cash Lodgement", frmParent.MaxVoucherNo, 2, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If Action = "MODIFY" Or Action = "DELETE" Then
                 PostExec(frmParent.GLPostConn, frmParent.GLTx, "delete from CashLodgement where CompanyCode=? and AcctYear=? and VoucherNumber=?", _
@@ -282,7 +282,7 @@ Public Class frmCashLodgement
                 InitialisePostings.CashLodgement(Action, Msg, ErrorInd, txtVoucherNumber.Text, PostNum(txtTotal.Text), dtpDate.Text, txtDesc.Text, _
                                                  cmbCurrency.SelectedValue, PostNum(txtExchangeRate.Text), cmbCashAccount.SelectedValue)
                 If ErrorInd = "Y" Then
-                    RollbackAll()
+                    RollbackOpen()
                     MsgBox(Msg, MsgBoxStyle.Information, Me.Text)
                     Exit Sub
                 End If
@@ -312,7 +312,7 @@ Public Class frmCashLodgement
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-            If Opened Then RollbackAll()
+            If Opened Then RollbackOpen()
         End Try
     End Sub
 
@@ -333,16 +333,6 @@ Public Class frmCashLodgement
                      "values(?,?,?,?,?,?,?)", frmParent.CoyCode & "", frmParent.AcctYear & "", txtVoucherNumber.Text, CInt(r.Cells("clmSN").Value), _
                      r.Cells("clmDesc").Value & "", r.Cells("clmBank").Value & "", CDbl(r.Cells("clmAmount").Value))
         Next
-    End Sub
-
-    Private Sub RollbackAll()
-        For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.ClassTx, frmParent.AudTx}
-            Try
-                Tx.Rollback()
-            Catch
-            End Try
-        Next
-        CloseAll()
     End Sub
 
     Private Sub CloseAll()

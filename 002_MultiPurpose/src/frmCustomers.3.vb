@@ -251,7 +251,7 @@ Partial Public Class frmCustomers
                 End If
             End If
             ManageData()
-            EndOpenTransactions()
+            RollbackOpen()
         End If
 
         If ClickedItem.Equals(tbrDelete) Then
@@ -262,7 +262,7 @@ Partial Public Class frmCustomers
                 Exit Sub
             End If
             ManageData()
-            EndOpenTransactions()
+            RollbackOpen()
         End If
         If ClickedItem.Equals(tbrClose) Then Me.Close()
         If ClickedItem.Equals(tbrNew) Then

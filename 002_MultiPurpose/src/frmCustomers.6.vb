@@ -242,23 +242,4 @@ Partial Public Class frmCustomers
         LgOld = "" : SubAcct1Old = "" : SubAcct2Old = "" : CategoryOld = "" : LoyaltyCodeOld = ""
     End Sub
 
-    ''' <summary>
-    ''' A save that stops half way (a refused customer number or plan limit, or a delete refused
-    ''' for transactions) leaves its transactions and the select connection open; they are
-    ''' rolled back and closed here so the next save starts clean. Ones already ended are passed
-    ''' over.
-    ''' </summary>
-    Private Sub EndOpenTransactions()
-        Dim Steps As New List(Of Action) From {
-            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.ClassTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
-            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.ClassConn.Close(), Sub() frmParent.AudConn.Close(),
-            Sub() frmParent.StockSelectConn.Close()}
-        For Each DoStep As Action In Steps
-            Try
-                DoStep()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
-
 End Class

@@ -285,7 +285,7 @@ Public Class frmDebitCreditNote
                 AutoVoucherNo.ValidateVoucherNumber("DebitCreditNote", "VoucherNumber", txtVoucherNumber.Text, "LastDebCrNoteNumber", ErrorInd, Prefix, "Y", Me.Text, _
                                                     "Debit / Credit Note", frmParent.MaxVoucherNo, 2, "Yes")
                 If ErrorInd = "Y" Then
-                    EndTransactions(False)
+                    RollbackOpen()
                     Exit Sub
                 End If
             End If
@@ -308,7 +308,7 @@ Public Class frmDebitCreditNote
                                             cmbCustomer.SelectedValue & "", txtBeneficiary.Text, IIf(frmParent.ModuleGL = 1, "Yes", "No"), "")
                 If ErrorInd = "Y" Then
                     MsgBox(Msg, MsgBoxStyle.Information, Me.Text)
-                    EndTransactions(False)
+                    RollbackOpen()
                     Exit Sub
                 End If
             End If
@@ -324,7 +324,7 @@ Public Class frmDebitCreditNote
                           "/Amount=" & dgvNote.Rows(i).Cells("clmAmount").Value
             Next
             AutoVoucherNo.AuditTransaction(Me.Text, Operation, Details)
-            EndTransactions(True)
+            CommitAll()
 
             If VarAction = "ADD" Then MsgBox(Me.Text & " Number-> " & txtVoucherNumber.Text & " Added Successfully", MsgBoxStyle.Information, Me.Text)
             If VarAction = "MODIFY" Then MsgBox(Me.Text & " Number-> " & txtVoucherNumber.Text & " Modified Successfully", MsgBoxStyle.Information, Me.Text)
@@ -333,27 +333,19 @@ Public Class frmDebitCreditNote
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-            EndTransactions(False)
+            RollbackOpen()
         End Try
     End Sub
 
     ''' <summary>
-    ''' Commits (or rolls back) the GL, stock, class and audit transactions and closes them.
+    ''' Commits the GL, stock, class and audit transactions and closes their connections; a save that
+    ''' stops ends them through RollbackOpen instead.
     ''' </summary>
-    Private Sub EndTransactions(ByVal Commit As Boolean)
-        If Commit Then
-            frmParent.GLTx.Commit()
-            frmParent.StockTx.Commit()
-            frmParent.ClassTx.Commit()
-            frmParent.AudTx.Commit()
-        Else
-            For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
-                Try
-                    Tx.Rollback()
-                Catch ex As Exception
-                End Try
-            Next
-        End If
+    Private Sub CommitAll()
+        frmParent.GLTx.Commit()
+        frmParent.StockTx.Commit()
+        frmParent.ClassTx.Commit()
+        frmParent.AudTx.Commit()
         frmParent.GLPostConn.Close()
         frmParent.StockPostConn.Close()
         frmParent.ClassConn.Close()

@@ -355,7 +355,7 @@ Public Class frmDeliveryNote
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then DeleteData()
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("DeliveryNote", "VoucherNumber", txtDeliveryNoteNumber.Text, "LastDelNoteNumber", ErrorInd, Prefix, "Y", Text, "Delivery Note", frmParent.MaxVoucherNo, 3, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             Dim Waiting As Boolean = (VarAction = "ADD" And frmParent.AuthDeliveryNote = 1)
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
@@ -382,7 +382,7 @@ Public Class frmDeliveryNote
             ' A new note waiting for authorisation is posted when it is authorised.
             If Not Waiting Then
                 InitialisePostings.DeliveryNote(VarAction, Msg, ErrorInd, txtDeliveryNoteNumber.Text, dtpDate.Text)
-                If ErrorInd = "Y" Then MsgBox(Msg, MsgBoxStyle.Information, Text) : RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then MsgBox(Msg, MsgBoxStyle.Information, Text) : RollbackOpen() : Exit Sub
             End If
             Dim AuditAction = ""
             If VarAction = "ADD" Then AuditAction = "Created New Delivery Note"
@@ -405,16 +405,13 @@ Public Class frmDeliveryNote
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Text)
-            RollbackAll()
-        End Try
-    End Sub
-
-    Private Sub RollbackAll()
-        Try
-            frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-        Catch exRollback As Exception
-            MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            ' A rollback that fails (the save had already committed) is shown.
+            Try
+                frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+            Catch exRollback As Exception
+                MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            End Try
+            RollbackOpen()
         End Try
     End Sub
 

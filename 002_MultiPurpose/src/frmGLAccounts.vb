@@ -156,10 +156,10 @@ Public Class frmGLAccounts
 
             ErrorInd = ""
             CheckData(ErrorInd)
-            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+            If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
 
             AddData(ErrorInd)
-            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+            If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
 
             Dim DescString = "", LogString = ""
 
@@ -211,18 +211,7 @@ Public Class frmGLAccounts
             End Try
         End Try
     End Sub
-    ''' <summary>
-    ''' Ends the GL and audit transactions of a save that stops without saving.
-    ''' </summary>
-    Private Sub RollbackAll()
-        Try
-            frmParent.Tx.Rollback()
-            frmParent.AudTx.Rollback()
-        Catch
-        End Try
-        frmParent.Conn.Close()
-        frmParent.AudConn.Close()
-    End Sub
+
     Private Sub CheckData(ByRef ErrorInd)
         Dim MsgBoxAnswer
 
@@ -533,7 +522,7 @@ Public Class frmGLAccounts
 
             ErrorInd = ""
             CheckDataHead(ErrorInd)
-            If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+            If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
 
             AddDataHead()
 

@@ -366,7 +366,7 @@ Public Class frmGoodsReceived
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then DeleteData()
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("GoodsReceived", "VoucherNumber", txtVoucherNumber.Text, "LastGRNNumber", ErrorInd, Prefix, "Y", Text, "Goods Received", frmParent.MaxVoucherNo, 3, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 AddData()
@@ -384,7 +384,7 @@ Public Class frmGoodsReceived
             ' A new note waiting for authorisation is posted by AuthoriseGRN instead.
             If Not (VarAction = "ADD" And frmParent.AuthGoodsReceived = 1) Then
                 InitialisePostings.GRN(VarAction, Msg, ErrorInd, txtVoucherNumber.Text, dtpDate.Text)
-                If ErrorInd = "Y" Then MsgBox(Msg, MsgBoxStyle.Information, Text) : RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then MsgBox(Msg, MsgBoxStyle.Information, Text) : RollbackOpen() : Exit Sub
             End If
             Dim AuditAction = ""
             If VarAction = "ADD" Then AuditAction = "Created New Goods Received Note"
@@ -405,16 +405,13 @@ Public Class frmGoodsReceived
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Text)
-            RollbackAll()
-        End Try
-    End Sub
-
-    Private Sub RollbackAll()
-        Try
-            frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-        Catch exRollback As Exception
-            MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            ' A rollback that fails (the save had already committed) is shown.
+            Try
+                frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+            Catch exRollback As Exception
+                MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            End Try
+            RollbackOpen()
         End Try
     End Sub
 

@@ -767,7 +767,7 @@ ByVal e As DataGridViewRowEventArgs) Handles dgvJV.UserDeletedRow
                 ErrorInd = ""
                 ' Delete skips validation, since the rows being removed are already stored.
                 CheckData(ErrorInd)
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
 
             ' Delete transactions by Voucher Type
@@ -777,7 +777,7 @@ ByVal e As DataGridViewRowEventArgs) Handles dgvJV.UserDeletedRow
                     style = MsgBoxStyle.OkCancel
                     result = MsgBox(Message, style, Me.Text)
                     If result = MsgBoxResult.Cancel Then
-                        RollbackAll() : Exit Sub
+                        RollbackOpen() : Exit Sub
                     End If
                 End If
                 ' MODIFY is done as delete-then-reinsert. The old header and item rows are removed
@@ -791,7 +791,7 @@ ByVal e As DataGridViewRowEventArgs) Handles dgvJV.UserDeletedRow
                 ' For a new voucher, the number is checked before any insert.
                 ValidateVoucherNumber("JournalVoucher", "VoucherNumber", txtVoucherNumber.Text, "LastJVNumber", _
                 ErrorInd, Prefix, "Y", Me.Text, "Journal Vouchers", frmParent.MaxVoucherNo, 2, "No")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
 
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
@@ -829,7 +829,7 @@ ByVal e As DataGridViewRowEventArgs) Handles dgvJV.UserDeletedRow
 
             If ErrorInd = "Y" Then
                 MsgBox(ErrMsg, MsgBoxStyle.Information, Me.Text)
-                RollbackAll() : Exit Sub
+                RollbackOpen() : Exit Sub
             End If
 
 GoOn:
@@ -884,21 +884,6 @@ GoOn:
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
             End Try
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Ends the GL, Class and Audit transactions of ManageData when it stops without saving.
-    ''' </summary>
-    Private Sub RollbackAll()
-        For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.ClassTx, frmParent.AudTx}
-            Try
-                Tx.Rollback()
-            Catch
-            End Try
-        Next
-        frmParent.GLPostConn.Close()
-        frmParent.ClassConn.Close()
-        frmParent.AudConn.Close()
     End Sub
 
     Private Sub PrintData()

@@ -552,23 +552,6 @@ Auth:
 
     End Sub
 
-    ''' <summary>
-    ''' A save that stops half way (a refused check, number or posting, or a cancelled delete) leaves
-    ''' its transactions open; they are rolled back and closed here so the next save starts clean.
-    ''' Ones already committed are passed over.
-    ''' </summary>
-    Private Sub EndOpenTransactions()
-        Dim Steps As New List(Of Action) From {
-            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.GLTx.Rollback(), Sub() frmParent.ClassTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
-            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.GLPostConn.Close(), Sub() frmParent.ClassConn.Close(), Sub() frmParent.AudConn.Close()}
-        For Each DoStep As Action In Steps
-            Try
-                DoStep()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
-
     Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrButtons.ButtonClick
         Dim ModInd
         ModInd = "N"
@@ -595,7 +578,7 @@ Auth:
                 End If
             End If
             ManageData()
-            EndOpenTransactions()
+            RollbackOpen()
 
         End If
 
@@ -605,7 +588,7 @@ Auth:
                 Exit Sub
             Else
                 ManageData()
-                EndOpenTransactions()
+                RollbackOpen()
             End If
         End If
 

@@ -225,7 +225,7 @@ Public Class frmOpeningBalances
             Dim ErrorInd = ""
             CheckData(ErrorInd)
             If ErrorInd = "Y" Then
-                RollbackAll() : Exit Sub
+                RollbackOpen() : Exit Sub
             End If
             Dim varAcct() = CStr(cmbCurrency.SelectedItem).Split("=")
             Dim Currency = Trim(varAcct(1).ToString)
@@ -260,7 +260,7 @@ Public Class frmOpeningBalances
                     "D", "Opening Balance", "Opening Balance", Currency, ExchangeRate, Message, ErrorInd, Format(Now, "dd/MMM/yyyy"))
                     If ErrorInd = "Y" Then
                         MsgBox(Message, vbInformation, Me.Text)
-                        RollbackAll() : Exit Sub
+                        RollbackOpen() : Exit Sub
                     End If
                 End If
                 If CDbl(dgvOpeningBalance.Rows(i).Cells("clmCredit").Value) <> 0 Then
@@ -272,7 +272,7 @@ Public Class frmOpeningBalances
                     "C", "Opening Balance", "Opening Balance", Currency, ExchangeRate, Message, ErrorInd, Format(Now, "dd/MMM/yyyy"))
                     If ErrorInd = "Y" Then
                         MsgBox(Message, vbInformation, Me.Text)
-                        RollbackAll() : Exit Sub
+                        RollbackOpen() : Exit Sub
                     End If
                 End If
                 ProgressBar1.Value = i
@@ -296,19 +296,6 @@ Public Class frmOpeningBalances
                 MsgBox(ex2.Message, vbInformation, Me.Text)
             End Try
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Ends the audit and GL transactions of an update that stops without saving.
-    ''' </summary>
-    Private Sub RollbackAll()
-        Try
-            frmParent.AudTx.Rollback()
-            frmParent.GLTx.Rollback()
-        Catch
-        End Try
-        frmParent.AudConn.Close()
-        frmParent.GLPostConn.Close()
     End Sub
 
     Private Sub cmbCurrency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCurrency.SelectedIndexChanged

@@ -322,7 +322,7 @@ Public Class frmPayments
 
             If Action = "ADD" Then
                 ValidateVoucherNumber("Payments", "VoucherNumber", txtVoucherNumber.Text, "LastPvNumber", ErrorInd, Prefix, "Y", Me.Text, "Payment Voucher", frmParent.MaxVoucherNo, 2, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If Action = "MODIFY" Or Action = "DELETE" Then
                 PostExec(frmParent.GLPostConn, frmParent.GLTx, "delete from Payments where CompanyCode=? and AcctYear=? and VoucherNumber=?", _
@@ -344,7 +344,7 @@ Public Class frmPayments
                                             cmbCurrency.SelectedValue, PostNum(txtExchangeRate.Text), cmbPaymentMode.SelectedValue, cmbBankCash.SelectedValue, _
                                             cmbPayeeType.SelectedItem, cmbVendor.SelectedValue, "", Now)
                 If ErrorInd = "Y" Then
-                    RollbackAll()
+                    RollbackOpen()
                     MsgBox(Msg, MsgBoxStyle.Information, Me.Text)
                     Exit Sub
                 End If
@@ -376,7 +376,7 @@ Public Class frmPayments
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-            If Opened Then RollbackAll()
+            If Opened Then RollbackOpen()
         End Try
     End Sub
 
@@ -406,16 +406,6 @@ Public Class frmPayments
                      "values(?,?,?,?,?,?,?,?)", frmParent.CoyCode & "", frmParent.AcctYear & "", txtVoucherNumber.Text, CInt(r.Cells("clmSN").Value), _
                      r.Cells("clmDesc").Value & "", r.Cells("clmGlAccount").Value & "", CDbl(r.Cells("clmAmount").Value), 1)
         Next
-    End Sub
-
-    Private Sub RollbackAll()
-        For Each Tx As Object In New Object() {frmParent.GLTx, frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
-            Try
-                Tx.Rollback()
-            Catch
-            End Try
-        Next
-        CloseAll()
     End Sub
 
     Private Sub CloseAll()

@@ -384,27 +384,6 @@ Partial Public Class frmReceipt
         End If
     End Sub
 
-    ''' <summary>
-    ''' A save that stops half way (a refused check or voucher number) leaves its transactions
-    ''' open; they are rolled back here so the next save starts clean. Ones already committed are
-    ''' passed over.
-    ''' </summary>
-    Private Sub EndOpenTransactions()
-        Dim Steps As New List(Of Action) From {
-            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.GLTx.Rollback(), Sub() frmParent.ClassTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
-            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.GLPostConn.Close(), Sub() frmParent.ClassConn.Close(), Sub() frmParent.AudConn.Close()}
-        If TransSource = "SCHOOL" Or TransSource = "CHURCH" Then
-            Steps.Add(Sub() frmParent.Tx.Rollback())
-            Steps.Add(Sub() frmParent.Conn.Close())
-        End If
-        For Each DoStep As Action In Steps
-            Try
-                DoStep()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
-
     Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrButtons.ButtonClick
         Try
             Dim ClickedItem As ToolBarButton = e.Button
@@ -430,7 +409,7 @@ Partial Public Class frmReceipt
                 CheckData(ErrMsg)
                 If ErrMsg = "Y" Then Exit Sub
                 ManageData()
-                EndOpenTransactions()
+                RollbackOpen()
             End If
             If ClickedItem.Equals(tbrDelete) Then
                 If VarAction <> "DELETE" Then
@@ -438,7 +417,7 @@ Partial Public Class frmReceipt
                     Exit Sub
                 End If
                 ManageData()
-                EndOpenTransactions()
+                RollbackOpen()
             End If
             If ClickedItem.Equals(tbrPrint) Then PrintData()
             If ClickedItem.Equals(tbrClose) Then Me.Close()

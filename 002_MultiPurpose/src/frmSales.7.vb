@@ -111,7 +111,7 @@ Partial Public Class frmSales
                     AutoVoucherNo.ValidateVoucherNumber("Sales", "VoucherNumber", txtSalesNumber.Text, "LastSalesNumber", ErrorInd, Prefix, "Y", Me.Text, "Sales Generation", frmParent.MaxVoucherNo, 3, "No")
                 End If
                 If ErrorInd = "Y" Then
-                    RollbackAll(PostGL)
+                    RollbackOpen()
                     Exit Sub
                 End If
             End If
@@ -156,7 +156,7 @@ Partial Public Class frmSales
                     txtChequeNumber.Text, "")
                 If ErrorInd = "Y" Then
                     MsgBox(Msg, MsgBoxStyle.Information, Me.Text)
-                    RollbackAll(PostGL)
+                    RollbackOpen()
                     Exit Sub
                 End If
             End If
@@ -211,7 +211,7 @@ Partial Public Class frmSales
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-            RollbackAll(PostGL)
+            RollbackOpen()
         End Try
     End Sub
 
@@ -223,25 +223,6 @@ Partial Public Class frmSales
         If VarAction = "ADD" And frmParent.AuthInvoices = 1 Then Return "Invoices2"
         Return "Invoices"
     End Function
-
-    ''' <summary>
-    ''' Undoes the save's transactions; one already ended or never begun is passed over.
-    ''' </summary>
-    Private Sub RollbackAll(ByVal PostGL As Boolean)
-        Dim Steps As New List(Of Action) From {
-            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.ClassTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
-            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.ClassConn.Close(), Sub() frmParent.AudConn.Close()}
-        If PostGL Then
-            Steps.Add(Sub() frmParent.GLTx.Rollback())
-            Steps.Add(Sub() frmParent.GLPostConn.Close())
-        End If
-        For Each DoStep As Action In Steps
-            Try
-                DoStep()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
 
     ''' <summary>
     ''' Sets ModInd to "Y" when a header field or an item line differs from what RetrieveData

@@ -616,14 +616,14 @@ Public Class frmSalesReturn
                 'Enter special Add or Modify Checks here and Change ErrInd
                 ErrInd = ""
                 CheckData(ErrInd)
-                If ErrInd = "Y" Then POSSales.RollbackPosting() : Exit Sub
+                If ErrInd = "Y" Then RollbackOpen() : Exit Sub
             End If
 
 
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                 If VarAction = "DELETE" Then
                     MyResponse = MsgBox("Are you sure you want to delete the Record", vbOKCancel, Me.Text)
-                    If MyResponse = vbCancel Then POSSales.RollbackPosting() : Exit Sub
+                    If MyResponse = vbCancel Then RollbackOpen() : Exit Sub
                 End If
                 ' A modify deletes every row of the return, header included, and AddData below
                 ' inserts it again. Both steps run inside the stock transaction.
@@ -679,7 +679,7 @@ Public Class frmSalesReturn
             ' the save before the audit entry and the commits.
             If ErrInd = "Y" Then
                 MsgBox(ErrDescription, 64, Me.Text)
-                POSSales.RollbackPosting() : Exit Sub
+                RollbackOpen() : Exit Sub
             End If
 
             ActionDescription = ""

@@ -613,7 +613,7 @@ Public Class frmStockIssue
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 ErrorInd = ""
                 CheckData(ErrorInd)
-                If ErrorInd = "Y" Then RollbackAll() : Return
+                If ErrorInd = "Y" Then RollbackOpen() : Return
             End If
 
             ' MODIFY removes the old rows before AddData reinserts them; DELETE asks for
@@ -623,7 +623,7 @@ Public Class frmStockIssue
                     Dim Response1
                     Response1 = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Text)
                     If Response1 = vbCancel Then  ' User chooses Cancel.
-                        RollbackAll() : Return
+                        RollbackOpen() : Return
                     End If
                 End If
                 DeleteData()
@@ -636,7 +636,7 @@ Public Class frmStockIssue
                 ' CheckData has passed.
                 ValidateVoucherNumber("StockIssue", "VoucherNumber", txtVoucherNumber.Text, "LastIssueNumber", ErrorInd, Prefix, "Y", Text, "Stock Issue", frmParent.MaxVoucherNo, 3, "Yes")
                 If ErrorInd = "Y" Then
-                    RollbackAll() : Return
+                    RollbackOpen() : Return
                 End If
 
             End If
@@ -673,7 +673,7 @@ Public Class frmStockIssue
                 InitialisePostings.StockIssue(VarAction, Msg, ErrorInd, txtVoucherNumber.Text, dtpDate.Text)
                 If ErrorInd = "Y" Then
                     MsgBox(Msg, MsgBoxStyle.Information, Text)
-                    RollbackAll() : Return
+                    RollbackOpen() : Return
                 End If
             End If
 
@@ -733,19 +733,6 @@ Public Class frmStockIssue
             Catch exRollback As Exception
                 MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
             End Try
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Ends the three transactions ManageData opened when it stops before the commits, so no
-    ''' refused save leaves them open.
-    ''' </summary>
-    Private Sub RollbackAll()
-        Try
-            frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-        Catch exRollback As Exception
-            MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
         End Try
     End Sub
 

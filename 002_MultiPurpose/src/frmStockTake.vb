@@ -301,7 +301,7 @@ Public Class frmStockTake
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then DeleteData()
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("StockTake", "VoucherNumber", txtVoucherNumber.Text, "LastStockTakeNumber", ErrorInd, Prefix, "Y", Text, "Stock Take", frmParent.MaxVoucherNo, 3, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 AddData()
@@ -334,16 +334,13 @@ Public Class frmStockTake
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Text)
-            RollbackAll()
-        End Try
-    End Sub
-
-    Private Sub RollbackAll()
-        Try
-            frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-        Catch exRollback As Exception
-            MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            ' A rollback that fails (the save had already committed) is shown.
+            Try
+                frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+            Catch exRollback As Exception
+                MsgBox(exRollback.Message, MsgBoxStyle.Information, Text)
+            End Try
+            RollbackOpen()
         End Try
     End Sub
 

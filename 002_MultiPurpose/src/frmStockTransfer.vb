@@ -370,12 +370,12 @@ Public Class frmStockTransfer
             If VarAction = "ADD" Or VarAction = "MODIFY" Then
                 ' Checks run before DeleteData, so a rejected MODIFY leaves the stored record in
                 ' place.
-                ErrorInd = "" : CheckData(ErrorInd) : If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                ErrorInd = "" : CheckData(ErrorInd) : If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then '//Existing Record
                 If VarAction = "DELETE" Then '//Confirmation of Deletion of record
                     Dim resp = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text)
-                    If resp = MsgBoxResult.Cancel Then RollbackAll() : Exit Sub
+                    If resp = MsgBoxResult.Cancel Then RollbackOpen() : Exit Sub
                 End If
                 DeleteData()
             End If
@@ -384,7 +384,7 @@ Public Class frmStockTransfer
                 ' Only a new number is checked against existing transfers and the last-number
                 ' counter.
                 AutoVoucherNo.ValidateVoucherNumber("StockTransfer", "VoucherNumber", txtTransferNo.Text, "LastStockTransferNumber", ErrorInd, Prefix, "Y", Me.Text, "Stock Transfers", frmParent.MaxVoucherNo, 3, "Yes")
-                If ErrorInd = "Y" Then RollbackAll() : Exit Sub
+                If ErrorInd = "Y" Then RollbackOpen() : Exit Sub
             End If
             If VarAction = "ADD" Or VarAction = "MODIFY" Then '//Add/Modify Record
                 AddData()
@@ -405,7 +405,7 @@ Public Class frmStockTransfer
                     row("BulkRetFact") = CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value)
                 Next
             End If
-            InitialisePostings.StockTransfer(VarAction, Msg, ErrorInd, txtTransferNo.Text, dtpDate.Text, cmbSendingLoc.SelectedValue, cmbReceivingLoc.SelectedValue) : If ErrorInd = "Y" Then MsgBox(Msg, vbInformation, Me.Text) : RollbackAll() : Exit Sub
+            InitialisePostings.StockTransfer(VarAction, Msg, ErrorInd, txtTransferNo.Text, dtpDate.Text, cmbSendingLoc.SelectedValue, cmbReceivingLoc.SelectedValue) : If ErrorInd = "Y" Then MsgBox(Msg, vbInformation, Me.Text) : RollbackOpen() : Exit Sub
 PostedRecord:
             Dim Message, AuditMessage : Message = "" : AuditMessage = ""
             If VarAction = "ADD" Then Message = "Created New Stock Transfer"
@@ -431,18 +431,6 @@ PostedRecord:
                 frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
             Catch ex3 As Exception : MsgBox(ex3.Message, vbInformation, Me.Text)
             End Try
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Ends the three transactions ManageData opened when it stops before the commits.
-    ''' </summary>
-    Private Sub RollbackAll()
-        Try
-            frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-        Catch exRollback As Exception
-            MsgBox(exRollback.Message, vbInformation, Me.Text)
         End Try
     End Sub
 

@@ -300,25 +300,8 @@ Public Class frmSupplierInvoice
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Text)
             End Try
         Finally
-            EndOpenTransactions()
+            RollbackOpen()
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' A save that stops half way (a refused check or posting, or a cancelled delete) leaves its
-    ''' transactions open; they are rolled back and closed here so the next save starts clean.
-    ''' Ones already committed are passed over.
-    ''' </summary>
-    Private Sub EndOpenTransactions()
-        Dim Steps As New List(Of Action) From {
-            Sub() frmParent.StockTx.Rollback(), Sub() frmParent.GLTx.Rollback(), Sub() frmParent.AudTx.Rollback(),
-            Sub() frmParent.StockPostConn.Close(), Sub() frmParent.GLPostConn.Close(), Sub() frmParent.AudConn.Close()}
-        For Each DoStep As Action In Steps
-            Try
-                DoStep()
-            Catch ex As Exception
-            End Try
-        Next
     End Sub
 
     Private Sub AddData(ByRef ErrorInd)

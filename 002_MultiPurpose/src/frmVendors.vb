@@ -172,7 +172,7 @@ Public Class frmVendors
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("Vendors", "VendorNo", txtVendorNo.Text, "LastVendorNumber", ErrorInd, Prefix, "N", Me.Text, "Vendors", frmParent.MaxCustSuppNo, 3, "Yes")
                 If ErrorInd = "Y" Then
-                    EndTransactions(False)
+                    RollbackOpen()
                     Exit Sub
                 End If
             End If
@@ -194,7 +194,7 @@ Public Class frmVendors
             If VarAction = "DELETE" Then Operation = "Deleted Existing Vendor"
             AutoVoucherNo.AuditTransaction("Vendors", Operation, "VendorCode=" & txtVendorNo.Text & "/Name=" & txtVendorName.Text & "/Currency=" & cmbCurrency.SelectedValue & _
                                            "/ContactPerson=" & txtContactPerson.Text & "/Address=" & txtAddress.Text & "/Phone=" & txtPhone.Text & "/Email=" & txtEmail.Text)
-            EndTransactions(True)
+            CommitAll()
 
             If AddItem = "Y" Then
                 frmParent.ComboBoxReturnedValue = txtVendorNo.Text
@@ -209,26 +209,18 @@ Public Class frmVendors
             RetrieveData()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
-            EndTransactions(False)
+            RollbackOpen()
         End Try
     End Sub
 
     ''' <summary>
-    ''' Commits (or rolls back) the stock, class and audit transactions and closes them.
+    ''' Commits the stock, class and audit transactions and closes their connections; a save that
+    ''' stops ends them through RollbackOpen instead.
     ''' </summary>
-    Private Sub EndTransactions(ByVal Commit As Boolean)
-        If Commit Then
-            frmParent.StockTx.Commit()
-            frmParent.ClassTx.Commit()
-            frmParent.AudTx.Commit()
-        Else
-            For Each Tx As Object In New Object() {frmParent.StockTx, frmParent.ClassTx, frmParent.AudTx}
-                Try
-                    Tx.Rollback()
-                Catch ex As Exception
-                End Try
-            Next
-        End If
+    Private Sub CommitAll()
+        frmParent.StockTx.Commit()
+        frmParent.ClassTx.Commit()
+        frmParent.AudTx.Commit()
         frmParent.StockPostConn.Close()
         frmParent.ClassConn.Close()
         frmParent.AudConn.Close()
