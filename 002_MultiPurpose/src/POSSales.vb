@@ -1019,4 +1019,223 @@ AnotherOne:
             SystemConn.Close()
         End Try
     End Sub
+    ''' <summary>
+    ''' A control of a sales window by name. The designer's controls are Friend, which late binding
+    ''' does not reach, so they are read through reflection.
+    ''' </summary>
+    Private Shared Function Member(ByVal F As Object, ByVal Name As String) As Object
+        Dim Flags As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic
+        Return F.GetType().GetProperty(Name, Flags).GetValue(F, Nothing)
+    End Function
+
+    ''' <summary>
+    ''' Next voucher number of the window's transaction type into txtSalesNumber (frmSalesContainer, frmPOSQuickEntry).
+    ''' </summary>
+    Public Shared Sub NewNumber(ByVal F As Object)
+        Dim txtSalesNumber As TextBox = Member(F, "txtSalesNumber"), SalesInvTransSource As Object = F.SalesInvTransSource, Prefix As Object = F.Prefix
+        If SalesInvTransSource = "Sales" Then AutoVoucherNo.NextNumber("POSLastSalesNumber", "POSSalesPrefix", txtSalesNumber.Text, Prefix)
+        If SalesInvTransSource = "Invoice" Then AutoVoucherNo.NextNumber("POSLastInvoiceNumber", "POSInvoicePrefix", txtSalesNumber.Text, Prefix)
+        If SalesInvTransSource = "Proforma Invoice" Then AutoVoucherNo.NextNumber("POSLastProformaInvoiceNumber", "POSProformaInvoicePrefix", txtSalesNumber.Text, Prefix)
+        If SalesInvTransSource = "Sales Order" Then AutoVoucherNo.NextNumber("POSLastSalesOrderNumber", "POSSalesOrderPrefix", txtSalesNumber.Text, Prefix)
+        F.Prefix = Prefix
+        F.VoucherNo = txtSalesNumber.Text
+    End Sub
+
+    ''' <summary>
+    ''' Totals the lines: line discount is rate% of the line total, e.g. 115.00 at 10% and 100.00
+    ''' at 0% give 215.00 with a discount of 11.50.
+    ''' </summary>
+    Public Shared Sub CalculateItemTotal(ByVal F As Object)
+        Dim txtTotalItems As TextBox = Member(F, "txtTotalItems"), txtDiscount As TextBox = Member(F, "txtDiscount"), txtDiscountPer As TextBox = Member(F, "txtDiscountPer")
+        Dim txtNetSalesValue As TextBox = Member(F, "txtNetSalesValue"), dgvSales As DataGridView = Member(F, "dgvSales")
+        txtTotalItems.Text = 0
+        txtDiscount.Text = 0
+        For i As Integer = 0 To dgvSales.Rows.Count - 1
+            dgvSales.Rows(i).Cells("clmSN").Value = i + 1
+            dgvSales.Rows(i).Cells("clmTotal").Value = Format(Val(dgvSales.Rows(i).Cells("clmTotal").Value & ""), "Standard")
+            txtTotalItems.Text = CDbl(txtTotalItems.Text) + CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
+            txtDiscount.Text = CDbl(txtDiscount.Text) + (Val(dgvSales.Rows(i).Cells("clmDiscountRate").Value & "") / 100) * CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
+        Next
+        txtDiscount.Text = Math.Round(CDbl(txtDiscount.Text), 2)
+        txtTotalItems.Text = Format(CDbl(txtTotalItems.Text), "Standard")
+        If CDbl(txtTotalItems.Text) <> 0 Then txtDiscountPer.Text = Math.Round(CDbl(txtDiscount.Text) * 100 / CDbl(txtTotalItems.Text), 2)
+        CalculateNetValue(F)
+        AutoVoucherNo.ShowDisplayPoleText(txtNetSalesValue.Text, F.EnableDisplayPole, F.PortName, F.BaudRate, F.EnableCharacterRestriction, F.NoOfCharacter, F.PortParity, F.DataBit, F.StopBit, F.showError, F.EnableNumericOnly, F.AmountPrefix, F.NoofLines, txtNetSalesValue.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Net = total less discount, plus VAT and extra charge (each a rate of the discounted amount)
+    ''' unless prices include VAT. Tender starts at the net value.
+    ''' </summary>
+    Public Shared Sub CalculateNetValue(ByVal F As Object)
+        Dim txtTotalItems As TextBox = Member(F, "txtTotalItems"), txtDiscount As TextBox = Member(F, "txtDiscount"), txtLessDiscount As TextBox = Member(F, "txtLessDiscount")
+        Dim txtVAT As TextBox = Member(F, "txtVAT"), txtVATPer As TextBox = Member(F, "txtVATPer"), txtExtraCharge As TextBox = Member(F, "txtExtraCharge"), txtExtraChargePer As TextBox = Member(F, "txtExtraChargePer")
+        Dim txtNetSalesValue As TextBox = Member(F, "txtNetSalesValue"), txtTender As TextBox = Member(F, "txtTender"), txtChange As TextBox = Member(F, "txtChange")
+        Dim txtTotalPoints As TextBox = Member(F, "txtTotalPoints"), txtTotalRewardPoints As TextBox = Member(F, "txtTotalRewardPoints"), dgvSales As DataGridView = Member(F, "dgvSales")
+        If CDbl(txtTotalItems.Text) > 0 Then
+            txtLessDiscount.Text = Format(CDbl(txtTotalItems.Text) - CDbl(txtDiscount.Text), "Standard")
+            txtVAT.Text = Format(Val(txtVATPer.Text) * CDbl(txtLessDiscount.Text) / 100, "Standard")
+            txtExtraCharge.Text = Format(Val(txtExtraChargePer.Text) * CDbl(txtLessDiscount.Text) / 100, "Standard")
+            If frmParent.IncludeVATOnPrices = "No" Then
+                txtNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text) + CDbl(txtVAT.Text) + CDbl(txtExtraCharge.Text), "Standard")
+            Else
+                txtNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text), "Standard")
+            End If
+        Else
+            txtLessDiscount.Text = 0 : txtVAT.Text = 0 : txtExtraCharge.Text = 0 : txtNetSalesValue.Text = 0
+        End If
+        If F.SalesInvTransSource = "Proforma Invoice" Then Exit Sub
+        txtTender.Text = txtNetSalesValue.Text
+        txtChange.Text = 0
+        txtTotalPoints.Text = 0
+        txtTotalRewardPoints.Text = 0
+        For i As Integer = 0 To dgvSales.Rows.Count - 1
+            dgvSales.Rows(i).Cells("clmLoyaltyPoint").Value = 0.0
+            If frmParent.LoyaltyGlobalRule = "Yes" And frmParent.LoyaltyGlobalRuleMethod = "Percentage of Net Sales Value" Then
+                txtTotalPoints.Text = CDbl(frmParent.LoyaltyGlobalRuleValue) / 100 * CDbl(txtNetSalesValue.Text)
+                txtTotalRewardPoints.Text = CDbl(txtNetSalesValue.Text)
+                dgvSales.Rows(i).Cells("clmLoyaltyPoint").Value = CDbl(frmParent.LoyaltyGlobalRuleValue) / 100 * CDbl(txtNetSalesValue.Text) / dgvSales.Rows.Count
+            End If
+        Next
+        txtTotalPoints.Text = Format(CDbl(txtTotalPoints.Text), "Standard")
+        txtTotalRewardPoints.Text = Format(CDbl(txtTotalRewardPoints.Text), "Standard")
+    End Sub
+
+    Public Shared Sub DiscountPerLostFocus(ByVal F As Object, ByVal ShareEqualDiscountOnItems As Action)
+        Dim txtDiscountPer As TextBox = Member(F, "txtDiscountPer"), txtDiscount As TextBox = Member(F, "txtDiscount"), txtTotalItems As TextBox = Member(F, "txtTotalItems")
+        If F.ChangedDiscountPerValue & "" = txtDiscountPer.Text Then Exit Sub
+        If Not IsNumeric(txtDiscountPer.Text) OrElse CDbl(txtDiscountPer.Text) < 0 OrElse CDbl(txtDiscountPer.Text) > 100 Then
+            MsgBox("Discount Percentage must be a number from 0 to 100", MsgBoxStyle.Information, F.Text)
+            txtDiscountPer.Text = F.ChangedDiscountPerValue
+            Exit Sub
+        End If
+        txtDiscount.Text = Math.Round(CDbl(txtDiscountPer.Text) * CDbl(txtTotalItems.Text) / 100, 2)
+        F.ChangedDiscountValue = txtDiscount.Text
+        ShareEqualDiscountOnItems()
+        CalculateNetValue(F)
+    End Sub
+
+    Public Shared Sub DiscountLostFocus(ByVal F As Object, ByVal ShareEqualDiscountOnItems As Action)
+        Dim txtDiscountPer As TextBox = Member(F, "txtDiscountPer"), txtDiscount As TextBox = Member(F, "txtDiscount"), txtTotalItems As TextBox = Member(F, "txtTotalItems")
+        If F.ChangedDiscountValue & "" = txtDiscount.Text Then Exit Sub
+        If Not IsNumeric(txtDiscount.Text) OrElse CDbl(txtDiscount.Text) < 0 OrElse CDbl(txtDiscount.Text) > CDbl(txtTotalItems.Text) Then
+            MsgBox("Discount must be a number from 0 to the Total Sales Items Value", MsgBoxStyle.Information, F.Text)
+            txtDiscount.Text = F.ChangedDiscountValue
+            Exit Sub
+        End If
+        If CDbl(txtTotalItems.Text) <> 0 Then txtDiscountPer.Text = Math.Round(CDbl(txtDiscount.Text) * 100 / CDbl(txtTotalItems.Text), 2)
+        ShareEqualDiscountOnItems()
+        CalculateNetValue(F)
+    End Sub
+
+    Public Shared Sub VATPerLostFocus(ByVal F As Object)
+        Dim txtVATPer As TextBox = Member(F, "txtVATPer")
+        If Not IsNumeric(txtVATPer.Text) OrElse CDbl(txtVATPer.Text) < 0 Then
+            MsgBox("VAT Percentage must be a number not less than zero", MsgBoxStyle.Information, F.Text)
+            txtVATPer.Text = Val(frmParent.POSDefaultVATPer & "")
+        End If
+        CalculateNetValue(F)
+    End Sub
+
+    Public Shared Sub VATLostFocus(ByVal F As Object)
+        Dim txtVATPer As TextBox = Member(F, "txtVATPer"), txtVAT As TextBox = Member(F, "txtVAT"), txtLessDiscount As TextBox = Member(F, "txtLessDiscount")
+        If Not IsNumeric(txtVAT.Text) OrElse CDbl(txtVAT.Text) < 0 Then
+            MsgBox("VAT must be a number not less than zero", MsgBoxStyle.Information, F.Text)
+            txtVAT.Text = 0
+        End If
+        If CDbl(txtLessDiscount.Text) <> 0 Then txtVATPer.Text = CDbl(txtVAT.Text) * 100 / CDbl(txtLessDiscount.Text)
+        CalculateNetValue(F)
+    End Sub
+    ''' <summary>
+    ''' Fills the location, service man, payment mode, customer and sales order lists.
+    ''' </summary>
+    Public Shared Sub LoadList(ByVal F As Object)
+        Dim cmbLocation As ComboBox = Member(F, "cmbLocation"), cmbServiceMan As ComboBox = Member(F, "cmbServiceMan"), cmbPaymentMode As ComboBox = Member(F, "cmbPaymentMode"), cmbCustomer As ComboBox = Member(F, "cmbCustomer")
+        LoadDataSets.StockItem("Load", "Y", "", "No")
+        LoadDataSets.StockLocation("Load", "Y")
+        LoadDataSets.SalesServiceMan("Load", "POS", frmParent.POSStEntDefDAT)
+        LoadDataSets.POSPaymentMode()
+        LoadDataSets.Customers(frmParent.BaseCurrencyCode, "Load")
+        cmbLocation.DataSource = frmParent.StockLocationDs.Tables(0)
+        cmbLocation.DisplayMember = "Description"
+        cmbLocation.ValueMember = "EntryCode"
+        cmbServiceMan.DataSource = frmParent.SalesServiceManDS.Tables(0)
+        cmbServiceMan.DisplayMember = "Description"
+        cmbServiceMan.ValueMember = "EntryCode"
+        cmbPaymentMode.DataSource = frmParent.POSPaymentModeDS.Tables(0)
+        cmbPaymentMode.DisplayMember = "Description"
+        cmbPaymentMode.ValueMember = "EntryCode"
+        cmbCustomer.DataSource = frmParent.CustomerDs.Tables(0)
+        cmbCustomer.DisplayMember = "CustName"
+        cmbCustomer.ValueMember = "CustomerNo"
+        LoadSalesOrder(F)
+    End Sub
+
+    ''' <summary>
+    ''' Sales orders not yet used up by a sale or invoice, with a blank row for none.
+    ''' </summary>
+    Public Shared Sub LoadSalesOrder(ByVal F As Object)
+        Dim cmbSalesOrder As ComboBox = Member(F, "cmbSalesOrder")
+        Dim Orders As DataTable = POSSales.SelectTable(3, "select VoucherNumber from SalesOrder where CompanyCode=? and AcctYear=? and SerialNo=0 and (AttachTo='' or AttachTo is null) order by VoucherNumber", frmParent.CoyCode & "", frmParent.AcctYear & "")
+        Dim Blank As DataRow = Orders.NewRow()
+        Blank("VoucherNumber") = ""
+        Orders.Rows.InsertAt(Blank, 0)
+        cmbSalesOrder.DataSource = Orders
+        cmbSalesOrder.DisplayMember = "VoucherNumber"
+        cmbSalesOrder.ValueMember = "VoucherNumber"
+        cmbSalesOrder.SelectedValue = ""
+    End Sub
+
+    ''' <summary>
+    ''' Quick-sale defaults (QuickPOS: walk-in customer name, location, description, payment mode),
+    ''' with this machine's default location from logs/dloc.txt first.
+    ''' </summary>
+    Public Shared Sub QuickPOS(ByVal F As Object)
+        Dim cmbCustomerType As ComboBox = Member(F, "cmbCustomerType"), txtCustomer As TextBox = Member(F, "txtCustomer"), cmbLocation As ComboBox = Member(F, "cmbLocation"), txtDescription As TextBox = Member(F, "txtDescription"), cmbPaymentMode As ComboBox = Member(F, "cmbPaymentMode")
+        Dim Defaults As DataTable = POSSales.SelectTable(3, "select * from QuickPOS where CompanyCode=?", frmParent.CoyCode & "")
+        For Each r As DataRow In Defaults.Rows
+            Dim Value As String = r(2) & ""
+            Select Case r(1) & ""
+                Case "Customer"
+                    cmbCustomerType.SelectedItem = "Regular"
+                    txtCustomer.Text = Value
+                Case "Locations" : cmbLocation.SelectedValue = Value
+                Case "Description" : txtDescription.Text = Value
+                Case "PaymentMode" : cmbPaymentMode.SelectedValue = Value
+            End Select
+        Next
+        Dim LocFile As String = Application.StartupPath & "/logs/dloc.txt"
+        If System.IO.File.Exists(LocFile) Then
+            Dim Loc As String = System.IO.File.ReadAllText(LocFile).Trim()
+            If Loc <> "" Then cmbLocation.SelectedValue = Loc
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The POS right of this window's transaction type for ENQ, DAT or MOD.
+    ''' </summary>
+    Public Shared Function PermissionFor(ByVal F As Object, ByVal Kind As String) As Integer
+        Dim Name As String = "POSTrSales"
+        If F.SalesInvTransSource = "Invoice" Then Name = "POSTrInvoice"
+        If F.SalesInvTransSource = "Proforma Invoice" Then Name = "POSTrProformaInvoice"
+        If F.SalesInvTransSource = "Sales Order" Then Name = "POSTrSalesOrder"
+        Return CInt(Val(CallByName(frmParent, Name & Kind, CallType.Get) & ""))
+    End Function
+
+    ''' <summary>
+    ''' ADD when the number is not on file yet, MODIFY when it is and was called up.
+    ''' </summary>
+    Public Shared Sub DetermineSaveOperation(ByVal F As Object)
+        Dim txtSalesNumber As TextBox = Member(F, "txtSalesNumber")
+        Dim TableName As String = "Sales"
+        If F.SalesInvTransSource = "Invoice" Then TableName = "Invoices"
+        If F.SalesInvTransSource = "Proforma Invoice" Then TableName = "ProformaInvoice"
+        If F.SalesInvTransSource = "Sales Order" Then TableName = "SalesOrder"
+        Dim Found As DataTable = POSSales.SelectTable(3, "select VoucherNumber from " & TableName & " where CompanyCode=? and AcctYear=? and VoucherNumber=?", frmParent.CoyCode & "", frmParent.AcctYear & "", txtSalesNumber.Text)
+        If Found.Rows.Count = 0 Then
+            F.VarAction = "ADD"
+        ElseIf F.VarAction <> "ADD" Then
+            F.VarAction = "MODIFY"
+        End If
+    End Sub
 End Class

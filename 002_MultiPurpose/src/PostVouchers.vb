@@ -213,4 +213,106 @@ Module PostVouchers
         Return ParamTableNamed("", Conn, Tx, Sql, Values)
     End Function
 
+    ''' <summary>
+    ''' Opens the GL posting, class (system) and audit connections, with the stock posting one when
+    ''' WithStock, each in its transaction, for a voucher form's save.
+    ''' </summary>
+    Friend Sub PostOpenAll(ByVal WithStock As Boolean)
+        frmParent.DBIndex = 2
+        GLPostCx()
+        frmParent.GLPostConn.Open()
+        frmParent.GLTx = frmParent.GLPostConn.BeginTransaction
+        DBGLPostTransactions()
+        GLSelectCx()
+        If WithStock Then
+            frmParent.DBIndex = 3
+            StockPostCx()
+            frmParent.StockPostConn.Open()
+            frmParent.StockTx = frmParent.StockPostConn.BeginTransaction
+            DBStockPostTransactions()
+        End If
+        frmParent.DBIndex = 1
+        ClassCx()
+        frmParent.ClassConn.Open()
+        frmParent.ClassTx = frmParent.ClassConn.BeginTransaction
+        DBClassTransactions()
+        AudCx()
+        frmParent.AudConn.Open()
+        frmParent.AudTx = frmParent.AudConn.BeginTransaction
+        DBAudTransactions()
+    End Sub
+
+    ''' <summary>
+    ''' Commits and closes what PostOpenAll opened.
+    ''' </summary>
+    Friend Sub PostCommitAll(ByVal WithStock As Boolean)
+        frmParent.GLTx.Commit()
+        If WithStock Then frmParent.StockTx.Commit()
+        frmParent.ClassTx.Commit()
+        frmParent.AudTx.Commit()
+        Dim Conns As New List(Of Object) From {frmParent.GLPostConn, frmParent.ClassConn, frmParent.AudConn}
+        If WithStock Then Conns.Insert(1, frmParent.StockPostConn)
+        For Each Conn As Object In Conns
+            Try
+                Conn.Close()
+            Catch
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the amount typed in a grid's clmAmount cell as a "Standard" number.
+    ''' </summary>
+    Friend Sub PostAmountCell(ByVal Grid As DataGridView, ByVal e As DataGridViewCellEventArgs)
+        If Grid.Columns(e.ColumnIndex).Name = "clmAmount" And IsNumeric(Grid.Rows(e.RowIndex).Cells("clmAmount").Value) Then
+            Grid.Rows(e.RowIndex).Cells("clmAmount").Value = Format(CDbl(Grid.Rows(e.RowIndex).Cells("clmAmount").Value), "Standard")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' False, after telling the user, when the form's VarAction allows no save.
+    ''' </summary>
+    Friend Function PostCanSave(ByVal VarAction As String) As Boolean
+        If VarAction <> "" Then Return True
+        MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' True when a called-up voucher (VarAction MODIFY) is to be deleted and the user confirms.
+    ''' </summary>
+    Friend Function PostConfirmDelete(ByVal VarAction As String, ByVal Title As String) As Boolean
+        If VarAction <> "MODIFY" Then
+            MsgBox("Please call up the record before deleting", MsgBoxStyle.Information, Title)
+            Return False
+        End If
+        Return MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Title) <> MsgBoxResult.Cancel
+    End Function
+
+    ''' <summary>
+    ''' The rows of a voucher grid without its new (blank) row.
+    ''' </summary>
+    Friend Function PostGridRows(ByVal Grid As DataGridView) As List(Of DataGridViewRow)
+        Dim Rows As New List(Of DataGridViewRow)
+        For Each r As DataGridViewRow In Grid.Rows
+            If Not r.IsNewRow Then Rows.Add(r)
+        Next
+        Return Rows
+    End Function
+
+    ''' <summary>
+    ''' "Created New", "Modified Existing" or "Deleted Existing" DocLabel for the audit trail.
+    ''' </summary>
+    Friend Function PostAuditMessage(ByVal Action As String, ByVal DocLabel As String) As String
+        If Action = "MODIFY" Then Return "Modified Existing " & DocLabel
+        If Action = "DELETE" Then Return "Deleted Existing " & DocLabel
+        Return "Created New " & DocLabel
+    End Function
+
+    Friend Sub PostDoneMessage(ByVal Action As String, ByVal DocLabel As String, ByVal VoucherNo As String, ByVal Title As String)
+        If Action = "ADD" Then MsgBox(DocLabel & "-> " & VoucherNo & " Added Successfully", MsgBoxStyle.Information, Title)
+        If Action = "MODIFY" Then MsgBox(DocLabel & "-> " & VoucherNo & " Modified Successfully", MsgBoxStyle.Information, Title)
+        If Action = "DELETE" Then MsgBox(DocLabel & "-> " & VoucherNo & " Deleted Successfully", MsgBoxStyle.Information, Title)
+    End Sub
+
 End Module

@@ -141,11 +141,7 @@ Public Class frmCashLodgement
     End Sub
 
     Private Function ItemRows() As List(Of DataGridViewRow)
-        Dim Rows As New List(Of DataGridViewRow)
-        For Each r As DataGridViewRow In dgvLodgement.Rows
-            If Not r.IsNewRow Then Rows.Add(r)
-        Next
-        Return Rows
+        Return PostGridRows(dgvLodgement)
     End Function
 
     Private Sub CalculateTotal()
@@ -158,9 +154,7 @@ Public Class frmCashLodgement
     End Sub
 
     Private Sub dgvLodgement_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvLodgement.CellEndEdit
-        If dgvLodgement.Columns(e.ColumnIndex).Name = "clmAmount" And IsNumeric(dgvLodgement.Rows(e.RowIndex).Cells("clmAmount").Value) Then
-            dgvLodgement.Rows(e.RowIndex).Cells("clmAmount").Value = Format(CDbl(dgvLodgement.Rows(e.RowIndex).Cells("clmAmount").Value), "Standard")
-        End If
+        PostAmountCell(dgvLodgement, e)
         CalculateTotal()
     End Sub
 
@@ -203,20 +197,11 @@ Public Class frmCashLodgement
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         CommitGridEdit(Me)
         CalculateTotal()
-        If VarAction = "" Then
-            MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
-            Exit Sub
-        End If
-        ManageData(VarAction)
+        If PostCanSave(VarAction) Then ManageData(VarAction)
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        If VarAction <> "MODIFY" Then
-            MsgBox("Please call up the record before deleting", MsgBoxStyle.Information, Me.Text)
-            Exit Sub
-        End If
-        If MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text) = MsgBoxResult.Cancel Then Exit Sub
-        ManageData("DELETE")
+        If PostConfirmDelete(VarAction, Me.Text) Then ManageData("DELETE")
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
@@ -242,21 +227,7 @@ Public Class frmCashLodgement
                 CheckData(ErrorInd)
                 If ErrorInd = "Y" Then Exit Sub
             End If
-            frmParent.DBIndex = 2
-            GLPostCx()
-            frmParent.GLPostConn.Open()
-            frmParent.GLTx = frmParent.GLPostConn.BeginTransaction
-            DBGLPostTransactions()
-            GLSelectCx()
-            frmParent.DBIndex = 1
-            ClassCx()
-            frmParent.ClassConn.Open()
-            frmParent.ClassTx = frmParent.ClassConn.BeginTransaction
-            DBClassTransactions()
-            AudCx()
-            frmParent.AudConn.Open()
-            frmParent.AudTx = frmParent.AudConn.BeginTransaction
-            DBAudTransactions()
+            PostOpenAll(False)
             Opened = True
 
             If Action = "ADD" Then
@@ -288,9 +259,7 @@ Public Class frmCashLodgement
                 End If
             End If
 
-            Dim AuditMessage As String = "Created New Cash Lodgement"
-            If Action = "MODIFY" Then AuditMessage = "Modified Existing Cash Lodgement"
-            If Action = "DELETE" Then AuditMessage = "Deleted Existing Cash Lodgement"
+            Dim AuditMessage As String = PostAuditMessage(Action, "Cash Lodgement")
             Dim AuditKey As String = "Voucher Number=" & txtVoucherNumber.Text & "/Currency Code=" & cmbCurrency.SelectedValue & "/ExchangeRate=" & txtExchangeRate.Text & _
                 "/Voucher Date=" & dtpDate.Text & "/CashAccount=" & cmbCashAccount.SelectedValue & "/Lodger=" & txtLodgersName.Text & "/Desc=" & txtDesc.Text
             For Each r As DataGridViewRow In ItemRows()
@@ -298,14 +267,9 @@ Public Class frmCashLodgement
             Next
             AuditTransaction("Cash Lodgement", AuditMessage, AuditKey)
 
-            frmParent.GLTx.Commit()
-            frmParent.ClassTx.Commit()
-            frmParent.AudTx.Commit()
-            CloseAll()
+            PostCommitAll(False)
 
-            If Action = "ADD" Then MsgBox("Cash Lodgement-> " & txtVoucherNumber.Text & " Added Successfully", MsgBoxStyle.Information, Me.Text)
-            If Action = "MODIFY" Then MsgBox("Cash Lodgement-> " & txtVoucherNumber.Text & " Modified Successfully", MsgBoxStyle.Information, Me.Text)
-            If Action = "DELETE" Then MsgBox("Cash Lodgement-> " & txtVoucherNumber.Text & " Deleted Successfully", MsgBoxStyle.Information, Me.Text)
+            PostDoneMessage(Action, "Cash Lodgement", txtVoucherNumber.Text, Me.Text)
             Dim SavedNo As String = txtVoucherNumber.Text
             ClearControls()
             txtVoucherNumber.Text = SavedNo
@@ -332,15 +296,6 @@ Public Class frmCashLodgement
             PostExec(frmParent.GLPostConn, frmParent.GLTx, "insert into " & TableName & "(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc,ReceivingBank,ItemAmount) " & _
                      "values(?,?,?,?,?,?,?)", frmParent.CoyCode & "", frmParent.AcctYear & "", txtVoucherNumber.Text, CInt(r.Cells("clmSN").Value), _
                      r.Cells("clmDesc").Value & "", r.Cells("clmBank").Value & "", CDbl(r.Cells("clmAmount").Value))
-        Next
-    End Sub
-
-    Private Sub CloseAll()
-        For Each Conn As Object In New Object() {frmParent.GLPostConn, frmParent.ClassConn, frmParent.AudConn}
-            Try
-                Conn.Close()
-            Catch
-            End Try
         Next
     End Sub
 

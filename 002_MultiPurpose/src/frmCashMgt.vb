@@ -149,10 +149,7 @@ Public Class frmCashMgt
                     PostExec(frmParent.Conn, frmParent.Tx, "delete from GLCash where CompanyCode=? and CashCode=?", frmParent.CoyCode & "", txtCashCode.Text)
             End Select
 
-            Dim AudMessage As String = ""
-            If btnAction.Text = "ADD" Then AudMessage = "Created New Cash Account"
-            If btnAction.Text = "MODIFY" Then AudMessage = "Modified Existing Cash Account"
-            If btnAction.Text = "DELETE" Then AudMessage = "Deleted Existing Cash Account"
+            Dim AudMessage As String = PostAuditMessage(btnAction.Text, "Cash Account")
             AutoVoucherNo.AuditTransaction("Cash Accounts", AudMessage, "CashCode=" & txtCashCode.Text & "/Cash Name=" & txtCashName.Text & _
                                            "/GlAccount=" & cmbGlAccount.SelectedValue & "/CurrencyCode=" & cmbCurrency.SelectedValue & "/TransRefCaption=" & cmbCaption.SelectedItem)
             frmParent.Tx.Commit()

@@ -201,9 +201,7 @@ Public Class frmPayments
     End Sub
 
     Private Sub dgvPayments_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPayments.CellEndEdit
-        If dgvPayments.Columns(e.ColumnIndex).Name = "clmAmount" And IsNumeric(dgvPayments.Rows(e.RowIndex).Cells("clmAmount").Value) Then
-            dgvPayments.Rows(e.RowIndex).Cells("clmAmount").Value = Format(CDbl(dgvPayments.Rows(e.RowIndex).Cells("clmAmount").Value), "Standard")
-        End If
+        PostAmountCell(dgvPayments, e)
         CalculateTotal()
     End Sub
 
@@ -216,11 +214,7 @@ Public Class frmPayments
     End Sub
 
     Private Function ItemRows() As List(Of DataGridViewRow)
-        Dim Rows As New List(Of DataGridViewRow)
-        For Each r As DataGridViewRow In dgvPayments.Rows
-            If Not r.IsNewRow Then Rows.Add(r)
-        Next
-        Return Rows
+        Return PostGridRows(dgvPayments)
     End Function
 
     Private Sub CheckData(ByRef ErrorInd As Object)
@@ -257,20 +251,11 @@ Public Class frmPayments
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         CommitGridEdit(Me)
         CalculateTotal()
-        If VarAction = "" Then
-            MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
-            Exit Sub
-        End If
-        ManageData(VarAction)
+        If PostCanSave(VarAction) Then ManageData(VarAction)
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        If VarAction <> "MODIFY" Then
-            MsgBox("Please call up the record before deleting", MsgBoxStyle.Information, Me.Text)
-            Exit Sub
-        End If
-        If MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text) = MsgBoxResult.Cancel Then Exit Sub
-        ManageData("DELETE")
+        If PostConfirmDelete(VarAction, Me.Text) Then ManageData("DELETE")
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
@@ -298,26 +283,7 @@ Public Class frmPayments
                 If ErrorInd = "Y" Then Exit Sub
             End If
 
-            frmParent.DBIndex = 2
-            GLPostCx()
-            frmParent.GLPostConn.Open()
-            frmParent.GLTx = frmParent.GLPostConn.BeginTransaction
-            DBGLPostTransactions()
-            GLSelectCx()
-            frmParent.DBIndex = 3
-            StockPostCx()
-            frmParent.StockPostConn.Open()
-            frmParent.StockTx = frmParent.StockPostConn.BeginTransaction
-            DBStockPostTransactions()
-            frmParent.DBIndex = 1
-            ClassCx()
-            frmParent.ClassConn.Open()
-            frmParent.ClassTx = frmParent.ClassConn.BeginTransaction
-            DBClassTransactions()
-            AudCx()
-            frmParent.AudConn.Open()
-            frmParent.AudTx = frmParent.AudConn.BeginTransaction
-            DBAudTransactions()
+            PostOpenAll(True)
             Opened = True
 
             If Action = "ADD" Then
@@ -350,9 +316,7 @@ Public Class frmPayments
                 End If
             End If
 
-            Dim AuditMessage As String = "Created New Payment Voucher"
-            If Action = "MODIFY" Then AuditMessage = "Modified Existing Payment Voucher"
-            If Action = "DELETE" Then AuditMessage = "Deleted Existing Payment Voucher"
+            Dim AuditMessage As String = PostAuditMessage(Action, "Payment Voucher")
             Dim AuditKey As String = "Voucher Number=" & txtVoucherNumber.Text & "/Currency Code=" & cmbCurrency.SelectedValue & "/ExchangeRate=" & txtExchangeRate.Text & _
                 "/Voucher Date=" & dtpDate.Text & "/PaymentMode=" & cmbPaymentMode.SelectedValue & "/PayingAccount=" & cmbBankCash.SelectedValue & _
                 "/Payee=" & txtPayeeName.Text & "/Desc=" & txtDesc.Text
@@ -361,15 +325,9 @@ Public Class frmPayments
             Next
             AuditTransaction("Payment Vouchers", AuditMessage, AuditKey)
 
-            frmParent.GLTx.Commit()
-            frmParent.StockTx.Commit()
-            frmParent.ClassTx.Commit()
-            frmParent.AudTx.Commit()
-            CloseAll()
+            PostCommitAll(True)
 
-            If Action = "ADD" Then MsgBox("Payment Voucher-> " & txtVoucherNumber.Text & " Added Successfully", MsgBoxStyle.Information, Me.Text)
-            If Action = "MODIFY" Then MsgBox("Payment Voucher-> " & txtVoucherNumber.Text & " Modified Successfully", MsgBoxStyle.Information, Me.Text)
-            If Action = "DELETE" Then MsgBox("Payment Voucher-> " & txtVoucherNumber.Text & " Deleted Successfully", MsgBoxStyle.Information, Me.Text)
+            PostDoneMessage(Action, "Payment Voucher", txtVoucherNumber.Text, Me.Text)
             Dim SavedNo As String = txtVoucherNumber.Text
             ClearControls()
             txtVoucherNumber.Text = SavedNo
@@ -405,15 +363,6 @@ Public Class frmPayments
             PostExec(frmParent.GLPostConn, frmParent.GLTx, "insert into " & TableName & "(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc,ItemGlAccount,ItemAmount,Qty) " & _
                      "values(?,?,?,?,?,?,?,?)", frmParent.CoyCode & "", frmParent.AcctYear & "", txtVoucherNumber.Text, CInt(r.Cells("clmSN").Value), _
                      r.Cells("clmDesc").Value & "", r.Cells("clmGlAccount").Value & "", CDbl(r.Cells("clmAmount").Value), 1)
-        Next
-    End Sub
-
-    Private Sub CloseAll()
-        For Each Conn As Object In New Object() {frmParent.GLPostConn, frmParent.StockPostConn, frmParent.ClassConn, frmParent.AudConn}
-            Try
-                Conn.Close()
-            Catch
-            End Try
         Next
     End Sub
 

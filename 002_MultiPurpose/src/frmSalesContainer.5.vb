@@ -29,7 +29,7 @@ Partial Public Class frmSalesContainer
 
             POSSales.LoadPrintSettings(PhoneNo, Image, InvHeaderImage, InvFooterImage, InvoiceFormat, InvoiceFooter, ProformaInvoiceFormat, ProformaInvoiceFooter, TopAddr, Branch1, Branch2, Branch3)
             POSSales.LoadDisplayPole(EnableDisplayPole, PortName, BaudRate, PortParity, DataBit, StopBit, showError, EnableCharacterRestriction, NoOfCharacter, EnableNumericOnly, AmountPrefix, NoofLines)
-            LoadList()
+            POSSales.LoadList(Me)
 
             lblExtraCharge.Text = frmParent.POSExtraChargeLabel & ""
             lblExtraCharge.Visible = (frmParent.POSExtraChargeLabel & "" <> "")
@@ -51,75 +51,8 @@ Partial Public Class frmSalesContainer
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Fills the location, service man, payment mode, customer and sales order lists.
-    ''' </summary>
-    Private Sub LoadList()
-        LoadDataSets.StockItem("Load", "Y", "", "No")
-        LoadDataSets.StockLocation("Load", "Y")
-        LoadDataSets.SalesServiceMan("Load", "POS", frmParent.POSStEntDefDAT)
-        LoadDataSets.POSPaymentMode()
-        LoadDataSets.Customers(frmParent.BaseCurrencyCode, "Load")
-        cmbLocation.DataSource = frmParent.StockLocationDs.Tables(0)
-        cmbLocation.DisplayMember = "Description"
-        cmbLocation.ValueMember = "EntryCode"
-        cmbServiceMan.DataSource = frmParent.SalesServiceManDS.Tables(0)
-        cmbServiceMan.DisplayMember = "Description"
-        cmbServiceMan.ValueMember = "EntryCode"
-        cmbPaymentMode.DataSource = frmParent.POSPaymentModeDS.Tables(0)
-        cmbPaymentMode.DisplayMember = "Description"
-        cmbPaymentMode.ValueMember = "EntryCode"
-        cmbCustomer.DataSource = frmParent.CustomerDs.Tables(0)
-        cmbCustomer.DisplayMember = "CustName"
-        cmbCustomer.ValueMember = "CustomerNo"
-        LoadSalesOrder()
-    End Sub
-
-    ''' <summary>
-    ''' Sales orders not yet used up by a sale or invoice, with a blank row for none.
-    ''' </summary>
-    Private Sub LoadSalesOrder()
-        Dim Orders As DataTable = POSSales.SelectTable(3, "select VoucherNumber from SalesOrder where CompanyCode=? and AcctYear=? and SerialNo=0 and (AttachTo='' or AttachTo is null) order by VoucherNumber", frmParent.CoyCode & "", frmParent.AcctYear & "")
-        Dim Blank As DataRow = Orders.NewRow()
-        Blank("VoucherNumber") = ""
-        Orders.Rows.InsertAt(Blank, 0)
-        cmbSalesOrder.Items.Clear()
-        cmbSalesOrder.DataSource = Orders
-        cmbSalesOrder.DisplayMember = "VoucherNumber"
-        cmbSalesOrder.ValueMember = "VoucherNumber"
-        cmbSalesOrder.SelectedValue = ""
-    End Sub
-
-    ''' <summary>
-    ''' Quick-sale defaults (QuickPOS: walk-in customer name, location, description, payment mode),
-    ''' with this machine's default location from logs/dloc.txt first.
-    ''' </summary>
-    Private Sub QuickPOS()
-        Dim Defaults As DataTable = POSSales.SelectTable(3, "select * from QuickPOS where CompanyCode=?", frmParent.CoyCode & "")
-        For Each r As DataRow In Defaults.Rows
-            Dim Value As String = r(2) & ""
-            Select Case r(1) & ""
-                Case "Customer"
-                    cmbCustomerType.SelectedItem = "Regular"
-                    txtCustomer.Text = Value
-                Case "Locations" : cmbLocation.SelectedValue = Value
-                Case "Description" : txtDescription.Text = Value
-                Case "PaymentMode" : cmbPaymentMode.SelectedValue = Value
-            End Select
-        Next
-        Dim LocFile As String = Application.StartupPath & "/logs/dloc.txt"
-        If System.IO.File.Exists(LocFile) Then
-            Dim Loc As String = System.IO.File.ReadAllText(LocFile).Trim()
-            If Loc <> "" Then cmbLocation.SelectedValue = Loc
-        End If
-    End Sub
-
     Private Sub NewNumber()
-        If SalesInvTransSource = "Sales" Then AutoVoucherNo.NextNumber("POSLastSalesNumber", "POSSalesPrefix", txtSalesNumber.Text, Prefix)
-        If SalesInvTransSource = "Invoice" Then AutoVoucherNo.NextNumber("POSLastInvoiceNumber", "POSInvoicePrefix", txtSalesNumber.Text, Prefix)
-        If SalesInvTransSource = "Proforma Invoice" Then AutoVoucherNo.NextNumber("POSLastProformaInvoiceNumber", "POSProformaInvoicePrefix", txtSalesNumber.Text, Prefix)
-        If SalesInvTransSource = "Sales Order" Then AutoVoucherNo.NextNumber("POSLastSalesOrderNumber", "POSSalesOrderPrefix", txtSalesNumber.Text, Prefix)
-        VoucherNo = txtSalesNumber.Text
+        POSSales.NewNumber(Me)
     End Sub
 
     Private Sub ClearControls()
@@ -150,7 +83,7 @@ Partial Public Class frmSalesContainer
         dtpDate.Value = frmParent.lblSysDate.Text
         dtpDueDate.Value = frmParent.lblSysDate.Text
         dgvSales.Rows.Clear()
-        If SalesInvTransSource = "Sales" Or SalesInvTransSource = "Sales Order" Then QuickPOS()
+        If SalesInvTransSource = "Sales" Or SalesInvTransSource = "Sales Order" Then POSSales.QuickPOS(Me)
         If SalesInvTransSource = "Invoice" Or SalesInvTransSource = "Proforma Invoice" Then txtDescription.Text = ""
         AutoVoucherNo.ShowDisplayPoleText(txtTotalItems.Text, EnableDisplayPole, PortName, BaudRate, EnableCharacterRestriction, NoOfCharacter, PortParity, DataBit, StopBit, showError, EnableNumericOnly, AmountPrefix, NoofLines, txtTotalItems.Text)
         txtBarcode.Text = ""
@@ -287,32 +220,9 @@ Partial Public Class frmSalesContainer
         End If
     End Sub
 
-    ''' <summary>
-    ''' The POS right of this window's transaction type for ENQ, DAT or MOD.
-    ''' </summary>
     Private Function PermissionFor(ByVal Kind As String) As Integer
-        Dim Name As String = "POSTrSales"
-        If SalesInvTransSource = "Invoice" Then Name = "POSTrInvoice"
-        If SalesInvTransSource = "Proforma Invoice" Then Name = "POSTrProformaInvoice"
-        If SalesInvTransSource = "Sales Order" Then Name = "POSTrSalesOrder"
-        Return CInt(Val(CallByName(frmParent, Name & Kind, CallType.Get) & ""))
+        Return POSSales.PermissionFor(Me, Kind)
     End Function
-
-    ''' <summary>
-    ''' ADD when the number is not on file yet, MODIFY when it is and was called up.
-    ''' </summary>
-    Private Sub DetermineSaveOperation()
-        Dim TableName As String = "Sales"
-        If SalesInvTransSource = "Invoice" Then TableName = "Invoices"
-        If SalesInvTransSource = "Proforma Invoice" Then TableName = "ProformaInvoice"
-        If SalesInvTransSource = "Sales Order" Then TableName = "SalesOrder"
-        Dim Found As DataTable = POSSales.SelectTable(3, "select VoucherNumber from " & TableName & " where CompanyCode=? and AcctYear=? and VoucherNumber=?", frmParent.CoyCode & "", frmParent.AcctYear & "", txtSalesNumber.Text)
-        If Found.Rows.Count = 0 Then
-            VarAction = "ADD"
-        ElseIf VarAction <> "ADD" Then
-            VarAction = "MODIFY"
-        End If
-    End Sub
 
     Private Sub tbrButtons_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrButtons.ButtonClick
         Try
@@ -322,7 +232,7 @@ Partial Public Class frmSalesContainer
             End If
             If e.Button.Equals(tbrSave) Then
                 If dgvSales.Rows.Count = 0 Then MsgBox("There must be at least one item for Sales", MsgBoxStyle.Information, Me.Text) : Exit Sub
-                DetermineSaveOperation()
+                POSSales.DetermineSaveOperation(Me)
                 SaveOrDelete()
             End If
             If e.Button.Equals(tbrDelete) Then
@@ -361,7 +271,7 @@ Partial Public Class frmSalesContainer
         ClearControls()
         NewNumber()
         RetrieveData("Normal")
-        LoadSalesOrder()
+        POSSales.LoadSalesOrder(Me)
     End Sub
 
     Private Sub btnLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLookup.Click
@@ -388,58 +298,12 @@ Partial Public Class frmSalesContainer
     Private Sub txtSalesNumber_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSalesNumber.TextChanged
     End Sub
 
-    ''' <summary>
-    ''' Totals the lines: line discount is rate% of the line total, e.g. 115.00 at 10% and 100.00
-    ''' at 0% give 215.00 with a discount of 11.50.
-    ''' </summary>
     Private Sub CalculateItemTotal()
-        txtTotalItems.Text = 0
-        txtDiscount.Text = 0
-        For i = 0 To dgvSales.Rows.Count - 1
-            dgvSales.Rows(i).Cells("clmSN").Value = i + 1
-            dgvSales.Rows(i).Cells("clmTotal").Value = Format(Val(dgvSales.Rows(i).Cells("clmTotal").Value & ""), "Standard")
-            txtTotalItems.Text = CDbl(txtTotalItems.Text) + CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
-            txtDiscount.Text = CDbl(txtDiscount.Text) + (Val(dgvSales.Rows(i).Cells("clmDiscountRate").Value & "") / 100) * CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
-        Next
-        txtDiscount.Text = Math.Round(CDbl(txtDiscount.Text), 2)
-        txtTotalItems.Text = Format(CDbl(txtTotalItems.Text), "Standard")
-        If CDbl(txtTotalItems.Text) <> 0 Then txtDiscountPer.Text = Math.Round(CDbl(txtDiscount.Text) * 100 / CDbl(txtTotalItems.Text), 2)
-        CalculateNetValue()
-        AutoVoucherNo.ShowDisplayPoleText(txtNetSalesValue.Text, EnableDisplayPole, PortName, BaudRate, EnableCharacterRestriction, NoOfCharacter, PortParity, DataBit, StopBit, showError, EnableNumericOnly, AmountPrefix, NoofLines, txtNetSalesValue.Text)
+        POSSales.CalculateItemTotal(Me)
     End Sub
 
-    ''' <summary>
-    ''' Net = total less discount, plus VAT and extra charge (each a rate of the discounted amount)
-    ''' unless prices include VAT. Tender starts at the net value.
-    ''' </summary>
     Private Sub CalculateNetValue()
-        If CDbl(txtTotalItems.Text) > 0 Then
-            txtLessDiscount.Text = Format(CDbl(txtTotalItems.Text) - CDbl(txtDiscount.Text), "Standard")
-            txtVAT.Text = Format(Val(txtVATPer.Text) * CDbl(txtLessDiscount.Text) / 100, "Standard")
-            txtExtraCharge.Text = Format(Val(txtExtraChargePer.Text) * CDbl(txtLessDiscount.Text) / 100, "Standard")
-            If frmParent.IncludeVATOnPrices = "No" Then
-                txtNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text) + CDbl(txtVAT.Text) + CDbl(txtExtraCharge.Text), "Standard")
-            Else
-                txtNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text), "Standard")
-            End If
-        Else
-            txtLessDiscount.Text = 0 : txtVAT.Text = 0 : txtExtraCharge.Text = 0 : txtNetSalesValue.Text = 0
-        End If
-        If SalesInvTransSource = "Proforma Invoice" Then Exit Sub
-        txtTender.Text = txtNetSalesValue.Text
-        txtChange.Text = 0
-        txtTotalPoints.Text = 0
-        txtTotalRewardPoints.Text = 0
-        For i = 0 To dgvSales.Rows.Count - 1
-            dgvSales.Rows(i).Cells("clmLoyaltyPoint").Value = 0.0
-            If frmParent.LoyaltyGlobalRule = "Yes" And frmParent.LoyaltyGlobalRuleMethod = "Percentage of Net Sales Value" Then
-                txtTotalPoints.Text = CDbl(frmParent.LoyaltyGlobalRuleValue) / 100 * CDbl(txtNetSalesValue.Text)
-                txtTotalRewardPoints.Text = CDbl(txtNetSalesValue.Text)
-                dgvSales.Rows(i).Cells("clmLoyaltyPoint").Value = CDbl(frmParent.LoyaltyGlobalRuleValue) / 100 * CDbl(txtNetSalesValue.Text) / dgvSales.Rows.Count
-            End If
-        Next
-        txtTotalPoints.Text = Format(CDbl(txtTotalPoints.Text), "Standard")
-        txtTotalRewardPoints.Text = Format(CDbl(txtTotalRewardPoints.Text), "Standard")
+        POSSales.CalculateNetValue(Me)
     End Sub
 
     Private Sub txtDiscountPer_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscountPer.Enter
@@ -447,16 +311,7 @@ Partial Public Class frmSalesContainer
     End Sub
 
     Private Sub txtDiscountPer_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscountPer.LostFocus
-        If ChangedDiscountPerValue & "" = txtDiscountPer.Text Then Exit Sub
-        If Not IsNumeric(txtDiscountPer.Text) OrElse CDbl(txtDiscountPer.Text) < 0 OrElse CDbl(txtDiscountPer.Text) > 100 Then
-            MsgBox("Discount Percentage must be a number from 0 to 100", MsgBoxStyle.Information, Me.Text)
-            txtDiscountPer.Text = ChangedDiscountPerValue
-            Exit Sub
-        End If
-        txtDiscount.Text = Math.Round(CDbl(txtDiscountPer.Text) * CDbl(txtTotalItems.Text) / 100, 2)
-        ChangedDiscountValue = txtDiscount.Text
-        ShareEqualDiscountOnItems()
-        CalculateNetValue()
+        POSSales.DiscountPerLostFocus(Me, AddressOf ShareEqualDiscountOnItems)
     End Sub
 
     Private Sub txtDiscount_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscount.Enter
@@ -464,32 +319,15 @@ Partial Public Class frmSalesContainer
     End Sub
 
     Private Sub txtDiscount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDiscount.LostFocus
-        If ChangedDiscountValue & "" = txtDiscount.Text Then Exit Sub
-        If Not IsNumeric(txtDiscount.Text) OrElse CDbl(txtDiscount.Text) < 0 OrElse CDbl(txtDiscount.Text) > CDbl(txtTotalItems.Text) Then
-            MsgBox("Discount must be a number from 0 to the Total Sales Items Value", MsgBoxStyle.Information, Me.Text)
-            txtDiscount.Text = ChangedDiscountValue
-            Exit Sub
-        End If
-        If CDbl(txtTotalItems.Text) <> 0 Then txtDiscountPer.Text = Math.Round(CDbl(txtDiscount.Text) * 100 / CDbl(txtTotalItems.Text), 2)
-        ShareEqualDiscountOnItems()
-        CalculateNetValue()
+        POSSales.DiscountLostFocus(Me, AddressOf ShareEqualDiscountOnItems)
     End Sub
 
     Private Sub txtVATPer_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVATPer.LostFocus
-        If Not IsNumeric(txtVATPer.Text) OrElse CDbl(txtVATPer.Text) < 0 Then
-            MsgBox("VAT Percentage must be a number not less than zero", MsgBoxStyle.Information, Me.Text)
-            txtVATPer.Text = Val(frmParent.POSDefaultVATPer & "")
-        End If
-        CalculateNetValue()
+        POSSales.VATPerLostFocus(Me)
     End Sub
 
     Private Sub txtVAT_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtVAT.LostFocus
-        If Not IsNumeric(txtVAT.Text) OrElse CDbl(txtVAT.Text) < 0 Then
-            MsgBox("VAT must be a number not less than zero", MsgBoxStyle.Information, Me.Text)
-            txtVAT.Text = 0
-        End If
-        If CDbl(txtLessDiscount.Text) <> 0 Then txtVATPer.Text = CDbl(txtVAT.Text) * 100 / CDbl(txtLessDiscount.Text)
-        CalculateNetValue()
+        POSSales.VATLostFocus(Me)
     End Sub
 
     Private Sub dgvSales_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSales.CellContentClick
