@@ -214,6 +214,29 @@ Module PostVouchers
     End Function
 
     ''' <summary>
+    ''' Opens the stock posting, class (system) and audit connections, each in its transaction, and
+    ''' the stock and class select connections, for a stock voucher form's save.
+    ''' </summary>
+    Friend Sub PostOpenStock()
+        frmParent.DBIndex = 3
+        StockPostCx()
+        frmParent.StockPostConn.Open()
+        frmParent.StockTx = frmParent.StockPostConn.BeginTransaction
+        DBStockPostTransactions()
+        StockSelectCx()
+        ClassSelectCx()
+        frmParent.DBIndex = 1
+        ClassCx()
+        frmParent.ClassConn.Open()
+        frmParent.ClassTx = frmParent.ClassConn.BeginTransaction
+        DBClassTransactions()
+        AudCx()
+        frmParent.AudConn.Open()
+        frmParent.AudTx = frmParent.AudConn.BeginTransaction
+        DBAudTransactions()
+    End Sub
+
+    ''' <summary>
     ''' Opens the GL posting, class (system) and audit connections, with the stock posting one when
     ''' WithStock, each in its transaction, for a voucher form's save.
     ''' </summary>

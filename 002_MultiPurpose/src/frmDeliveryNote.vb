@@ -336,22 +336,7 @@ Public Class frmDeliveryNote
             If MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Text) = vbCancel Then Exit Sub
         End If
         Try
-            frmParent.DBIndex = 3
-            DBCONN.StockPostCx()
-            frmParent.StockPostConn.Open()
-            frmParent.StockTx = frmParent.StockPostConn.BeginTransaction
-            DBCONN.DBStockPostTransactions()
-            DBCONN.StockSelectCx()
-            DBCONN.ClassSelectCx()
-            frmParent.DBIndex = 1
-            DBCONN.ClassCx()
-            frmParent.ClassConn.Open()
-            frmParent.ClassTx = frmParent.ClassConn.BeginTransaction
-            DBCONN.DBClassTransactions()
-            DBCONN.AudCx()
-            frmParent.AudConn.Open()
-            frmParent.AudTx = frmParent.AudConn.BeginTransaction
-            DBCONN.DBAudTransactions()
+            PostVouchers.PostOpenStock()
             If VarAction = "MODIFY" Or VarAction = "DELETE" Then DeleteData()
             If VarAction = "ADD" Then
                 AutoVoucherNo.ValidateVoucherNumber("DeliveryNote", "VoucherNumber", txtDeliveryNoteNumber.Text, "LastDelNoteNumber", ErrorInd, Prefix, "Y", Text, "Delivery Note", frmParent.MaxVoucherNo, 3, "Yes")
