@@ -32,10 +32,13 @@ Public Class SchoolTests
         Raise(Box, "OnSelectionChangeCommitted", EventArgs.Empty)
     End Sub
 
-    ''' <summary>Logged in, the school module configured by its first-use window (defaults saved), two classes and two subjects.</summary>
-    Private Shared Sub School()
+    ''' <summary>Logged in, the school module configured by its first-use window (defaults saved, with ResultFormat), two classes and two subjects.</summary>
+    Private Shared Sub School(Optional ByVal ResultFormat As String = "Standard")
         LoggedIn()
-        Dialogs("frmSchoolFirstUse") = Sub(f) Click(DirectCast(f, frmSchoolFirstUse).btnSave)
+        Dialogs("frmSchoolFirstUse") = Sub(f)
+                                           DirectCast(f, frmSchoolFirstUse).cmbResultFormat.SelectedItem = ResultFormat
+                                           Click(DirectCast(f, frmSchoolFirstUse).btnSave)
+                                       End Sub
         Click(Forms.frmParent.PicSchool)
         For Each e In {"Student Class|JSS1|JSS 1", "Student Class|JSS2|JSS 2", "Subjects|MTH|Mathematics", "Subjects|ENG|English"}
             Dim p = e.Split("|"c)
@@ -48,13 +51,9 @@ Public Class SchoolTests
              "values('01',?,?,'Ada','',?,'',0,'2012-05-01 00:00:00','2024-09-01 00:00:00','Female','Present','')", No, Surname, StudentClass)
     End Sub
 
-    ''' <summary>The user may record JSS1's scores; grades A 70-100, B 60-69, C 50-59, F 0-49 (nothing in the program maintains these).</summary>
+    ''' <summary>The user may record JSS1's scores (as frmLinkUIDToClass links them); first use gave the grades A 70-100, B 60-69, C 50-59, D 45-49, E 40-44, F 0-39.</summary>
     Private Shared Sub ScoreRules()
         Exec("insert into LinkUIDToClass values('01','Admin','JSS1')")
-        For Each g In {"A|70|100", "B|60|69.99", "C|50|59.99", "F|0|49.99"}
-            Dim p = g.Split("|"c)
-            Exec("insert into ScoreGrade values('01','Full',?,?,?)", p(0), CDbl(p(1)), CDbl(p(2)))
-        Next
     End Sub
 
     ''' <summary>Records the first term's marks of Subject for JSS1 in frmRecordScores: (StudentNo, CA, Exam) triples.</summary>
@@ -174,7 +173,7 @@ Public Class SchoolTests
                 Assert.Equal({"STU1", "STU2"}, Forms.frmRecordScores.dgvScores.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("clmStudentNo").Value))
                 RecordScores("ENG", "STU1", 20, 45, "STU2", 10, 30)
                 Assert.Equal({"Students Scores Recorded Successfully", "Students Scores Recorded Successfully"}, Messages)
-                Assert.Equal({"STU1 MTH 85.0 A", "STU1 ENG 65.0 B", "STU2 MTH 55.0 C", "STU2 ENG 40.0 F"},
+                Assert.Equal({"STU1 MTH 85.0 A", "STU1 ENG 65.0 B", "STU2 MTH 55.0 C", "STU2 ENG 40.0 E"},
                              Column("select StudentNo||' '||subjects||' '||(CAScore+ExamScore)||' '||Grades from Scores where AcademicSession=? and StudentClass='JSS1' and Term='1ST' order by StudentNo, subjects desc", Now.Year.ToString()))
                 Assert.Equal({"STU1 75.0", "STU2 47.5"}, Column("select StudentNo||' '||StudentAverageScore from AverageScore where StudentClass='JSS1' and Term='1ST' order by StudentNo"))
             End Sub)
@@ -202,6 +201,48 @@ Public Class SchoolTests
                 Messages.Clear()
                 RecordScores("MTH", "STU1", 15, 20)
                 Assert.Equal({"STU1 70.0"}, Column("select StudentNo||' '||StudentAverageScore from AverageScore"))
+            End Sub)
+    End Sub
+
+    ' J97 from the school menu: Link Users to Classes ticks the classes of a user, who may then record their scores; they
+    ' are graded by the grades that first use gives.
+    <Fact>
+    Public Sub LinkedClassIsScoredWithTheDefaultGrades()
+        Run(Sub()
+                School()
+                Student("STU1", "Bello", "JSS1")
+                Menu(Forms.frmSchoolMenu.mnLinkUID)
+                Dim L = Forms.frmLinkUIDToClass
+                Pick(L.cmbUser, "Admin")
+                L.clbClasses.SetItemChecked(0, True)
+                Click(L.btnSave)
+                Assert.Equal({"Admin JSS1"}, Column("select UserID||' '||ClassCode from LinkUIDToClass"))
+                Messages.Clear()
+                RecordScores("MTH", "STU1", 25, 42)
+                Assert.Equal({"Students Scores Recorded Successfully"}, Messages)
+                Assert.Equal({"67.0 B"}, Column("select (CAScore+ExamScore)||' '||Grades from Scores"))
+            End Sub)
+    End Sub
+
+    ' J98 in the Greenland format chosen at first use, with a student who has no date of birth (as an Excel load leaves
+    ' him): the screen offers that format and its report cards come out.
+    <Fact>
+    Public Sub GreenlandResultsTakeAStudentWithoutBirthDate()
+        Run(Sub()
+                School("Greenland")
+                ScoreRules()
+                Student("STU1", "Bello", "JSS1") : Student("STU2", "Ade", "JSS1")
+                Exec("update Students set DateOfBirth=null where StudentNo='STU2'")
+                RecordScores("MTH", "STU1", 25, 60, "STU2", 20, 35)
+                Messages.Clear()
+                Menu(Forms.frmSchoolMenu.mnGenResult)
+                Dim F = Forms.frmStudentResult
+                Assert.Equal("Greenland", F.cmbResultFormat.SelectedItem)
+                F.cmbAcademicSession.SelectedValue = Now.Year.ToString() : F.cmbClass.SelectedValue = "JSS1" : F.cmbTerm.SelectedItem = "1ST"
+                Press(F.tbrProcess)
+                Assert.Empty(Messages)
+                Assert.IsType(Of RSGreenLand)(Forms.frmStudentResultRpt.CrystalReportViewer1.ReportSource)
+                Assert.Equal({"STU1 " & (Now.Year - 2012), "STU2 "}, F.ds2.Tables("RptResultHeading").Rows.Cast(Of DataRow).Select(Function(r) r("admin_no") & " " & r("Age")).OrderBy(Function(x) x))
             End Sub)
     End Sub
 

@@ -145,6 +145,10 @@ Public Class frmSchoolFirstUse
         For I = 0 To dgvInvoiceItems.Rows.Count - 2
             DBCONN.DBTransQuery2("insert into InvoiceListFormat values('" & frmParent.CoyCode & "', " & "'" & dgvInvoiceItems.Rows(I).Cells("clmSN").Value & "','" & Replace(CStr(dgvInvoiceItems.Rows(I).Cells("clmDesc").Value), "'", "''") & "', " & "'" & dgvInvoiceItems.Rows(I).Cells("clmQty").Value & "','" & CDbl(dgvInvoiceItems.Rows(I).Cells("clmUnitCost").Value) & "' )")
         Next
+        ' Default grades of the scores (ScoreGrade, read by frmRecordScores and frmStudentResult).
+        For Each Grade In {"A|70|100", "B|60|69.99", "C|50|59.99", "D|45|49.99", "E|40|44.99", "F|0|39.99"}
+            DBCONN.NewCommand("insert into ScoreGrade(CompanyCode,TermMode,GradePrefix,ScoreFrom,ScoreTo) values(?,'Full',?,?,?)", frmParent.Conn2, frmParent.Tx2, frmParent.CoyCode & "", Split(Grade, "|")(0), CDbl(Split(Grade, "|")(1)), CDbl(Split(Grade, "|")(2))).ExecuteNonQuery()
+        Next
         DBCONN.DBTransQuery("insert into AutoUpdate values('" & frmParent.LastUpdateDateSchool & "','School Module')")
         ' Any session entry with the same code is removed first, so repeated saves leave only one
         ' entry.

@@ -20,6 +20,7 @@ Partial Class frmSchoolMenu
         Me.mnSettings = New System.Windows.Forms.ToolStripMenuItem
         Me.mnEntriesDef = New System.Windows.Forms.ToolStripMenuItem
         Me.mnParameters = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnLinkUID = New System.Windows.Forms.ToolStripMenuItem
         Me.mnClose = New System.Windows.Forms.ToolStripMenuItem
         Me.mnSchool = New System.Windows.Forms.ToolStripMenuItem
         Me.mnStudentMgt = New System.Windows.Forms.ToolStripMenuItem
@@ -46,7 +47,7 @@ Partial Class frmSchoolMenu
         '
         'mnSettings
         '
-        Me.mnSettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnEntriesDef, Me.mnParameters, Me.mnClose})
+        Me.mnSettings.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnEntriesDef, Me.mnParameters, Me.mnLinkUID, Me.mnClose})
         Me.mnSettings.Name = "mnSettings"
         Me.mnSettings.Text = "Settings"
         '
@@ -61,6 +62,12 @@ Partial Class frmSchoolMenu
         Me.mnParameters.Name = "mnParameters"
         Me.mnParameters.Size = New System.Drawing.Size(260, 22)
         Me.mnParameters.Text = "School Parameters"
+        '
+        'mnLinkUID
+        '
+        Me.mnLinkUID.Name = "mnLinkUID"
+        Me.mnLinkUID.Size = New System.Drawing.Size(260, 22)
+        Me.mnLinkUID.Text = "Link Users to Classes"
         '
         'mnClose
         '
@@ -154,6 +161,7 @@ Partial Class frmSchoolMenu
     Friend WithEvents mnSettings As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnEntriesDef As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnParameters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnLinkUID As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnClose As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnSchool As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnStudentMgt As System.Windows.Forms.ToolStripMenuItem

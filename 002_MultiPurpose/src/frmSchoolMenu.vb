@@ -102,6 +102,13 @@ Public Class frmSchoolMenu
         frmSystemParameters.Owner = Me
         frmSystemParameters.Show()
     End Sub
+
+    Private Sub mnLinkUID_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnLinkUID.Click
+        If frmParent.SchoolSettingsLinkUID <> 1 Then Denied() : Exit Sub
+        frmLinkUIDToClass.Close()
+        frmLinkUIDToClass.Owner = Me
+        frmLinkUIDToClass.Show()
+    End Sub
 #End Region
 
 #Region "School"

@@ -139,7 +139,7 @@ Partial Class frmStudentResult
         '
         Me.cmbResultFormat.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbResultFormat.FormattingEnabled = True
-        Me.cmbResultFormat.Items.AddRange(New Object() {"Standard", "Galtevo", "Classic 1", "Classic 1 CA"})
+        Me.cmbResultFormat.Items.AddRange(New Object() {"Standard", "Greenland", "Classic 1", "Classic 1 CA"})
         Me.cmbResultFormat.Location = New System.Drawing.Point(107, 136)
         Me.cmbResultFormat.Name = "cmbResultFormat"
         Me.cmbResultFormat.Size = New System.Drawing.Size(156, 21)

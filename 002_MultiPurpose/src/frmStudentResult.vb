@@ -208,7 +208,7 @@ Public Class frmStudentResult
     End Sub
     Private Sub CompleteResult(ByVal count, ByVal StudentNo, ByVal StudentName, ByRef ErrorInd)
         Dim RequiredRecords = 0
-        If cmbResultFormat.SelectedItem = "Standard" Or cmbResultFormat.SelectedItem = "Customised" Or cmbResultFormat.SelectedItem = "Galtevo" Or cmbResultFormat.SelectedItem = "Classic 1" Or cmbResultFormat.SelectedItem = "Classic 1 CA" Then
+        If cmbResultFormat.SelectedItem = "Standard" Or cmbResultFormat.SelectedItem = "Customised" Or cmbResultFormat.SelectedItem = "Greenland" Or cmbResultFormat.SelectedItem = "Classic 1" Or cmbResultFormat.SelectedItem = "Classic 1 CA" Then
             RequiredRecords = 17
         End If
         If count > RequiredRecords Then
@@ -276,8 +276,10 @@ Public Class frmStudentResult
                         If DrRows.GetUpperBound(0) >= 0 Then
                             StudNo = DrRows(0)("Surname") & " " & DrRows(0)("FirstName") & " " & DrRows(0)("OtherName")
                             Dim BirthDate
-                            BirthDate = Format(DrRows(0)("DateOfBirth"), "dd/MMM/yyyy")
-                            Age = DateDiff(DateInterval.Year, CDate(BirthDate), CDate(frmParent.lblSysDate.Text))
+                            If IsDate(DrRows(0)("DateOfBirth")) Then
+                                BirthDate = Format(DrRows(0)("DateOfBirth"), "dd/MMM/yyyy")
+                                Age = DateDiff(DateInterval.Year, CDate(BirthDate), CDate(frmParent.lblSysDate.Text))
+                            End If
                             sex = DrRows(0)("Sex")
                             If Not IsDBNull(DrRows(0)("StudentPicture")) Then
                                 SignatureImage = DrRows(0)("StudentPicture")
@@ -351,8 +353,8 @@ Public Class frmStudentResult
                     If cmbResultFormat.SelectedItem = "Standard" Then
                         ResultSource = "Standard"
                     End If
-                    If cmbResultFormat.SelectedItem = "Galtevo" Then
-                        ResultSource = "Galtevo"
+                    If cmbResultFormat.SelectedItem = "Greenland" Then
+                        ResultSource = "Greenland"
                     End If
                     If cmbResultFormat.SelectedItem = "Classic 1" Then
                         ResultSource = "Classic 1"
