@@ -397,6 +397,25 @@ Public Class GLTests
             End Sub)
     End Sub
 
+    ' J29: the bank is saved with the GL account picked by its name in the (sorted) list.
+    <Fact>
+    Public Sub BankSavesTheGLAccountPickedInItsList()
+        Run(Sub()
+                GLMenu(Function(m) m.mnBankMgt)
+                Dim f = Forms.frmBankMgt
+                f.txtBankCode.Text = "B1"
+                Leave(f.txtBankCode)
+                f.txtBankName.Text = "First Bank"
+                f.txtBankAcctNo.Text = "0123456789"
+                Commit(f.cmbAcctType, "Current")
+                Commit(f.cmbCaption, "Cheque Number")
+                Commit(f.cmbGlAccount, f.cmbGlAccount.Items.Cast(Of DataRowView).First(Function(r) r("AcctCode") = "1101"))
+                Click(f.btnAction)
+                TakeMessages("Bank Account Added Successfully")
+                Assert.Equal({"B1 1101"}, Text("select BankCode,GLAccountCode from GLBanks"))
+            End Sub)
+    End Sub
+
     ' J30: a cash account is saved with its GL account and offered to payments in cash.
     <Fact>
     Public Sub CashManagementAddsACashAccountPaymentsOffer()

@@ -18,6 +18,27 @@ Public Class FormDesign
         ' Each call adds another handler, so calling this twice for one form paints the gradient
         ' twice.
         AddHandler Formname.Paint, AddressOf Formname_Paint
+        UnsortBoundLists(Formname)
+    End Sub
+    ''' <summary>
+    ''' A sorted combo box that has or gets a DataSource keeps its data's order (the queries order
+    ''' it): Mono sorts the items it shows while SelectedValue follows the data's order, so the
+    ''' value saved would be another record's. Lists of plain items keep sorting.
+    ''' </summary>
+    Public Shared Sub UnsortBoundLists(ByVal Parent As Control)
+        For Each C As Control In Parent.Controls
+            UnsortBoundLists(C)
+            Dim Box As ComboBox = TryCast(C, ComboBox)
+            If Box Is Nothing OrElse Not Box.Sorted Then Continue For
+            AddHandler Box.DataSourceChanged, AddressOf UnsortBoundList
+            If Box.DataSource Is Nothing Then Continue For
+            ' Bound already: its items are filled again in the data's order, at the data's position.
+            Dim Data As CurrencyManager = Box.BindingContext(Box.DataSource)
+            UnsortBoundList(Box, Nothing) : Data.Refresh() : Box.SelectedIndex = Data.Position
+        Next
+    End Sub
+    Private Shared Sub UnsortBoundList(ByVal sender As Object, ByVal e As EventArgs)
+        If sender.DataSource IsNot Nothing Then sender.Sorted = False
     End Sub
     Public Shared Sub Formname_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         ' Any template not listed below keeps this LightSteelBlue default.
