@@ -30,11 +30,8 @@ Public Class FormDesign
             UnsortBoundLists(C)
             Dim Box As ComboBox = TryCast(C, ComboBox)
             If Box Is Nothing OrElse Not Box.Sorted Then Continue For
+            ' Every form's Load calls formProperties before it binds its lists.
             AddHandler Box.DataSourceChanged, AddressOf UnsortBoundList
-            If Box.DataSource Is Nothing Then Continue For
-            ' Bound already: its items are filled again in the data's order, at the data's position.
-            Dim Data As CurrencyManager = Box.BindingContext(Box.DataSource)
-            UnsortBoundList(Box, Nothing) : Data.Refresh() : Box.SelectedIndex = Data.Position
         Next
     End Sub
     Private Shared Sub UnsortBoundList(ByVal sender As Object, ByVal e As EventArgs)
