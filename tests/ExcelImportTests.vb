@@ -48,6 +48,18 @@ Public Class ExcelImportTests
         Return t.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Owner)
     End Function
 
+    ' The file dialog answered as a user does: the folder typed and opened (the dialog starts in the last folder it
+    ' showed, which may be gone), then the file name items.xlsx typed and opened.
+    Private Shared Sub PickItemsBook()
+        Dialogs("DialogForm") = Sub(d)
+                                    Dim Owner = Field(d, "owner")
+                                    For Each Name In {Folder, "items.xlsx"}
+                                        DirectCast(Field(Owner, "fileNameComboBox"), ComboBox).Text = Name
+                                        Click(DirectCast(Field(Owner, "openSaveButton"), Button))
+                                    Next
+                                End Sub
+    End Sub
+
     ' J46 (Excel load): two items in a workbook go into StockItems under the company, with one audit row; the
     ' file name and preview are shown and the window closes with the count.
     <Fact>
@@ -58,15 +70,7 @@ Public Class ExcelImportTests
                 WriteWorkbook(Book, {"ItemCode", "StockDesc", "ItemType", "UnitOfMeasure", "BulkRetFactor", "UnitPrice"},
                               {"X001", "Rice 50kg", "Merchandise", "BAG", 1, 45000}, {"X002", "Beans & Peas", "Merchandise", "BAG", 1, 38000.5})
                 Dim Preview As Integer = -1, FileShown As String = Nothing
-                ' The file dialog answered as a user does: the folder typed and opened (the dialog starts in the
-                ' last folder it showed, which may be gone), then the file name typed and opened.
-                Dialogs("DialogForm") = Sub(d)
-                                            Dim Owner = Field(d, "owner")
-                                            For Each Name In {Folder, "items.xlsx"}
-                                                DirectCast(Field(Owner, "fileNameComboBox"), ComboBox).Text = Name
-                                                Click(DirectCast(Field(Owner, "openSaveButton"), Button))
-                                            Next
-                                        End Sub
+                PickItemsBook()
                 Dialogs("frmLoadExcel") = Sub(f)
                                               Dim x = DirectCast(f, frmLoadExcel)
                                               Click(x.btnBrowse)
@@ -87,6 +91,25 @@ Public Class ExcelImportTests
                              Items.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray())
                 Dim Audit = Rows(Db, "select UserId,OpMode,TransMemo from GlStatement where TransSource='Stock Item Excel Load'").Rows
                 Assert.Equal({"Admin", "Loaded 2 rows into StockItems", "File=" & Book}, Audit.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CStr(v)).ToArray())
+            End Sub)
+    End Sub
+
+    ' J46 (Excel load): the demo plan's limit of 25 stock items holds for a workbook too: 26 items are refused, none loaded.
+    <Fact>
+    Public Sub ExcelLoadKeepsTheDemoLimitOfStockItems()
+        Run(Sub()
+                LoggedIn()
+                WriteWorkbook(Path.Combine(Folder, "items.xlsx"), {New Object() {"ItemCode", "StockDesc"}}.Concat(Enumerable.Range(1, 26).Select(Function(i) New Object() {"X" & i, "Item " & i})).ToArray())
+                PickItemsBook()
+                Dialogs("frmLoadExcel") = Sub(f)
+                                              Dim x = DirectCast(f, frmLoadExcel)
+                                              Click(x.btnBrowse) : Click(x.btnLoad) : Click(x.btnClose)
+                                          End Sub
+                Click(Forms.frmParent.PicInventory)
+                Forms.frmInventoryMenu.mnStockItem.PerformClick()
+                Raise(Forms.frmStockItem.LinkLoad, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Forms.frmStockItem.LinkLoad.Links(0)))
+                Assert.Equal({"Maximum number of Stock Items allowed in the system for the PLAN purchased is 25. You cannot register more than 25 Stock Items"}, Messages.ToArray())
+                Assert.Equal(0L, Rows(Db, "select count(*) from StockItems").Rows(0)(0))
             End Sub)
     End Sub
 

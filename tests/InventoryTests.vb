@@ -365,6 +365,25 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
+    ' J54: the brand restriction of the user who logs in narrows the stock items that the windows offer to that brand.
+    <Fact>
+    Public Sub BrandRestrictionNarrowsTheItemsAtLogin()
+        Run(Sub()
+                Dim m = Menu()
+                Rows(Db, "insert into Entries values('01','Item Brand','BR1','Brand One','','','')")
+                Rows(Db, "insert into StockItems(CompanyCode,ItemCode,StockDesc,UnitOfMeasure,ItemBrand) values('01','A001','Apple Juice','CARTON','BR1'),('01','B001','Bread','LOAF','')")
+                m.mnEnableBrand.PerformClick()
+                Forms.frmEnableBrand.dgvBrand.Rows(0).Cells("clmBrand").Value = "BR1"
+                Press(Forms.frmEnableBrand.tbrSave)
+                Click(Forms.frmParent.PicLogout)
+                Login("Admin", AdminPassword)
+                Click(Forms.frmParent.PicInventory)
+                Forms.frmInventoryMenu.mnGoodsReceived.PerformClick()
+                Dim Offered = DirectCast(Forms.frmGoodsReceived.clmStockItem.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ItemCode")))
+                Assert.Equal({"A001", "New", ""}, Offered)
+            End Sub)
+    End Sub
+
     ' J55: the level reports list the items of a location whose balance is past the level (in whole units).
     <Fact>
     Public Sub LevelReportsListTheItemsPastTheirLevels()

@@ -13,8 +13,8 @@ Module DepreciationPosting
     Private DepConnSystem, DepConnGL, DepConnFA As String
 
     ''' <summary>
-    ''' After a login: reads the FA depreciation settings and the last posting date into frmParent
-    ''' and keeps what PostDepreciations needs.
+    ''' After a login and as frmAssetMgt opens: reads the FA depreciation settings and the last
+    ''' posting date into frmParent and keeps what PostDepreciations needs.
     ''' </summary>
     Public Sub PostDepreciationsVariables()
         DepReady = False

@@ -11,6 +11,7 @@ Public Class frmAssetMgt
                 Me.Close()
             End If
 
+            PostDepreciationsVariables()
             If frmParent.ModuleGL = 1 Then
                 If frmParent.DepreciationAccount = "" Then
                     MsgBox("Please Select Depreciation Account, to select Depreciation Account, goto Settings >> Asset Parameters", MsgBoxStyle.Information, Me.Text)

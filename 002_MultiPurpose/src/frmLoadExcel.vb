@@ -109,6 +109,10 @@ Public Class frmLoadExcel
         Dim Opened As Boolean = False
         Try
             Conn.Open()
+            ' The plan's limit on stock items (0: none) holds for the items of the sheet too, as frmStockItem's does for one.
+            If TableName = "StockItems" AndAlso frmParent.MaxStockNo <> 0 AndAlso NewCommand("select count(CompanyCode) from StockItems where CompanyCode=?", Conn, Nothing, frmParent.CoyCode & "").ExecuteScalar() + Sheet.Rows.Count > frmParent.MaxStockNo Then
+                Throw New Exception("Maximum number of Stock Items allowed in the system for the PLAN purchased is " & frmParent.MaxStockNo & ". You cannot register more than " & frmParent.MaxStockNo & " Stock Items")
+            End If
             Tx = Conn.BeginTransaction()
             frmParent.DBIndex = 1
             AudCx()
@@ -128,6 +132,17 @@ Public Class frmLoadExcel
                 ProgressBar1.Value = i
             Next
             ProgressBar1.Visible = False
+            If TableName = "Students" Then
+                ' The last student number moves past the numbers loaded (the prefix and a counter), as frmStudentMgt's save moves it.
+                Dim Prefix As Object = "", NextNo As Object = ""
+                NextNumber("LastStudentNo", "StudentPrefix", NextNo, Prefix)
+                Dim LastNo As Long = CLng(Mid(NextNo, Len(Prefix) + 1)) - 1
+                For Each Row As DataRow In Sheet.Rows
+                    Dim Counter As String = Mid(Row("StudentNo") & "", Len(Prefix) + 1)
+                    If (Row("StudentNo") & "").StartsWith(Prefix, StringComparison.OrdinalIgnoreCase) AndAlso Counter <> "" AndAlso Counter.All(AddressOf Char.IsDigit) Then LastNo = Math.Max(LastNo, CLng(Counter))
+                Next
+                PostExec(frmParent.AudConn, frmParent.AudTx, "update SystemParameters set ParamValue=? where CompanyCode=? and FieldName='LastStudentNo'", CStr(LastNo), frmParent.CoyCode & "")
+            End If
             AuditTransaction(ProgramSource & " Excel Load", "Loaded " & Sheet.Rows.Count & " rows into " & TableName, "File=" & txtFile.Text)
             Tx.Commit()
             frmParent.AudTx.Commit()

@@ -117,6 +117,10 @@ Partial Public Class frmLogin
         frmParent.UserSalesLocation = frmParent.display("UserSalesLocation")
         frmParent.Conn.Close()
         frmParent.UID = txtID.Text
+        ' The brand the user is restricted to (frmEnableBrand's BandRestrict row; none or blank: all brands).
+        frmParent.Conn.Open()
+        frmParent.ItemBrandFilter = ParamTable(frmParent.Conn, "select ItemBrand from BandRestrict where CompanyCode=? and UserId=?", frmParent.CoyCode & "", frmParent.UID & "").Rows.Cast(Of DataRow).Select(Function(r) r("ItemBrand") & "").FirstOrDefault() & ""
+        frmParent.Conn.Close()
         ' The main window's button panel is enabled below for any user type, but only Admin,
         ' Auditor and User get a permission routine.
         If frmParent.Usertype = "Admin" Then Call AdminPermission()

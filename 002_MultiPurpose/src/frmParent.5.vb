@@ -43,6 +43,7 @@ Partial Public Class frmParent
         If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\MPdll.dll") = False Then
 
             frmFlexActivate.ShowDialog()
+            frmFlexActivate.Dispose()
 
         End If
 

@@ -8,6 +8,7 @@ Partial Public Class frmStockItem
     ''' rights.
     ''' </summary>
     Private Sub RetrieveData()
+        txtItemCode.Tag = txtItemCode.Text
         frmParent.DBIndex = 3
         DBCONN.Cx()
 

@@ -165,11 +165,12 @@ Partial Public Class frmStockItem
     End Sub
 
     ''' <summary>
-    ''' Leaving the code box loads that item, or prepares a new one, discarding unsaved edits.
+    ''' Leaving the code box with another code than the one loaded (RetrieveData keeps it in Tag)
+    ''' loads that item, or prepares a new one, discarding unsaved edits.
     ''' </summary>
     Private Sub txtItemCode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtItemCode.LostFocus
         Try
-            If txtItemCode.Text = "" Then Exit Sub
+            If txtItemCode.Text = "" Or txtItemCode.Text = txtItemCode.Tag Then Exit Sub
             ClearControls()
             RetrieveData()
         Catch ex As Exception
