@@ -649,6 +649,23 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' J74: reposting the sales leaves the invoices' ledger lines in place.
+    <Fact>
+    Public Sub RepostKeepsTheLedgerLinesOfTheInvoices()
+        Run(Sub()
+                Dim M = Menu("Classic", GLParams.Split("|"c))
+                GLAccounts()
+                ClassicSale(M)
+                ClassicInvoice(M, "100")
+                Dim Ledger = Function() Values("select AccountNumber,DebitCredit,TransAmount from GLTransactions where TransSource='Invoice' order by AccountNumber,DebitCredit,TransAmount")
+                Dim Posted = Ledger()
+                Assert.NotEmpty(Posted)
+                M.mnRepostSales.PerformClick()
+                Click(Forms.frmRepostPOSSales.btnProcess)
+                Assert.Equal(Posted, Ledger())
+            End Sub)
+    End Sub
+
     ' J75: the invoice report lists every invoice with its status; the outstanding list keeps only those not fully paid.
     <Fact>
     Public Sub InvoiceReportAndOutstandingInvoices()

@@ -213,6 +213,25 @@ Public Class frmPayments
         e.ThrowException = False
     End Sub
 
+    ' "--New GL Account--" in the account column opens GL accounts, as in the journal voucher.
+    Private Sub dgvPayments_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgvPayments.EditingControlShowing
+        Dim comboBox As ComboBox = TryCast(e.Control, ComboBox)
+        If comboBox Is Nothing Then Exit Sub
+        RemoveHandler comboBox.SelectionChangeCommitted, AddressOf clmGLAccount_SelectionChangeCommitted
+        AddHandler comboBox.SelectionChangeCommitted, AddressOf clmGLAccount_SelectionChangeCommitted
+    End Sub
+
+    Private Sub clmGLAccount_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs)
+        Dim ComboBox As ComboBox = sender
+        Dim ErrMsg As Object = ""
+        If ComboBox.SelectedValue & "" <> "New" Then Exit Sub
+        AutoAddCodes.GLAccounts(ComboBox, ErrMsg, cmbCurrency.SelectedValue, "", "Grid")
+        If ErrMsg <> "" Then MsgBox(ErrMsg, MsgBoxStyle.Information, Me.Text) : Exit Sub
+        clmGlAccount.DataSource = frmParent.GLDs.Tables(0)
+        ComboBox.DataSource = frmParent.GLDs.Tables(0)
+        ComboBox.SelectedValue = frmParent.ComboBoxReturnedValue
+    End Sub
+
     Private Function ItemRows() As List(Of DataGridViewRow)
         Return PostGridRows(dgvPayments)
     End Function

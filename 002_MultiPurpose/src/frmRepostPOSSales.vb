@@ -130,10 +130,10 @@ Public Class frmRepostPOSSales
                 Call LoadDataSets.StockItemGroup("LOAD")
                 Call LoadDataSets.POSPaymentMode()
 
-                ' Earlier Invoice and Sales postings for this company and year are deleted inside
-                ' GLTx, so they come back if the Catch below rolls back.
+                ' Earlier Sales postings for this company and year are deleted inside GLTx, so they
+                ' come back if the Catch below rolls back; the loop reposts only sales, so invoice postings stay.
                 DBGLPostTransQuery("delete from GLTransactions where CompanyCode='" & CoyCodeSql & "' " & _
-                                "and AcctYear='" & AcctYearSql & "' and (TransSource='Invoice' or TransSource='Sales')")
+                                "and AcctYear='" & AcctYearSql & "' and TransSource='Sales'")
 
                 ProgressBar1.Visible = True
                 ProgressBar1.Maximum = DS.Tables(0).Rows.Count

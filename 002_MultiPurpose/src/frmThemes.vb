@@ -30,9 +30,10 @@ Public Class frmThemes
                 data.Close()
             End Try
             frmParent.SystemTemplate = cmbTheme.SelectedItem & ""
-            ' Open windows take the new colours at once; the rest get them when they open.
+            ' Open windows take the new colours at once, but the main window, which FormDesign
+            ' never styled, keeps its own; the rest get them when they open.
             For Each f As Form In Application.OpenForms
-                FormDesign.ControlProperties(f)
+                If f IsNot frmParent Then FormDesign.ControlProperties(f)
                 f.Invalidate(True)
             Next
             MsgBox("Theme Changed Successfully", MsgBoxStyle.Information, Me.Text)

@@ -32,6 +32,14 @@ Public Class frmWeightBridgeSettings
         End Try
     End Sub
 
+    Private Sub cmbMaterialGroup_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMaterialGroup.SelectionChangeCommitted
+        If cmbMaterialGroup.SelectedValue & "" = "New" Then
+            Dim Msg = ""
+            AutoAddCodes.StocItemGroup(cmbMaterialGroup, Msg, frmParent.WeightBridgeSettingsEntDefDAT)
+            If Msg <> "" Then MsgBox(Msg, MsgBoxStyle.Information, Me.Text)
+        End If
+    End Sub
+
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
