@@ -18,7 +18,75 @@ Public Class FormDesign
         ' Each call adds another handler, so calling this twice for one form paints the gradient
         ' twice.
         AddHandler Formname.Paint, AddressOf Formname_Paint
+        GridBehaviour(Formname)
     End Sub
+    ''' <summary>
+    ''' Gives the grids of a form (nested ones too), under Mono, the DataGridView behaviour of .NET that the forms
+    ''' rely on: RowValidating and RowValidated are raised when the user leaves a row (for another row, once the
+    ''' move is done, with the row left made current again while they run; Cancel keeps the user there) or leaves
+    ''' the grid; a drop-down cell keeps the ValueMember of the item picked and shows its DisplayMember; a row made
+    ''' before the column got its list gets that list when its drop-down opens.
+    ''' </summary>
+    Public Shared Sub GridBehaviour(ByVal Parent As Control)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        For Each Child As Control In Parent.Controls
+            If TypeOf Child Is DataGridView Then MonoGrid(Child) Else GridBehaviour(Child)
+        Next
+    End Sub
+    Private Shared Sub MonoGrid(ByVal Grid As DataGridView)
+        Dim Row As Integer = -1, Busy As Boolean, Pending As Boolean, Shown As Object = Nothing
+        Dim Validate = Function() As Boolean
+                           Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
+                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
+                           If Not e.Cancel Then GetType(DataGridView).GetMethod("OnRowValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex)})
+                           Return e.Cancel
+                       End Function
+        AddHandler Grid.CurrentCellChanged, Sub(s, e)
+                                                If Busy OrElse Pending OrElse Grid.CurrentCell Is Nothing Then Exit Sub
+                                                Pending = True
+                                                Grid.BeginInvoke(New MethodInvoker(Sub()
+                                                                                       Pending = False
+                                                                                       If Grid.CurrentCell Is Nothing Then Exit Sub
+                                                                                       Dim Target = Grid.CurrentCell
+                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Target.RowIndex Then
+                                                                                           Busy = True
+                                                                                           Grid.CurrentCell = Grid.Rows(Row).Cells(Target.ColumnIndex)
+                                                                                           If Not Validate() AndAlso Target.RowIndex >= 0 Then Grid.CurrentCell = Target
+                                                                                           Busy = False
+                                                                                       End If
+                                                                                       Row = Grid.CurrentCell.RowIndex
+                                                                                   End Sub))
+                                            End Sub
+        AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
+        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing Then Validate()
+        AddHandler Grid.CellBeginEdit, Sub(s, e)
+                                           Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+                                           If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
+                                       End Sub
+        AddHandler Grid.CellValidating, Sub(s, e) Shown = e.FormattedValue
+        AddHandler Grid.CellEndEdit, Sub(s, e)
+                                         Dim Value = ListItem(Grid, e.ColumnIndex, Shown, True)
+                                         If Value IsNot Nothing Then Grid.CurrentCell.Value = Value
+                                     End Sub
+        AddHandler Grid.CellFormatting, Sub(s, e)
+                                            Dim Text = ListItem(Grid, e.ColumnIndex, e.Value, False)
+                                            If Text IsNot Nothing Then e.Value = Text : e.FormattingApplied = True
+                                        End Sub
+    End Sub
+    ''' <summary>
+    ''' In the list of a drop-down column: the value of the item shown as Value (Back), else the text shown for the
+    ''' item whose value is Value; Nothing when no item matches.
+    ''' </summary>
+    Private Shared Function ListItem(ByVal Grid As DataGridView, ByVal Column As Integer, ByVal Value As Object, ByVal Back As Boolean) As Object
+        Dim Combo = TryCast(Grid.Columns(Column), DataGridViewComboBoxColumn)
+        If Combo Is Nothing OrElse Combo.DataSource Is Nothing OrElse Combo.ValueMember = "" OrElse Value & "" = "" Then Return Nothing
+        Dim List = CType(Grid.BindingContext(Combo.DataSource), CurrencyManager)
+        Dim Text = List.GetItemProperties()(Combo.DisplayMember), Kept = List.GetItemProperties()(Combo.ValueMember)
+        For Each Item In List.List
+            If If(Back, Text, Kept).GetValue(Item) & "" = Value & "" Then Return If(Back, Kept, Text).GetValue(Item)
+        Next
+        Return Nothing
+    End Function
     Public Shared Sub Formname_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         ' Any template not listed below keeps this LightSteelBlue default.
         Dim Forecolor As Color = Color.LightSteelBlue

@@ -563,8 +563,8 @@ ByVal e As DataGridViewDataErrorEventArgs) Handles dgvJV.DataError
             dgvJV.Rows(i).Cells("clmSN").Value = i + 1
             dgvJV.Rows(i).Cells("clmDebit").Value = Format(dgvJV.Rows(i).Cells("clmDebit").Value, "Standard")
             dgvJV.Rows(i).Cells("clmCredit").Value = Format(dgvJV.Rows(i).Cells("clmCredit").Value, "Standard")
-            txtTotalDebits.Text = CDbl(txtTotalDebits.Text) + CDbl(dgvJV.Rows(i).Cells("clmDebit").Value)
-            txtTotalCredits.Text = CDbl(txtTotalCredits.Text) + CDbl(dgvJV.Rows(i).Cells("clmCredit").Value)
+            txtTotalDebits.Text = CDbl(txtTotalDebits.Text) + PostNum(dgvJV.Rows(i).Cells("clmDebit").Value)
+            txtTotalCredits.Text = CDbl(txtTotalCredits.Text) + PostNum(dgvJV.Rows(i).Cells("clmCredit").Value)
         Next
         txtTotalDebits.Text = Format(txtTotalDebits.Text, "Standard")
         txtTotalCredits.Text = Format(txtTotalCredits.Text, "Standard")

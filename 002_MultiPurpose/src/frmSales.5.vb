@@ -129,7 +129,7 @@ Partial Public Class frmSales
             dgvSales.Rows(i).Cells("clmSN").Value = i + 1
 
             dgvSales.Rows(i).Cells("clmTotal").Value = Format(dgvSales.Rows(i).Cells("clmTotal").Value, "Standard")
-            txtTotalItems.Text = CDbl(txtTotalItems.Text) + CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
+            txtTotalItems.Text = CDbl(txtTotalItems.Text) + PostNum(dgvSales.Rows(i).Cells("clmTotal").Value)
         Next
         txtTotalItems.Text = Format(txtTotalItems.Text, "Standard")
         CalculateNetValue()

@@ -934,7 +934,7 @@ here:           btnAction.Text = "MODIFY"
         For i = 0 To dgvSuppInvoice.Rows.Count - 2
             dgvSuppInvoice.Rows(i).Cells("clmSN").Value = i + 1
             dgvSuppInvoice.Rows(i).Cells("clmTotal").Value = Format(dgvSuppInvoice.Rows(i).Cells("clmTotal").Value, "Standard")
-            txtTotalItems.Text = CDbl(txtTotalItems.Text) + CDbl(dgvSuppInvoice.Rows(i).Cells("clmTotal").Value)
+            txtTotalItems.Text = CDbl(txtTotalItems.Text) + PostNum(dgvSuppInvoice.Rows(i).Cells("clmTotal").Value)
         Next
         txtTotalItems.Text = Format(txtTotalItems.Text, "Standard")
 

@@ -1,0 +1,93 @@
+Imports MultiPurpose
+
+' Voucher grids under Mono (FormDesign.GridBehaviour): the journal voucher's grid (J26) driven as the screen drives
+' it: the current cell set, the cell edited through its editing control, then another row made current.
+<Collection("Program")>
+Public Class GridTests
+
+    ''' <summary>Logs in and opens the journal voucher from the GL menu.</summary>
+    Private Shared Function JournalVoucher() As frmJournalVoucher
+        LoggedIn()
+        Click(Forms.frmParent.PicGL)
+        Forms.frmGLMenu.mnJournalVoucher.PerformClick()
+        Assert.Empty(Messages)
+        Forms.frmJournalVoucher.dgvJV.Focus()
+        Return Forms.frmJournalVoucher
+    End Function
+
+    ''' <summary>Makes a cell current and types Text into its editing box (an amount).</summary>
+    Private Shared Sub Type(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String, ByVal Text As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Text
+    End Sub
+
+    ''' <summary>Makes a drop-down cell current, opens it and picks the item whose value is Value.</summary>
+    Private Shared Function Pick(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String, ByVal Value As String) As ComboBox
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Grid.BeginEdit(True)
+        Dim Box = DirectCast(Grid.EditingControl, ComboBox)
+        Box.SelectedValue = Value
+        Raise(Box, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Return Box
+    End Function
+
+    ''' <summary>Makes another cell current, as a click or Tab does, and lets the window handle what follows.</summary>
+    Private Shared Sub MoveTo(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Application.DoEvents()
+    End Sub
+
+    ' 1. Leaving a row raises RowValidating: the voucher's totals follow a changed line.
+    <Fact>
+    Public Sub LeavingAChangedRowUpdatesTheTotals()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                Type(f.dgvJV, 0, "clmDebit", "150")
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                Assert.Equal({"150.00", "0.00"}, {f.txtTotalDebits.Text, f.txtTotalCredits.Text})
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+    ' 2. A drop-down cell keeps the code of the account picked, and shows its name.
+    <Fact>
+    Public Sub ADropDownCellKeepsTheAccountCode()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                Pick(f.dgvJV, 1, "clmGlAccount", "6402")
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                Assert.Equal("6402", f.dgvJV.Rows(1).Cells("clmGlAccount").Value)
+                Assert.Equal("RENT EXPENSE", f.dgvJV.Rows(1).Cells("clmGlAccount").FormattedValue)
+            End Sub)
+    End Sub
+
+    ' 3. The first row, there before the column got its list in Load, offers the accounts too.
+    <Fact>
+    Public Sub TheFirstRowOffersTheAccounts()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Dim Box = Pick(f.dgvJV, 0, "clmGlAccount", "6402")
+                Assert.True(Box.Items.Count > 2)
+                Assert.Equal("RENT EXPENSE", Box.Text)
+            End Sub)
+    End Sub
+
+    ' 4. Leaving a new line whose credit is still empty does not end the program (UserDeletedRow follows there).
+    <Fact>
+    Public Sub LeavingANewLineWithAnEmptyAmount()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                Assert.Equal(2, f.dgvJV.Rows.Count)
+                Assert.Equal("100.00", f.txtTotalDebits.Text)
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
+End Class
