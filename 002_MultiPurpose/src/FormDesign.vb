@@ -34,7 +34,7 @@ Public Class FormDesign
         Next
     End Sub
     Private Shared Sub MonoGrid(ByVal Grid As DataGridView)
-        Dim Row As Integer = -1, Busy As Boolean, Pending As Boolean, Shown As Object = Nothing
+        Dim Row As Integer = -1, Busy As Boolean, Pending As Boolean, Picked As Object = Nothing
         Dim Validate = Function() As Boolean
                            Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
                            GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
@@ -63,27 +63,20 @@ Public Class FormDesign
                                            Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
                                            If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
                                        End Sub
-        AddHandler Grid.CellValidating, Sub(s, e) Shown = e.FormattedValue
-        AddHandler Grid.CellEndEdit, Sub(s, e)
-                                         Dim Value = ListItem(Grid, e.ColumnIndex, Shown, True)
-                                         If Value IsNot Nothing Then Grid.CurrentCell.Value = Value
-                                     End Sub
+        AddHandler Grid.CellValidating, Sub(s, e) Picked = If(TypeOf Grid.EditingControl Is ComboBox, CType(Grid.EditingControl, ComboBox).SelectedValue, Nothing)
+        AddHandler Grid.CellEndEdit, Sub(s, e) If Picked IsNot Nothing AndAlso TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then Grid.CurrentCell.Value = Picked
         AddHandler Grid.CellFormatting, Sub(s, e)
-                                            Dim Text = ListItem(Grid, e.ColumnIndex, e.Value, False)
+                                            Dim Text = ShownText(Grid, e.ColumnIndex, e.Value)
                                             If Text IsNot Nothing Then e.Value = Text : e.FormattingApplied = True
                                         End Sub
     End Sub
-    ''' <summary>
-    ''' In the list of a drop-down column: the value of the item shown as Value (Back), else the text shown for the
-    ''' item whose value is Value; Nothing when no item matches.
-    ''' </summary>
-    Private Shared Function ListItem(ByVal Grid As DataGridView, ByVal Column As Integer, ByVal Value As Object, ByVal Back As Boolean) As Object
+    ''' <summary>The text that a drop-down column's list shows for the item whose value is Value; Nothing when none.</summary>
+    Private Shared Function ShownText(ByVal Grid As DataGridView, ByVal Column As Integer, ByVal Value As Object) As Object
         Dim Combo = TryCast(Grid.Columns(Column), DataGridViewComboBoxColumn)
         If Combo Is Nothing OrElse Combo.DataSource Is Nothing OrElse Combo.ValueMember = "" OrElse Value & "" = "" Then Return Nothing
         Dim List = CType(Grid.BindingContext(Combo.DataSource), CurrencyManager)
-        Dim Text = List.GetItemProperties()(Combo.DisplayMember), Kept = List.GetItemProperties()(Combo.ValueMember)
         For Each Item In List.List
-            If If(Back, Text, Kept).GetValue(Item) & "" = Value & "" Then Return If(Back, Kept, Text).GetValue(Item)
+            If List.GetItemProperties()(Combo.ValueMember).GetValue(Item) & "" = Value & "" Then Return List.GetItemProperties()(Combo.DisplayMember).GetValue(Item)
         Next
         Return Nothing
     End Function
