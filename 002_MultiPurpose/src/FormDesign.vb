@@ -35,6 +35,8 @@ Public Class FormDesign
     End Sub
     Private Shared Sub MonoGrid(ByVal Grid As DataGridView)
         Dim Row As Integer = -1, Busy As Boolean, Pending As Boolean, Picked As Object = Nothing
+        ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
+        Grid.BindingContext = Grid.BindingContext
         Dim Validate = Function() As Boolean
                            Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
                            GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
@@ -73,10 +75,10 @@ Public Class FormDesign
     ''' <summary>The text that a drop-down column's list shows for the item whose value is Value; Nothing when none.</summary>
     Private Shared Function ShownText(ByVal Grid As DataGridView, ByVal Column As Integer, ByVal Value As Object) As Object
         Dim Combo = TryCast(Grid.Columns(Column), DataGridViewComboBoxColumn)
-        If Combo Is Nothing OrElse Combo.DataSource Is Nothing OrElse Combo.ValueMember = "" OrElse Value & "" = "" Then Return Nothing
+        If Combo Is Nothing OrElse Combo.DataSource Is Nothing OrElse Combo.ValueMember = "" OrElse Convert.ToString(Value) = "" Then Return Nothing
         Dim List = CType(Grid.BindingContext(Combo.DataSource), CurrencyManager)
         For Each Item In List.List
-            If List.GetItemProperties()(Combo.ValueMember).GetValue(Item) & "" = Value & "" Then Return List.GetItemProperties()(Combo.DisplayMember).GetValue(Item)
+            If Convert.ToString(List.GetItemProperties()(Combo.ValueMember).GetValue(Item)) = Convert.ToString(Value) Then Return List.GetItemProperties()(Combo.DisplayMember).GetValue(Item)
         Next
         Return Nothing
     End Function
