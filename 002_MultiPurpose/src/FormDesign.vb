@@ -23,7 +23,7 @@ Public Class FormDesign
     ''' <summary>
     ''' Gives the grids of a form (nested ones too), under Mono, the DataGridView behaviour of .NET that the forms
     ''' rely on: RowValidating and RowValidated are raised when the user leaves a row (for another row, once the
-    ''' move is done, with the row left made current again while they run; Cancel keeps the user there) or leaves
+    ''' move is done, with the row left as CurrentRow while they run; Cancel takes the user back there) or leaves
     ''' the grid; a drop-down cell keeps the ValueMember of the item picked and shows its DisplayMember; a row made
     ''' before the column got its list gets that list when its drop-down opens.
     ''' </summary>
@@ -34,7 +34,7 @@ Public Class FormDesign
         Next
     End Sub
     Private Shared Sub MonoGrid(ByVal Grid As DataGridView)
-        Dim Row As Integer = -1, Busy As Boolean, Pending As Boolean, Picked As Object = Nothing
+        Dim Row As Integer = -1, Pending As Boolean, Picked As Object = Nothing
         ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
         Grid.BindingContext = Grid.BindingContext
         Dim Validate = Function() As Boolean
@@ -44,17 +44,18 @@ Public Class FormDesign
                            Return e.Cancel
                        End Function
         AddHandler Grid.CurrentCellChanged, Sub(s, e)
-                                                If Busy OrElse Pending OrElse Grid.CurrentCell Is Nothing Then Exit Sub
+                                                If Pending OrElse Grid.CurrentCell Is Nothing Then Exit Sub
                                                 Pending = True
                                                 Grid.BeginInvoke(New MethodInvoker(Sub()
                                                                                        Pending = False
                                                                                        If Grid.CurrentCell Is Nothing Then Exit Sub
-                                                                                       Dim Target = Grid.CurrentCell
-                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Target.RowIndex Then
-                                                                                           Busy = True
-                                                                                           Grid.CurrentCell = Grid.Rows(Row).Cells(Target.ColumnIndex)
-                                                                                           If Not Validate() AndAlso Target.RowIndex >= 0 Then Grid.CurrentCell = Target
-                                                                                           Busy = False
+                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Grid.CurrentCell.RowIndex Then
+                                                                                           ' The row left is current again (Mono's field, without a move) while it is validated.
+                                                                                           Dim Target = Grid.CurrentCell, Current = GetType(DataGridView).GetField("currentCell", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                                                                           Current.SetValue(Grid, Grid.Rows(Row).Cells(Target.ColumnIndex))
+                                                                                           Dim Cancel = Validate()
+                                                                                           Current.SetValue(Grid, Target)
+                                                                                           If Cancel Then Grid.CurrentCell = Grid.Rows(Row).Cells(Target.ColumnIndex)
                                                                                        End If
                                                                                        Row = Grid.CurrentCell.RowIndex
                                                                                    End Sub))
