@@ -44,7 +44,7 @@ Public Class FormDesign
                            Return e.Cancel
                        End Function
         AddHandler Grid.CurrentCellChanged, Sub(s, e)
-                                                If Pending OrElse Grid.CurrentCell Is Nothing Then Exit Sub
+                                                If Pending OrElse Grid.CurrentCell Is Nothing OrElse Not Grid.IsHandleCreated Then Exit Sub
                                                 Pending = True
                                                 Grid.BeginInvoke(New MethodInvoker(Sub()
                                                                                        Pending = False
