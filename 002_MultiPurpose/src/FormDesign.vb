@@ -19,6 +19,7 @@ Public Class FormDesign
         ' twice.
         AddHandler Formname.Paint, AddressOf Formname_Paint
         UnsortBoundLists(Formname)
+        GridBehaviour(Formname)
     End Sub
     ''' <summary>
     ''' A sorted combo box that has or gets a DataSource keeps its data's order (the queries order
@@ -37,6 +38,69 @@ Public Class FormDesign
     Private Shared Sub UnsortBoundList(ByVal sender As Object, ByVal e As EventArgs)
         If sender.DataSource IsNot Nothing Then sender.Sorted = False
     End Sub
+    ''' <summary>
+    ''' Gives the grids of a form (nested ones too), under Mono, the DataGridView behaviour of .NET that the forms
+    ''' rely on: RowValidating and RowValidated are raised when the user leaves a row (for another row, once the
+    ''' move is done, with the row left as CurrentRow while they run; Cancel takes the user back there) or leaves
+    ''' the grid; a drop-down cell keeps the ValueMember of the item picked and shows its DisplayMember; a row made
+    ''' before the column got its list gets that list when its drop-down opens.
+    ''' </summary>
+    Public Shared Sub GridBehaviour(ByVal Parent As Control)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        For Each Child As Control In Parent.Controls
+            If TypeOf Child Is DataGridView Then MonoGrid(Child) Else GridBehaviour(Child)
+        Next
+    End Sub
+    Private Shared Sub MonoGrid(ByVal Grid As DataGridView)
+        Dim Row As Integer = -1, Pending As Boolean, Picked As Object = Nothing
+        ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
+        Grid.BindingContext = Grid.BindingContext
+        Dim Validate = Function() As Boolean
+                           Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
+                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
+                           If Not e.Cancel Then GetType(DataGridView).GetMethod("OnRowValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex)})
+                           Return e.Cancel
+                       End Function
+        AddHandler Grid.CurrentCellChanged, Sub(s, e)
+                                                If Pending OrElse Grid.CurrentCell Is Nothing OrElse Not Grid.IsHandleCreated Then Exit Sub
+                                                Pending = True
+                                                Grid.BeginInvoke(New MethodInvoker(Sub()
+                                                                                       Pending = False
+                                                                                       If Grid.CurrentCell Is Nothing Then Exit Sub
+                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Grid.CurrentCell.RowIndex Then
+                                                                                           ' The row left is current again (Mono's field, without a move) while it is validated.
+                                                                                           Dim Target = Grid.CurrentCell, Current = GetType(DataGridView).GetField("currentCell", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                                                                           Current.SetValue(Grid, Grid.Rows(Row).Cells(Target.ColumnIndex))
+                                                                                           Dim Cancel = Validate()
+                                                                                           Current.SetValue(Grid, Target)
+                                                                                           If Cancel Then Grid.CurrentCell = Grid.Rows(Row).Cells(Target.ColumnIndex)
+                                                                                       End If
+                                                                                       Row = Grid.CurrentCell.RowIndex
+                                                                                   End Sub))
+                                            End Sub
+        AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
+        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing Then Validate()
+        AddHandler Grid.CellBeginEdit, Sub(s, e)
+                                           Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+                                           If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
+                                       End Sub
+        AddHandler Grid.CellValidating, Sub(s, e) Picked = If(TypeOf Grid.EditingControl Is ComboBox, CType(Grid.EditingControl, ComboBox).SelectedValue, Nothing)
+        AddHandler Grid.CellEndEdit, Sub(s, e) If Picked IsNot Nothing AndAlso TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then Grid.CurrentCell.Value = Picked
+        AddHandler Grid.CellFormatting, Sub(s, e)
+                                            Dim Text = ShownText(Grid, e.ColumnIndex, e.Value)
+                                            If Text IsNot Nothing Then e.Value = Text : e.FormattingApplied = True
+                                        End Sub
+    End Sub
+    ''' <summary>The text that a drop-down column's list shows for the item whose value is Value; Nothing when none.</summary>
+    Private Shared Function ShownText(ByVal Grid As DataGridView, ByVal Column As Integer, ByVal Value As Object) As Object
+        Dim Combo = TryCast(Grid.Columns(Column), DataGridViewComboBoxColumn)
+        If Combo Is Nothing OrElse Combo.DataSource Is Nothing OrElse Combo.ValueMember = "" OrElse Convert.ToString(Value) = "" Then Return Nothing
+        Dim List = CType(Grid.BindingContext(Combo.DataSource), CurrencyManager)
+        For Each Item In List.List
+            If Convert.ToString(List.GetItemProperties()(Combo.ValueMember).GetValue(Item)) = Convert.ToString(Value) Then Return List.GetItemProperties()(Combo.DisplayMember).GetValue(Item)
+        Next
+        Return Nothing
+    End Function
     Public Shared Sub Formname_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         ' Any template not listed below keeps this LightSteelBlue default.
         Dim Forecolor As Color = Color.LightSteelBlue
