@@ -90,4 +90,18 @@ Public Class GridTests
             End Sub)
     End Sub
 
+    ' Leaving the grid from the untouched new line (a toolbar click takes the focus under Mono) checks no line there.
+    <Fact>
+    Public Sub LeavingTheGridFromTheNewLine()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                f.txtDesc.Focus()
+                Application.DoEvents()
+                Assert.Empty(Messages)
+            End Sub)
+    End Sub
+
 End Class

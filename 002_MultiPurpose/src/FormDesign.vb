@@ -56,6 +56,8 @@ Public Class FormDesign
         ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
         Grid.BindingContext = Grid.BindingContext
         Dim Validate = Function() As Boolean
+                           ' The new line, left untouched, is not checked: Mono keeps no value that a check sets in it.
+                           If Grid.CurrentRow.IsNewRow Then Return False
                            Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
                            GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
                            If Not e.Cancel Then GetType(DataGridView).GetMethod("OnRowValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex)})
