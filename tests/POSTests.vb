@@ -823,4 +823,31 @@ Public Class POSTests
             End Sub)
     End Sub
 
+
+    ' J106: the weight bridge's price list keeps a material's price and cost price for a customer rating (the only
+    ' rating, shown first), and the weight bill charges a customer of that rating this price.
+    <Fact>
+    Public Sub WeightBridgePriceListPricesTheWeightBill()
+        Run(Sub()
+                LoggedIn()
+                Post(3, "insert into Entries values('01','Rating','GOLD','Gold','','','')",
+                        "insert into Entries values('01','Item Group','GRAN','Granite','1301','','')",
+                        "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure,BulkRetFactor,RemoveFromReport) values('01','GR01','Granite','Stock','GRAN','','TON','',1,'No')",
+                        "insert into Customers(CompanyCode,CustomerNo,Surname,FirstName,OtherName,CustomerRating,CurrencyCode,HomeAddress,OfficeAddress) values('01','C001','Dangote','Ltd','','GOLD','NGN','','')",
+                        "insert into WeightBridgeSettings values('01','main','GRAN')")
+                Click(Forms.frmParent.PicWeightBridge)
+                SchoolTests.Menu(Forms.frmWeightBridgeMenu.mnManagePriceList)
+                Dim P = Forms.frmManagePriceList
+                P.dgvPriceList.Rows(0).Cells("clmUnitPrice").Value = "5000"
+                P.dgvPriceList.Rows(0).Cells("clmUnitPrice2").Value = "3000"
+                Click(P.btnUpdate)
+                Assert.Equal({"GR01|GOLD|5000|3000"}, Values("select ItemCode,CustomerRating,UnitPrice,CostPrice from WeightBillPrice"))
+                SchoolTests.Menu(Forms.frmWeightBridgeMenu.mnWeightBill)
+                Dim F = Forms.frmGenerateWeightBill
+                Pick(F.cmbCustomer, "C001")
+                Pick(F.cmbMaterial, "GR01")
+                Assert.Equal("5,000.00", F.txtUnitPrice.Text)
+            End Sub)
+    End Sub
+
 End Class

@@ -128,6 +128,7 @@ Public Class frmARPMenu
 
     Private Sub mnManagePriceList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnManagePriceList.Click
         If frmParent.ARPRecManPriceList <> 1 Then Denied() : Exit Sub
+        frmManagePriceList.Close()
         frmManagePriceList.Owner = Me
         frmManagePriceList.Show()
     End Sub

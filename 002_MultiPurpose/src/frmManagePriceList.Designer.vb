@@ -28,6 +28,8 @@ Partial Class frmManagePriceList
         Me.clmAltUnitPrice = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.btnUpdate = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
+        Me.lblRating = New System.Windows.Forms.Label
+        Me.cmbRating = New System.Windows.Forms.ComboBox
         CType(Me.dgvPriceList, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -45,6 +47,24 @@ Partial Class frmManagePriceList
         Me.txtSearch.Location = New System.Drawing.Point(180, 12)
         Me.txtSearch.Size = New System.Drawing.Size(300, 20)
         Me.txtSearch.TabIndex = 0
+        '
+        'lblRating
+        '
+        Me.lblRating.Name = "lblRating"
+        Me.lblRating.Location = New System.Drawing.Point(500, 15)
+        Me.lblRating.Size = New System.Drawing.Size(85, 13)
+        Me.lblRating.Text = "Customer Rating"
+        Me.lblRating.AutoSize = True
+        Me.lblRating.Visible = False
+        '
+        'cmbRating
+        '
+        Me.cmbRating.Name = "cmbRating"
+        Me.cmbRating.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbRating.Location = New System.Drawing.Point(600, 12)
+        Me.cmbRating.Size = New System.Drawing.Size(212, 21)
+        Me.cmbRating.TabIndex = 4
+        Me.cmbRating.Visible = False
         '
         'dgvPriceList
         '
@@ -136,6 +156,8 @@ Partial Class frmManagePriceList
         Me.Controls.Add(Me.dgvPriceList)
         Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.lblRating)
+        Me.Controls.Add(Me.cmbRating)
         Me.Name = "frmManagePriceList"
         CType(Me.dgvPriceList, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
@@ -154,4 +176,6 @@ Partial Class frmManagePriceList
     Friend WithEvents clmAltUnitPrice As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents lblRating As System.Windows.Forms.Label
+    Friend WithEvents cmbRating As System.Windows.Forms.ComboBox
 End Class

@@ -141,6 +141,7 @@ Partial Public Class frmPOSMenu
         If frmParent.POSTrManPriceList <> 1 Then
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
         Else
+            frmManagePriceList.Close()
             frmManagePriceList.Owner = Me
             frmManagePriceList.Show()
         End If

@@ -134,6 +134,8 @@ Public Class frmWeightBridgeMenu
 
     Private Sub mnManagePriceList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnManagePriceList.Click
         If frmParent.WeightBridgeTrManPriceList <> 1 Then Denied() : Exit Sub
+        frmManagePriceList.Close()
+        frmManagePriceList.TransSource = "WeightBridge"
         frmManagePriceList.Owner = Me
         frmManagePriceList.Show()
     End Sub
