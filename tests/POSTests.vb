@@ -231,6 +231,22 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' The container window totals 2 scans of an item at 2,400.00 as 4,800.00, not from the formatted text's leading 2.
+    <Fact>
+    Public Sub ContainerWindowTotalsThousands()
+        Run(Sub()
+                Dim M = Menu("Container Count")
+                Post(3, "update StockItems set UnitPrice=2400 where ItemCode='RICE'")
+                M.mnSales.PerformClick()
+                Dim f = Forms.frmSalesContainer
+                For n = 1 To 2
+                    f.txtBarcode.Text = "222"
+                    Raise(f.txtBarcode, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                Next
+                Assert.Equal("4,800.00", f.txtTotalItems.Text)
+            End Sub)
+    End Sub
+
     ' J61, J64: a credit invoice to a registered customer, part paid, debits the customer, records the payment as a
     ' receipt and opens frmSalesPrint with the invoice for printing.
     <Fact>

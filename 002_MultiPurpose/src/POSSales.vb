@@ -1052,7 +1052,7 @@ AnotherOne:
         txtDiscount.Text = 0
         For i As Integer = 0 To dgvSales.Rows.Count - 1
             dgvSales.Rows(i).Cells("clmSN").Value = i + 1
-            dgvSales.Rows(i).Cells("clmTotal").Value = Format(Val(dgvSales.Rows(i).Cells("clmTotal").Value & ""), "Standard")
+            dgvSales.Rows(i).Cells("clmTotal").Value = Format(CDbl(dgvSales.Rows(i).Cells("clmTotal").Value), "Standard")
             txtTotalItems.Text = CDbl(txtTotalItems.Text) + CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
             txtDiscount.Text = CDbl(txtDiscount.Text) + (Val(dgvSales.Rows(i).Cells("clmDiscountRate").Value & "") / 100) * CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)
         Next

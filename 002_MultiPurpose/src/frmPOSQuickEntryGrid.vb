@@ -96,7 +96,7 @@ Public Class frmPOSQuickEntryGrid
     End Sub
 
     Private Sub ShowTotal()
-        lblTotal.Text = "Total: " & Format(Val(txtQty.Text) * Val(txtPrice.Text) + Val(txtAltQty.Text) * Val(txtAltPrice.Text), "Standard")
+        lblTotal.Text = "Total: " & Format(Val(txtQty.Text) * Val(Replace(txtPrice.Text, ",", "")) + Val(txtAltQty.Text) * Val(Replace(txtAltPrice.Text, ",", "")), "Standard")
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

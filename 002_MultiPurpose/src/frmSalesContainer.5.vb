@@ -397,7 +397,7 @@ Partial Public Class frmSalesContainer
         For Each Line As DataGridViewRow In dgvSales.Rows
             If Line.Cells("clmStockItemCode").Value & "" = r("ItemCode") & "" Then
                 Line.Cells("clmQty").Value = Val(Line.Cells("clmQty").Value & "") + 1
-                Line.Cells("clmTotal").Value = Format(Val(Line.Cells("clmQty").Value & "") * Val(Line.Cells("clmPrice").Value & "") + Val(Line.Cells("clmAltQty").Value & "") * Val(Line.Cells("clmAltPrice").Value & ""), "Standard")
+                Line.Cells("clmTotal").Value = Format(Val(Line.Cells("clmQty").Value & "") * CDbl(Line.Cells("clmPrice").Value) + Val(Line.Cells("clmAltQty").Value & "") * CDbl(Line.Cells("clmAltPrice").Value), "Standard")
                 Line.Cells("clmScreenQty").Value = Line.Cells("clmQty").Value & " " & r("UnitOfMeasure")
                 Line.Cells("clmCostPrice").Value = Val(Line.Cells("clmQty").Value & "") * Val(r("UnitCostPrice") & "")
                 CalculateItemTotal()
