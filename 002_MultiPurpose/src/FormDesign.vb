@@ -56,6 +56,8 @@ Public Class FormDesign
         ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
         Grid.BindingContext = Grid.BindingContext
         Dim Validate = Function() As Boolean
+                           ' Mono reads back no value set in the new row, so the forms' checks fail on it: the row left untouched is not validated.
+                           If Grid.CurrentCell.OwningRow.IsNewRow Then Return False
                            Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
                            GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
                            If Not e.Cancel Then GetType(DataGridView).GetMethod("OnRowValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex)})
@@ -79,7 +81,8 @@ Public Class FormDesign
                                                                                    End Sub))
                                             End Sub
         AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
-        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing Then Validate()
+        ' A toolbar takes the focus under Mono only; in .NET a click on it leaves the grid's row unvalidated.
+        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing AndAlso Not TypeOf Grid.FindForm().ActiveControl Is ToolBar Then Validate()
         AddHandler Grid.CellBeginEdit, Sub(s, e)
                                            Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
                                            If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
