@@ -195,7 +195,7 @@ Public Class frmRemittance
         For i = 0 To dgvRemittance.Rows.Count - 2
             dgvRemittance.Rows(i).Cells("clmSN").Value = i + 1
             dgvRemittance.Rows(i).Cells("clmAmount").Value = Format(dgvRemittance.Rows(i).Cells("clmAmount").Value, "Standard")
-            txtTotalItemAmount.Text = CDbl(txtTotalItemAmount.Text) + CDbl(dgvRemittance.Rows(i).Cells("clmAmount").Value)
+            txtTotalItemAmount.Text = CDbl(txtTotalItemAmount.Text) + PostNum(dgvRemittance.Rows(i).Cells("clmAmount").Value)
         Next
         txtTotalItemAmount.Text = Format(txtTotalItemAmount.Text, "Standard")
     End Sub
