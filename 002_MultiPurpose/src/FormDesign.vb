@@ -81,7 +81,8 @@ Public Class FormDesign
                                                                                    End Sub))
                                             End Sub
         AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
-        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing Then Validate()
+        ' A toolbar takes the focus under Mono only; in .NET a click on it leaves the grid's row unvalidated.
+        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing AndAlso Not TypeOf Grid.FindForm().ActiveControl Is ToolBar Then Validate()
         AddHandler Grid.CellBeginEdit, Sub(s, e)
                                            Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
                                            If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
