@@ -204,6 +204,24 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
+    ' Another term empties the subject: under Mono an emptied bound list fell back to its first item, "--New Subject--",
+    ' whose code the scores were saved under.
+    <Fact>
+    Public Sub AnotherTermEmptiesTheSubject()
+        Run(Sub()
+                School()
+                ScoreRules()
+                Menu(Forms.frmSchoolMenu.mnScores)
+                Dim F = Forms.frmRecordScores
+                Pick(F.cmbClass, "JSS1")
+                Pick(F.cmbSubject, "MTH")
+                F.cmbTerm.SelectedItem = "2ND"
+                Raise(F.cmbTerm, "OnSelectionChangeCommitted", EventArgs.Empty)
+                Assert.Equal(-1, F.cmbSubject.SelectedIndex)
+                Assert.Equal("", F.cmbSubject.Text)
+            End Sub)
+    End Sub
+
     ' J97 from the school menu: Link Users to Classes ticks the classes of a user, who may then record their scores; they
     ' are graded by the grades that first use gives.
     <Fact>

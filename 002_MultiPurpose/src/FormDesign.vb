@@ -18,21 +18,38 @@ Public Class FormDesign
         ' Each call adds another handler, so calling this twice for one form paints the gradient
         ' twice.
         AddHandler Formname.Paint, AddressOf Formname_Paint
-        UnsortBoundLists(Formname)
+        BoundLists(Formname)
         GridBehaviour(Formname)
     End Sub
     ''' <summary>
-    ''' A sorted combo box that has or gets a DataSource keeps its data's order (the queries order
-    ''' it): Mono sorts the items it shows while SelectedValue follows the data's order, so the
-    ''' value saved would be another record's. Lists of plain items keep sorting.
+    ''' Bound combo boxes (nested ones too) behave under Mono as the forms expect of .NET:
+    ''' - A sorted one that has or gets a DataSource keeps its data's order (the queries order it): Mono sorts the
+    '''   items it shows while SelectedValue follows the data's order, so the value saved would be another record's.
+    '''   Lists of plain items keep sorting.
+    ''' - Emptied (SelectedValue = "" or SelectedIndex = -1), it stays empty: Mono moves the list's position to -1,
+    '''   which the list turns into its first item ("--New...--" in most lists), so that item would be saved. .NET
+    '''   leaves the position as it was, as this does by unhooking the list while the emptying runs.
     ''' </summary>
-    Public Shared Sub UnsortBoundLists(ByVal Parent As Control)
+    Public Shared Sub BoundLists(ByVal Parent As Control)
+        Dim DataManager = GetType(ListControl).GetField("data_manager", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         For Each C As Control In Parent.Controls
-            UnsortBoundLists(C)
+            BoundLists(C)
             Dim Box As ComboBox = TryCast(C, ComboBox)
-            If Box Is Nothing OrElse Not Box.Sorted Then Continue For
+            If Box Is Nothing Then Continue For
             ' Every form's Load calls formProperties before it binds its lists.
-            AddHandler Box.DataSourceChanged, AddressOf UnsortBoundList
+            If Box.Sorted Then AddHandler Box.DataSourceChanged, AddressOf UnsortBoundList
+            If DataManager Is Nothing Then Continue For
+            Dim Unhooked As Object = Nothing
+            Dim Rehook = Sub()
+                             If Unhooked IsNot Nothing AndAlso DataManager.GetValue(Box) Is Nothing Then DataManager.SetValue(Box, Unhooked)
+                             Unhooked = Nothing
+                         End Sub
+            ' Mono raises SelectedValueChanged before SelectedIndexChanged, whose first step moves the list's position.
+            AddHandler Box.SelectedValueChanged, Sub(s, e)
+                                                     Rehook()
+                                                     If Box.SelectedIndex = -1 Then Unhooked = DataManager.GetValue(Box) : DataManager.SetValue(Box, Nothing)
+                                                 End Sub
+            AddHandler Box.SelectedIndexChanged, Sub(s, e) Rehook()
         Next
     End Sub
     Private Shared Sub UnsortBoundList(ByVal sender As Object, ByVal e As EventArgs)
