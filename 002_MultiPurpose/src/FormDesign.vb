@@ -440,6 +440,8 @@ Public Class FormDesign
         ' 896 x 26, whatever the form's width.
         ControlName.AutoSize = False
         ControlName.ButtonSize = New Size(5, 12)
+        ' Mono keeps that size as it is, too small for the buttons' text, which .NET widens them to show.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then ControlName.ButtonSize = Size.Empty
         ControlName.DropDownArrows = True
         ControlName.TextAlign = ToolBarTextAlign.Right
         ControlName.Size = New Size(896, 26)
