@@ -462,8 +462,8 @@ ByVal e As DataGridViewDataErrorEventArgs) Handles dgvJV.DataError
         If dgvJV.CurrentCell.ColumnIndex = 1 Then
             comboBox = TryCast(e.Control, ComboBox)
             If comboBox IsNot Nothing Then
-                RemoveHandler dgvJV.EditingControlShowing, _
-                   AddressOf dgvJV_EditingControlShowing
+                RemoveHandler comboBox.SelectionChangeCommitted, _
+                   AddressOf clmGLAccount_SelectionChangeCommitted
                 AddHandler comboBox.SelectionChangeCommitted, _
                    AddressOf clmGLAccount_SelectionChangeCommitted
             End If
@@ -499,9 +499,6 @@ ByVal e As DataGridViewDataErrorEventArgs) Handles dgvJV.DataError
 
             RemoveHandler ComboBox.SelectionChangeCommitted, _
     AddressOf clmGLAccount_SelectionChangeCommitted
-
-            AddHandler dgvJV.EditingControlShowing, _
-            AddressOf dgvJV_EditingControlShowing
         End If
     End Sub
 

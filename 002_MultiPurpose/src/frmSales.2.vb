@@ -215,11 +215,9 @@ Partial Public Class frmSales
         If (dgvSales.CurrentCell.ColumnIndex) = 1 Then
             Dim cbo As ComboBox = TryCast(e.Control, ComboBox)
             If (cbo IsNot Nothing) Then
-                ' Once the stock combo's commit handler is wired, this handler detaches itself.
-                ' The grid reuses one editing combo, so leaving it attached would stack another
-                ' commit handler each time a cell is edited. It is reattached when the commit has
-                ' been handled.
-                RemoveHandler dgvSales.EditingControlShowing, AddressOf dgvSales_EditingControlShowing
+                ' Each edit wires the commit handler to the editing combo shown (Mono shows a new one per
+                ' cell); removing it first keeps a reused combo from stacking a second handler.
+                RemoveHandler cbo.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
                 AddHandler cbo.SelectionChangeCommitted, New EventHandler(AddressOf clmStockItem_SelectionChangeCommitted)
             End If
 
@@ -227,11 +225,10 @@ Partial Public Class frmSales
         If (dgvSales.CurrentCell.ColumnIndex) = 2 Then
             Dim cbo As ComboBox = TryCast(e.Control, ComboBox)
             If (cbo IsNot Nothing) Then
-                RemoveHandler dgvSales.EditingControlShowing, AddressOf dgvSales_EditingControlShowing
+                RemoveHandler cbo.SelectionChangeCommitted, AddressOf clmLocation_SelectionChangeCommitted
 
                 AddHandler cbo.SelectionChangeCommitted, New EventHandler(AddressOf clmLocation_SelectionChangeCommitted)
             End If
-            RemoveHandler dgvSales.EditingControlShowing, AddressOf dgvSales_EditingControlShowing
 
         End If
     End Sub
@@ -269,6 +266,9 @@ Partial Public Class frmSales
                         End If
                     End If
                 End If
+                ' Mono keeps a row begun on the new row new until its edit ends, and drops what is written
+                ' to it: the edit is ended so the quantity and price below go to the row made.
+                If dgvSales.CurrentRow.IsNewRow Then dgvSales.EndEdit() : dgvSales.CurrentCell = dgvSales.Rows(dgvSales.NewRowIndex - 1).Cells(1)
                 Dim ItemType, StockDesc, UnitOfMeasure, AltUnitOfMeasure, BulkRetFact
                 Dim UnitPrice, AltUnitPrice
                 ItemType = "" : UnitOfMeasure = "" : AltUnitOfMeasure = "" : StockDesc = ""
@@ -333,10 +333,7 @@ Partial Public Class frmSales
                     frmChooseSerialItem.ShowDialog()
                 End If
             End If
-            ' Detaching here and reattaching the grid handler returns both to their starting
-            ' state, so the next edit session wires exactly one commit handler.
             RemoveHandler cbo.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
-            AddHandler dgvSales.EditingControlShowing, AddressOf dgvSales_EditingControlShowing
         End If
     End Sub
 
@@ -374,7 +371,6 @@ Partial Public Class frmSales
                 End If
             End If
             RemoveHandler cbo.SelectionChangeCommitted, AddressOf clmLocation_SelectionChangeCommitted
-            AddHandler dgvSales.EditingControlShowing, AddressOf dgvSales_EditingControlShowing
         End If
     End Sub
 
