@@ -40,7 +40,8 @@ Public Class FormDesign
     End Sub
     ''' <summary>
     ''' Gives the grids of a form (nested ones too), under Mono, the DataGridView behaviour of .NET that the forms
-    ''' rely on: RowValidating and RowValidated are raised when the user leaves a row (for another row, once the
+    ''' rely on: RowValidating and RowValidated are raised when the user leaves a row other than the untouched new row
+    ''' (Mono drops what a handler writes to its cells) (for another row, once the
     ''' move is done, with the row left as CurrentRow while they run; Cancel takes the user back there) or leaves
     ''' the grid; a drop-down cell keeps the ValueMember of the item picked and shows its DisplayMember; a row made
     ''' before the column got its list gets that list when its drop-down opens.
@@ -67,7 +68,7 @@ Public Class FormDesign
                                                 Grid.BeginInvoke(New MethodInvoker(Sub()
                                                                                        Pending = False
                                                                                        If Grid.CurrentCell Is Nothing Then Exit Sub
-                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Grid.CurrentCell.RowIndex Then
+                                                                                       If Row >= 0 AndAlso Row < Grid.Rows.Count AndAlso Row <> Grid.CurrentCell.RowIndex AndAlso Not Grid.Rows(Row).IsNewRow Then
                                                                                            ' The row left is current again (Mono's field, without a move) while it is validated.
                                                                                            Dim Target = Grid.CurrentCell, Current = GetType(DataGridView).GetField("currentCell", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
                                                                                            Current.SetValue(Grid, Grid.Rows(Row).Cells(Target.ColumnIndex))
@@ -79,7 +80,7 @@ Public Class FormDesign
                                                                                    End Sub))
                                             End Sub
         AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
-        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing Then Validate()
+        AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing AndAlso Not Grid.CurrentRow.IsNewRow Then Validate()
         AddHandler Grid.CellBeginEdit, Sub(s, e)
                                            Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
                                            If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember

@@ -491,6 +491,7 @@ ByVal e As DataGridViewDataErrorEventArgs) Handles dgvJV.DataError
                         clmGlAccount.DataSource = frmParent.GLDs.Tables(0)
                         clmGlAccount.DisplayMember = "AcctName"
                         clmGlAccount.ValueMember = "AcctCode"
+                        ComboBox.DataSource = frmParent.GLDs.Tables(0)
                         ComboBox.SelectedValue = frmParent.ComboBoxReturnedValue
                         If ComboBox.SelectedValue = "" Then Exit Sub
                     End If
