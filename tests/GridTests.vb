@@ -90,4 +90,66 @@ Public Class GridTests
             End Sub)
     End Sub
 
+    ' 5. After one line's drop-down was opened and left unpicked, "--New GL Account--" on the next line opens the
+    '    account entry, and the account added there is the one picked.
+    <Fact>
+    Public Sub ANewAccountFromTheNextLine()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                f.dgvJV.CurrentCell = f.dgvJV.Rows(0).Cells("clmGlAccount")
+                f.dgvJV.BeginEdit(True)
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                Dialogs("frmGLAccounts") = Sub(d)
+                                               Dim a = DirectCast(d, frmGLAccounts)
+                                               a.txtAcctCode.Text = "6699"
+                                               Raise(a.txtAcctCode, "OnLostFocus", EventArgs.Empty)
+                                               a.txtAccountName.Text = "Staff Welfare"
+                                               Commit(a.cmbAcctHead, a.cmbAcctHead.Items.Cast(Of Object).First(Function(x) CStr(x).EndsWith(" = 67")))
+                                               Click(a.btnAction)
+                                           End Sub
+                Assert.Equal("6699", Pick(f.dgvJV, 1, "clmGlAccount", "New").SelectedValue)
+            End Sub)
+    End Sub
+
+    ' 6. On the full sales form (J38), an item picked on the new line after another line's drop-down was left unpicked
+    '    asks its quantity and fills its line.
+    <Fact>
+    Public Sub AnItemPickedOnTheSalesFormFillsItsLine()
+        Run(Sub()
+                LoggedIn()
+                Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure," &
+                     "BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
+                Click(Forms.frmParent.PicActRecPay)
+                Forms.frmARPMenu.mnSales.PerformClick()
+                Dim g = Forms.frmSales.dgvSales
+                g.Focus()
+                g.CurrentCell = g.Rows(0).Cells("clmStockItem")
+                g.BeginEdit(True)
+                MoveTo(g, 0, "clmLocation")
+                Dim Line = g.NewRowIndex
+                Dialogs("frmChooseItemQty") = Sub(d)
+                                                  DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
+                                                  Click(DirectCast(d, frmChooseItemQty).btnOK)
+                                              End Sub
+                Pick(g, Line, "clmStockItem", "A001")
+                Assert.Equal({"3 PACK", "300.00"}, {g.Rows(Line).Cells("clmQty").Value, g.Rows(Line).Cells("clmTotal").Value})
+            End Sub)
+    End Sub
+
+    ' 7. Going back up from the untouched new line raises no check on it.
+    <Fact>
+    Public Sub GoingBackUpFromTheNewLine()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                MoveTo(f.dgvJV, 0, "clmGlAccount")
+                Application.DoEvents()
+                Assert.Empty(Messages)
+                Assert.Equal(0, f.dgvJV.CurrentCell.RowIndex)
+            End Sub)
+    End Sub
+
 End Class
