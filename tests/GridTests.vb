@@ -152,4 +152,19 @@ Public Class GridTests
             End Sub)
     End Sub
 
+    ' 8. A line's drop-down opened and left unpicked keeps its account empty, not the one picked on the line before.
+    <Fact>
+    Public Sub AnUnpickedDropDownLeavesTheAccountEmpty()
+        Run(Sub()
+                Dim f = JournalVoucher()
+                Pick(f.dgvJV, 0, "clmGlAccount", "6402")
+                Type(f.dgvJV, 0, "clmDebit", "100")
+                MoveTo(f.dgvJV, 0, "clmCredit")
+                f.dgvJV.CurrentCell = f.dgvJV.Rows(1).Cells("clmGlAccount")
+                f.dgvJV.BeginEdit(True)
+                MoveTo(f.dgvJV, 1, "clmDebit")
+                Assert.Equal("", Convert.ToString(f.dgvJV.Rows(1).Cells("clmGlAccount").Value))
+            End Sub)
+    End Sub
+
 End Class

@@ -43,7 +43,8 @@ Public Class FormDesign
     ''' rely on: RowValidating and RowValidated are raised when the user leaves a row other than the untouched new row
     ''' (Mono drops what a handler writes to its cells) (for another row, once the
     ''' move is done, with the row left as CurrentRow while they run; Cancel takes the user back there) or leaves
-    ''' the grid; a drop-down cell keeps the ValueMember of the item picked and shows its DisplayMember; a row made
+    ''' the grid; a drop-down cell keeps the ValueMember of the item picked (an empty one stays empty until one is picked) and
+    ''' shows its DisplayMember; a row made
     ''' before the column got its list gets that list when its drop-down opens.
     ''' </summary>
     Public Shared Sub GridBehaviour(ByVal Parent As Control)
@@ -85,6 +86,8 @@ Public Class FormDesign
                                            Dim Cell = TryCast(Grid.CurrentCell, DataGridViewComboBoxCell), Col = TryCast(Grid.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
                                            If Cell IsNot Nothing AndAlso Col IsNot Nothing AndAlso Col.DataSource IsNot Nothing Then Cell.DataSource = Col.DataSource : Cell.DisplayMember = Col.DisplayMember : Cell.ValueMember = Col.ValueMember
                                        End Sub
+        ' Mono's editing combo keeps the item of the cell edited before, so an empty cell would take it unpicked.
+        AddHandler Grid.EditingControlShowing, Sub(s, e) If TypeOf e.Control Is ComboBox AndAlso Convert.ToString(Grid.CurrentCell.Value) = "" Then CType(e.Control, ComboBox).SelectedIndex = -1
         AddHandler Grid.CellValidating, Sub(s, e) Picked = If(TypeOf Grid.EditingControl Is ComboBox, CType(Grid.EditingControl, ComboBox).SelectedValue, Nothing)
         AddHandler Grid.CellEndEdit, Sub(s, e) If Picked IsNot Nothing AndAlso TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then Grid.CurrentCell.Value = Picked
         AddHandler Grid.CellFormatting, Sub(s, e)
