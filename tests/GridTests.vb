@@ -167,4 +167,26 @@ Public Class GridTests
             End Sub)
     End Sub
 
+    ' 9. On the stock issue (J51), "--New Stock Item--" picked on the next line, after line 1's drop-down was opened
+    '    and left unpicked, opens the stock item entry.
+    <Fact>
+    Public Sub ANewStockItemFromTheStockIssuesNextLine()
+        Run(Sub()
+                LoggedIn()
+                Click(Forms.frmParent.PicInventory)
+                Forms.frmInventoryMenu.mnStockIssues.PerformClick()
+                Dim g = Forms.frmStockIssue.dgvStockIssue
+                g.Focus()
+                g.CurrentCell = g.Rows(0).Cells("clmStockItem")
+                g.BeginEdit(True)
+                MoveTo(g, 0, "clmLocation")
+                Dialogs("frmStockItem") = Sub(d)
+                                              Messages.Add("Stock item entry")
+                                              d.Close()
+                                          End Sub
+                Pick(g, g.NewRowIndex, "clmStockItem", "New")
+                Assert.Equal({"Stock item entry"}, Messages.ToArray())
+            End Sub)
+    End Sub
+
 End Class

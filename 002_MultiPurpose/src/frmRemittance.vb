@@ -96,9 +96,9 @@ Public Class frmRemittance
             Dim cBox As ComboBox = TryCast(e.Control, ComboBox)
 
             If cBox IsNot Nothing Then
-                ' The grid reuses one editing combo. Swapping handlers here, and back once a
-                ' choice is committed, keeps exactly one SelectionChangeCommitted subscription.
-                RemoveHandler dgvRemittance.EditingControlShowing, AddressOf Me.dgvRemittance_EditingControlShowing
+                ' Each edit wires the commit handler to the editing combo shown (Mono shows a new one
+                ' per cell); removing it first keeps a reused combo from stacking a second handler.
+                RemoveHandler cBox.SelectionChangeCommitted, AddressOf Me.clmOfferingType_SelectionChangeCommitted
                 AddHandler cBox.SelectionChangeCommitted, AddressOf Me.clmOfferingType_SelectionChangeCommitted
             End If
 
@@ -127,8 +127,9 @@ Public Class frmRemittance
                             clmOfferingType.DataSource = frmParent.OfferingTypeDS.Tables(0)
                             clmOfferingType.DisplayMember = "Description"
                             clmOfferingType.ValueMember = "EntryCode"
+                            cBox.DataSource = frmParent.OfferingTypeDS.Tables(0)
                             cBox.SelectedValue = frmParent.ComboBoxReturnedValue
-                            ' If no value comes back, the handlers are left as they are and the
+                            ' If no value comes back, the handler stays on the combo and the
                             ' cell keeps no selection.
                             If cBox.SelectedValue = "" Then
                                 Exit Sub
@@ -138,7 +139,6 @@ Public Class frmRemittance
                 End If
 
                 RemoveHandler cBox.SelectionChangeCommitted, AddressOf Me.clmOfferingType_SelectionChangeCommitted
-                AddHandler dgvRemittance.EditingControlShowing, AddressOf Me.dgvRemittance_EditingControlShowing
 
             End If
 

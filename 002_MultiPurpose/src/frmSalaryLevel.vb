@@ -318,13 +318,13 @@ Public Class frmSalaryLevel
     End Sub
 
     Private Sub dgvSalaryLevel_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvSalaryLevel.EditingControlShowing
-        ' Column 1 is clmPayItem. The handler unhooks itself while the combo's
-        ' SelectionChangeCommitted is attached, so the combo handler is not added again on every
-        ' edit. The pair is swapped back below.
+        ' Column 1 is clmPayItem. Each edit wires the commit handler to the editing combo shown
+        ' (Mono shows a new one per cell); removing it first keeps a reused combo from stacking a
+        ' second handler.
         If dgvSalaryLevel.CurrentCell.ColumnIndex = 1 Then
             Dim comboBox As ComboBox = TryCast(e.Control, ComboBox)
             If comboBox IsNot Nothing Then
-                RemoveHandler dgvSalaryLevel.EditingControlShowing, AddressOf Me.dgvSalaryLevel_EditingControlShowing
+                RemoveHandler comboBox.SelectionChangeCommitted, AddressOf Me.dgvSalaryLevel_SelectionChangeCommitted
                 AddHandler comboBox.SelectionChangeCommitted, AddressOf Me.dgvSalaryLevel_SelectionChangeCommitted
             End If
         End If
@@ -346,13 +346,13 @@ Public Class frmSalaryLevel
                         clmPayItem.DataSource = frmParent.PayItemDs.Tables(0)
                         clmPayItem.DisplayMember = "PayItemDesc"
                         clmPayItem.ValueMember = "PayItemCode"
+                        currentcomboBox.DataSource = frmParent.PayItemDs.Tables(0)
                         currentcomboBox.SelectedValue = frmParent.ComboBoxReturnedValue
                         If currentcomboBox.SelectedValue = "" Then Exit Sub
                     End If
                 End If
             End If
             RemoveHandler currentcomboBox.SelectionChangeCommitted, AddressOf Me.dgvSalaryLevel_SelectionChangeCommitted
-            AddHandler dgvSalaryLevel.EditingControlShowing, AddressOf Me.dgvSalaryLevel_EditingControlShowing
         End If
     End Sub
     Private Sub dgvSalaryLevel_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvSalaryLevel.RowValidating

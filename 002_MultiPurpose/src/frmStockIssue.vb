@@ -99,15 +99,14 @@ Public Class frmStockIssue
     End Sub
 
     ''' <summary>
-    ''' The grid reuses one ComboBox as editing control, so attaching on every show would stack
-    ''' SelectionChangeCommitted handlers. This handler detaches itself until the commit handler
-    ''' reattaches it.
+    ''' Each edit wires the commit handler to the editing combo shown (Mono shows a new one per
+    ''' cell); removing it first keeps a reused combo from stacking a second handler.
     ''' </summary>
     Private Sub dgvStockIssue_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvStockIssue.EditingControlShowing
         If dgvStockIssue.CurrentCell.ColumnIndex = 1 Then
             Dim sourceClass As ComboBox = TryCast(e.Control, ComboBox)
             If sourceClass IsNot Nothing Then
-                RemoveHandler dgvStockIssue.EditingControlShowing, AddressOf dgvStockIssue_EditingControlShowing
+                RemoveHandler sourceClass.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
 
                 AddHandler sourceClass.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
 
@@ -117,11 +116,10 @@ Public Class frmStockIssue
         If dgvStockIssue.CurrentCell.ColumnIndex = 2 Then
             Dim sourceYear As ComboBox = TryCast(e.Control, ComboBox)
             If sourceYear IsNot Nothing Then
-                RemoveHandler dgvStockIssue.EditingControlShowing, AddressOf dgvStockIssue_EditingControlShowing
+                RemoveHandler sourceYear.SelectionChangeCommitted, AddressOf clmLocation_SelectionChangeCommitted
 
                 AddHandler sourceYear.SelectionChangeCommitted, AddressOf clmLocation_SelectionChangeCommitted
             End If
-            RemoveHandler dgvStockIssue.EditingControlShowing, AddressOf dgvStockIssue_EditingControlShowing
         End If
     End Sub
 
@@ -146,6 +144,7 @@ Public Class frmStockIssue
                         clmStockItem.DataSource = frmParent.StockItemDs.Tables(0)
                         clmStockItem.DisplayMember = "StockDesc"
                         clmStockItem.ValueMember = "ItemCode"
+                        class1ComboBox.DataSource = frmParent.StockItemDs.Tables(0)
                         class1ComboBox.SelectedValue = frmParent.ComboBoxReturnedValue
                         If class1ComboBox.SelectedValue = "" Then
                             Return
@@ -154,7 +153,6 @@ Public Class frmStockIssue
                 End If
             End If
             RemoveHandler class1ComboBox.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
-            AddHandler dgvStockIssue.EditingControlShowing, AddressOf dgvStockIssue_EditingControlShowing
 
         End If
     End Sub
@@ -176,6 +174,7 @@ Public Class frmStockIssue
                         clmLocation.DataSource = frmParent.StockLocationDs.Tables(0)
                         clmLocation.DisplayMember = "Description"
                         clmLocation.ValueMember = "EntryCode"
+                        class1ComboBox.DataSource = frmParent.StockLocationDs.Tables(0)
                         class1ComboBox.SelectedValue = frmParent.ComboBoxReturnedValue
                         If class1ComboBox.SelectedValue = "" Then
                             Return
@@ -184,7 +183,6 @@ Public Class frmStockIssue
                 End If
             End If
             RemoveHandler class1ComboBox.SelectionChangeCommitted, AddressOf clmLocation_SelectionChangeCommitted
-            AddHandler dgvStockIssue.EditingControlShowing, AddressOf dgvStockIssue_EditingControlShowing
         End If
     End Sub
 

@@ -275,7 +275,7 @@ Public Class frmStockTransfer
             If comboBox IsNot Nothing Then
                 'Remove an existing event-handler, if present, to avoid 
                 ' adding multiple handlers when the editing control is reused.
-                RemoveHandler dgvStockTransfer.EditingControlShowing, AddressOf dgvStockTransfer_EditingControlShowing
+                RemoveHandler comboBox.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
                 ' Add the event handler. 
                 AddHandler comboBox.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
             End If
@@ -294,12 +294,12 @@ Public Class frmStockTransfer
                     Dim ReturnedValue As Object : ReturnedValue = "" : AutoAddCodes.StockItem(comboBox, ReturnedValue, "Grid", "Y")
                     If ReturnedValue <> "" Then MsgBox(ReturnedValue, vbInformation, Me.Text) : Exit Sub
                     clmStockItem.DataSource = frmParent.StockItemDs.Tables(0) : clmStockItem.DisplayMember = "StockDesc" : clmStockItem.ValueMember = "ItemCode"
+                    comboBox.DataSource = frmParent.StockItemDs.Tables(0)
                     comboBox.SelectedValue = frmParent.ComboBoxReturnedValue
                     If comboBox.SelectedValue = "" Then Exit Sub
                 End If
             End If
             RemoveHandler comboBox.SelectionChangeCommitted, AddressOf clmStockItem_SelectionChangeCommitted
-            AddHandler dgvStockTransfer.EditingControlShowing, AddressOf dgvStockTransfer_EditingControlShowing
         End If
     End Sub
 

@@ -100,13 +100,13 @@ Public Class frmStudentInvoiceItems
     End Sub
 
     Private Sub dgvInvoice_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvInvoice.EditingControlShowing
-        ' Index 2 is clmSalesAcct, going by the column order in AddRange. This handler detaches
-        ' itself before attaching SelectionChangeCommitted, so the reused editing combo gets only
-        ' one handler. It is reattached once a selection has been handled.
+        ' Index 2 is clmSalesAcct, going by the column order in AddRange. Each edit wires the
+        ' commit handler to the editing combo shown (Mono shows a new one per cell); removing it
+        ' first keeps a reused combo from stacking a second handler.
         If (Me.dgvInvoice.CurrentCell.ColumnIndex = 2) Then
             Dim cmb As ComboBox = TryCast(e.Control, ComboBox)
             If (Not cmb Is Nothing) Then
-                RemoveHandler Me.dgvInvoice.EditingControlShowing, AddressOf dgvInvoice_EditingControlShowing
+                RemoveHandler cmb.SelectionChangeCommitted, AddressOf clmSalesAcct_SelectionChangeCommitted
                 AddHandler cmb.SelectionChangeCommitted, AddressOf clmSalesAcct_SelectionChangeCommitted
             End If
         End If
@@ -153,15 +153,14 @@ Public Class frmStudentInvoiceItems
                     clmSalesAcct.DataSource = GLAccountDs.Tables(0)
                     clmSalesAcct.DisplayMember = "AcctName"
                     clmSalesAcct.ValueMember = "AcctCode"
+                    cbo.DataSource = GLAccountDs.Tables(0)
                     cbo.SelectedValue = frmParent.ComboBoxReturnedValue
-                    ' Returning here keeps this handler on the combo and leaves
-                    ' EditingControlShowing detached, so the next pick on the same combo is still
-                    ' handled.
+                    ' Returning here keeps this handler on the combo, so the next pick on the
+                    ' same combo is still handled.
                     If cbo.SelectedValue = "" Then Return
                 End If
             End If
             RemoveHandler cbo.SelectionChangeCommitted, AddressOf clmSalesAcct_SelectionChangeCommitted
-            AddHandler Me.dgvInvoice.EditingControlShowing, AddressOf dgvInvoice_EditingControlShowing
         End If
     End Sub
 
