@@ -258,6 +258,7 @@ Partial Public Class frmSales
                         clmStockItem.DataSource = frmParent.StockItemDs.Tables(0)
                         clmStockItem.DisplayMember = "StockDesc"
                         clmStockItem.ValueMember = "ItemCode"
+                        cbo.DataSource = frmParent.StockItemDs.Tables(0)
                         cbo.SelectedValue = frmParent.ComboBoxReturnedValue
                         ' An empty returned value means nothing was added, so no quantity dialog
                         ' is shown.
@@ -363,6 +364,7 @@ Partial Public Class frmSales
                         clmLocation.DataSource = frmParent.StockLocationDs.Tables(0)
                         clmLocation.DisplayMember = "Description"
                         clmLocation.ValueMember = "EntryCode"
+                        cbo.DataSource = frmParent.StockLocationDs.Tables(0)
                         cbo.SelectedValue = frmParent.ComboBoxReturnedValue
                         If cbo.SelectedValue = "" Then
                             Return
