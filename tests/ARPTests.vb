@@ -244,6 +244,20 @@ Public Class ARPTests
             End Sub)
     End Sub
 
+    ' The sales form opens with the ARP parameters even after the POS menu put its own in the same fields: the sale
+    ' still posts to the ledger.
+    <Fact>
+    Public Sub ASaleAfterThePOSMenuStillPosts()
+        Run(Sub()
+                Dim m = Menu()
+                Click(Forms.frmParent.PicPOS)
+                m.mnSales.PerformClick()
+                SaveSale(Forms.frmSales)
+                TakeMessages("Sales with Sales Number-> SAL1 Added Successfully")
+                Assert.Equal({"102 D 300" & Month, "4001 C 300" & Month}, GL("SAL1"))
+            End Sub)
+    End Sub
+
     ' J38, J39: an invoice charges the customer and receivables; a receipt for part of it leaves it open, the
     ' receipt of the rest marks it paid and it is no longer offered.
     <Fact>

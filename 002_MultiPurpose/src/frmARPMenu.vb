@@ -25,7 +25,8 @@ Public Class frmARPMenu
     ''' Reads the ARP rows of SystemParameters (AutoVoucherNo.ARPArrayFill names them) into the
     ''' frmParent values the receivable and payable screens use, and the sales income account,
     ''' which the program keeps only as the POS parameter POSSalesGLAccount (InitialisePostings.Sales
-    ''' credits it). A parameter without a row keeps its earlier value.
+    ''' credits it). A parameter without a row keeps its earlier value. Read again as the sales form
+    ''' opens, since the POS menu puts its own values in the same frmParent fields.
     ''' </summary>
     Public Sub LoadParameters()
         Dim ParamConn As Object = NewConnection(1)
@@ -136,6 +137,7 @@ Public Class frmARPMenu
     Private Sub mnInvoices_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnInvoices.Click
         If frmParent.ARPRecTrInvoices <> 1 Then Denied() : Exit Sub
         frmSales.Close()
+        LoadParameters()
         frmSales.TransType = "Invoice"
         frmSales.Text = "Invoice Generation"
         frmSales.Owner = Me
@@ -145,6 +147,7 @@ Public Class frmARPMenu
     Private Sub mnSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnSales.Click
         If frmParent.ARPRecTrSales <> 1 Then Denied() : Exit Sub
         frmSales.Close()
+        LoadParameters()
         frmSales.TransType = "Sales"
         frmSales.Text = "Sales Generation"
         frmSales.Owner = Me
