@@ -97,6 +97,10 @@ Public Class frmWeightBillPrintForm
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim Sheet As New Bitmap(pnlBill.Width, pnlBill.Height)
         pnlBill.DrawToBitmap(Sheet, New Rectangle(0, 0, pnlBill.Width, pnlBill.Height))
+        ' Mono draws the panel alone, without the logo and labels on it.
+        For Each Part As Control In pnlBill.Controls
+            Part.DrawToBitmap(Sheet, Part.Bounds)
+        Next
         e.Graphics.DrawImage(Sheet, e.MarginBounds.Left, e.MarginBounds.Top)
         e.HasMorePages = False
     End Sub
