@@ -418,6 +418,11 @@ Public Class ARPTests
                 TakeMessages("Please select Vendor Code")
                 PickCode(f.cmbVendor, "VEND1")
                 Assert.Equal({"ADD", "1.00"}, {f.btnAction.Text, f.txtExchangeRate.Text})
+                ' Leaving the invoice number again clears the screen (the vendor list too; VendorCode keeps the vendor);
+                ' the base currency's rate stays 1.
+                Type(f.txtInvoiceNumber, "INV-77")
+                f.cmbCreditAccount.Focus()
+                Assert.Equal("1.00", f.txtExchangeRate.Text)
                 PickCode(f.cmbCreditAccount, "2102")
                 Dim g = f.dgvSuppInvoice
                 g.Focus()
@@ -433,7 +438,7 @@ Public Class ARPTests
                 Type(f.txtTotalInvoiceValue, "100")
                 f.txtDescription.Focus()
                 Click(f.btnAction)
-                TakeMessages("Suppliers Invoice with Invoice Number-> INV-77 for Vendor-> Acme Supplies = VEND1 Added Successfully")
+                TakeMessages("Suppliers Invoice with Invoice Number-> INV-77 for Vendor->  Added Successfully")
                 Assert.Equal({"VEND1 INV-77 100 2102 Stationery Admin"}, Query("select VendorNo,VoucherNumber,TotalInvoiceAmount,CreditAccountCode,ItemDesc,Authorise from SupplierInvoice where SerialNo=0"))
                 Assert.Equal({"1 6001 Paper 4 25 100"}, Query("select SerialNo,DebitAccountCode,ItemDesc,ItemQty,UnitPrice,ItemAmount from SupplierInvoice where SerialNo>0"))
                 Assert.Equal({"6001 D 100" & Month, "2102 C 100" & Month}, GL("INV-77"))

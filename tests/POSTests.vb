@@ -581,7 +581,7 @@ Public Class POSTests
     ' Ledger accounts of the payment modes, item group and POS parameters, for sales posted to the GL.
     Private Const GLParams As String = "POSPostSales=Yes|POSSalesGLAccount=4000|POSCostOfSalesAccount=5000|POSReceivablesAccount=1400"
     Private Shared Sub GLAccounts()
-        Post(2, {"1100|Cash", "1200|Bank", "1300|Inventory", "1400|Receivables", "4000|Sales", "5000|Cost of Sales"}.Select(Function(a) Stmt("insert into GLAccounts values('01',?,?,'','NGN','Assets','N')", a.Split("|"c)(0), a.Split("|"c)(1))).ToArray())
+        Post(2, {"1100|Cash", "1200|Bank", "1300|Inventory", "1400|Receivables", "4000|Sales", "5000|Cost of Sales", "2200|VAT"}.Select(Function(a) Stmt("insert into GLAccounts values('01',?,?,'','NGN','Assets','N')", a.Split("|"c)(0), a.Split("|"c)(1))).ToArray())
     End Sub
 
     ' A credit invoice of Rice and Soap to the registered customer with Paid paid at once.
@@ -645,16 +645,16 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J74, J60: a sale posted to the GL debits the paying account and cost of sales and credits sales and inventory;
-    ' reposting rebuilds the same lines once they are lost.
+    ' J74, J60: a sale posted to the GL debits the paying account and cost of sales and credits sales, VAT and
+    ' inventory; reposting rebuilds the same lines once they are lost.
     <Fact>
     Public Sub RepostRebuildsTheLedgerLinesOfTheSales()
         Run(Sub()
-                Dim M = Menu("Classic", GLParams.Split("|"c))
+                Dim M = Menu("Classic", (GLParams & "|POSDefaultVATPer=7.5|POSVATAccount=2200").Split("|"c))
                 GLAccounts()
                 ClassicSale(M)
                 Dim Ledger = Function() Values("select AccountNumber,DebitCredit,TransAmount from GLTransactions where VoucherNo='POS1' and TransSource='Sales' order by AccountNumber,DebitCredit")
-                Dim Posted = {"1100|D|325", "1300|C|260", "4000|C|325", "5000|D|260"}
+                Dim Posted = {"1100|D|349.38", "1300|C|260", "2200|C|24.38", "4000|C|325", "5000|D|260"}
                 Assert.Equal(Posted, Ledger().GroupBy(Function(l) l.Substring(0, 6)).Select(Function(g) g.Key & "|" & g.Sum(Function(l) CDbl(l.Split("|"c)(2)))))
                 Post(2, "delete from GLTransactions")
                 Messages.Clear()

@@ -249,7 +249,7 @@ Public Class frmRepostPOSSales
 
                         Call GLDebitCredit(frmParent.CoyCode, frmParent.AcctYear, SalesRow("VoucherNumber"), frmParent.VATAccount, _
                                            PayIndex, "", SalesRow("VAT"), Format(SalesRow("TransDate"), "dd/MMM/yyyy"), _
-                                            "D", "VAT Payable", "Sales", frmParent.BaseCurrencyCode, 1, ErrMsg, bolCheck, Format(Now, "dd/MMM/yyyy"))
+                                            "C", "VAT Payable", "Sales", frmParent.BaseCurrencyCode, 1, ErrMsg, bolCheck, Format(Now, "dd/MMM/yyyy"))
                         If bolCheck = "Y" Then Exit Sub
                     End If
 

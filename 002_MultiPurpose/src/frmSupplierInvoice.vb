@@ -773,7 +773,6 @@ Public Class frmSupplierInvoice
         btnNew.Visible = False
         cmbCurrency.SelectedItem = frmParent.BaseCurrencyName & " = " & frmParent.BaseCurrencyCode
         CurrencyCode = frmParent.BaseCurrencyCode
-        txtExchangeRate.Text = Format(1, "Standard")
         ExchangeRateOld = ""
         CreditAccountCode = ""
         cmbCreditAccount.SelectedItem = Nothing
@@ -785,6 +784,7 @@ Public Class frmSupplierInvoice
         dtpDate.Value = frmParent.lblSysDate.Text
         ClearGrid()
         LoadList()
+        txtExchangeRate.Text = Format(1, "Standard")
     End Sub
 
     ''' <summary>
