@@ -43,10 +43,10 @@ Public Class frmPOSQuickEntryGrid
                 Dim Row As DataGridViewRow = Grid.Rows(RowIndex)
                 cmbStockItem.SelectedValue = Row.Cells("clmStockItemCode").Value
                 ShowUnits()
-                txtQty.Text = Val(Row.Cells("clmQty").Value & "")
-                txtAltQty.Text = Val(Row.Cells("clmAltQty").Value & "")
-                txtPrice.Text = Format(Val(Row.Cells("clmPrice").Value & ""), "Standard")
-                txtAltPrice.Text = Format(Val(Row.Cells("clmAltPrice").Value & ""), "Standard")
+                txtQty.Text = PostNum(Row.Cells("clmQty").Value)
+                txtAltQty.Text = PostNum(Row.Cells("clmAltQty").Value)
+                txtPrice.Text = Format(PostNum(Row.Cells("clmPrice").Value), "Standard")
+                txtAltPrice.Text = Format(PostNum(Row.Cells("clmAltPrice").Value), "Standard")
                 If Container Then txtBottleQty.Text = Row.Cells("clmBottleQty").Value & "" : txtBottleDesc.Text = Row.Cells("clmBottleDesc").Value & ""
                 btnOK.Text = "Update"
             Else

@@ -34,7 +34,7 @@ Partial Public Class frmSalesCustom1
             For i = 0 To dgvSales.Rows.Count - 1
                 If frmParent.display("ItemCode") = dgvSales.Rows(i).Cells("clmStockItemCode").Value Then
                     insertRow = "Yes"
-                    Dim Price As Object = ""
+                    Dim Price As Object = 0
                     If StockDesc = "Unit Of Measure" Then
                         ' Each scan adds one unit. For example, qty 2 with total 20.00 and unit
                         ' price 10.00 becomes qty 3 with total 30.00.
