@@ -137,6 +137,42 @@ Public Class GridTests
             End Sub)
     End Sub
 
+    ' 6b. The Delete key on a sales line selected by its header asks first (J38): No keeps the line, Yes removes it
+    '     and the total follows.
+    <Fact>
+    Public Sub TheDeleteKeyAsksBeforeItRemovesALine()
+        Run(Sub()
+                LoggedIn()
+                Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure," &
+                     "BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
+                Click(Forms.frmParent.PicActRecPay)
+                Forms.frmARPMenu.mnSales.PerformClick()
+                Dim f = Forms.frmSales, g = f.dgvSales
+                g.Focus()
+                Dialogs("frmChooseItemQty") = Sub(d)
+                                                  DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
+                                                  Click(DirectCast(d, frmChooseItemQty).btnOK)
+                                              End Sub
+                Pick(g, 0, "clmStockItem", "A001")
+                MoveTo(g, 1, "clmStockItem")
+                Assert.Equal("300.00", f.txtTotalItems.Text)
+                Dim Delete = Sub(Answer As MsgBoxResult)
+                                 g.EndEdit()
+                                 g.ClearSelection()
+                                 g.Rows(0).Selected = True
+                                 Replies.Enqueue(Answer)
+                                 Raise(g, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                             End Sub
+                Delete(MsgBoxResult.No)
+                Assert.Equal({"Are you sure you want to Remove Sales Item from List?"}, Messages.ToArray())
+                Assert.Equal("A001", g.Rows(0).Cells("clmStockItem").Value)
+                Messages.Clear()
+                Delete(MsgBoxResult.Yes)
+                Assert.Equal({"Are you sure you want to Remove Sales Item from List?"}, Messages.ToArray())
+                Assert.Equal({1, "0.00"}, {g.Rows.Count, f.txtTotalItems.Text})
+            End Sub)
+    End Sub
+
     ' 7. Going back up from the untouched new line raises no check on it.
     <Fact>
     Public Sub GoingBackUpFromTheNewLine()

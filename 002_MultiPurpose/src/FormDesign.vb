@@ -61,7 +61,8 @@ Public Class FormDesign
     ''' (for another row, once the move is done, with the row left as CurrentRow while they run; Cancel takes the user
     ''' back there) or leaves the grid; a drop-down cell keeps the ValueMember of the item picked (an empty one stays
     ''' empty until one is picked) and shows its DisplayMember; a row made before the column got its list gets that
-    ''' list when its drop-down opens.
+    ''' list when its drop-down opens; the Delete key on selected rows raises UserDeletingRow for each (a row whose Cancel
+    ''' is set stays) and UserDeletedRow for each one removed.
     ''' </summary>
     Public Shared Sub GridBehaviour(ByVal Parent As Control)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
@@ -99,6 +100,18 @@ Public Class FormDesign
                                                                                    End Sub))
                                             End Sub
         AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
+        ' Mono's own Delete key step, which follows, removes the selected rows without these events: it finds none selected.
+        AddHandler Grid.KeyDown, Sub(s, e)
+                                     If e.KeyCode <> Keys.Delete OrElse Not Grid.AllowUserToDeleteRows OrElse Grid.DataSource IsNot Nothing Then Exit Sub
+                                     For Each Line As DataGridViewRow In Grid.SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToArray()
+                                         Dim Asked As New DataGridViewRowCancelEventArgs(Line)
+                                         GetType(DataGridView).GetMethod("OnUserDeletingRow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {Asked})
+                                         If Asked.Cancel Then Continue For
+                                         Grid.Rows.Remove(Line)
+                                         GetType(DataGridView).GetMethod("OnUserDeletedRow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewRowEventArgs(Line)})
+                                     Next
+                                     Grid.ClearSelection()
+                                 End Sub
         ' A toolbar takes the focus under Mono only; in .NET a click on it leaves the grid's row unvalidated.
         AddHandler Grid.Leave, Sub(s, e) If Grid.CurrentCell IsNot Nothing AndAlso Not TypeOf Grid.FindForm().ActiveControl Is ToolBar Then Validate()
         AddHandler Grid.CellBeginEdit, Sub(s, e)
