@@ -61,8 +61,8 @@ Public Class FormDesign
     ''' (for another row, once the move is done, with the row left as CurrentRow while they run; Cancel takes the user
     ''' back there) or leaves the grid; a drop-down cell keeps the ValueMember of the item picked (an empty one stays
     ''' empty until one is picked) and shows its DisplayMember; a row made before the column got its list gets that
-    ''' list when its drop-down opens; the Delete key on selected rows raises UserDeletingRow for each (a row whose Cancel
-    ''' is set stays) and UserDeletedRow for each one removed.
+    ''' list when its drop-down opens; a click gives the grid the keyboard focus; the Delete key on selected rows raises
+    ''' UserDeletingRow for each (a row whose Cancel is set stays) and UserDeletedRow for each one removed.
     ''' </summary>
     Public Shared Sub GridBehaviour(ByVal Parent As Control)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
@@ -100,6 +100,8 @@ Public Class FormDesign
                                                                                    End Sub))
                                             End Sub
         AddHandler Grid.RowsRemoved, Sub(s, e) Row = -1
+        ' A click gives the grid the keyboard focus, as in .NET; Mono leaves it where a closed dialog put it.
+        AddHandler Grid.MouseDown, Sub(s, e) If Not Grid.ContainsFocus Then Grid.Focus()
         ' Mono's own Delete key step, which follows, removes the selected rows without these events: it finds none selected.
         AddHandler Grid.KeyDown, Sub(s, e)
                                      If e.KeyCode <> Keys.Delete OrElse Not Grid.AllowUserToDeleteRows OrElse Grid.DataSource IsNot Nothing Then Exit Sub
