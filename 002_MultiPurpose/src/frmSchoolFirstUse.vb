@@ -1,6 +1,8 @@
 Public Class frmSchoolFirstUse
     Private Sub frmSchoolFirstUse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' This form has no formProperties call; its items grid still needs .NET's grid behaviour under Mono.
+            FormDesign.GridBehaviour(Me)
             txtSessionCode.Text = Format(Now(), "yyyy")
             ' The name is the previous year, a slash, then the current year, which is also the
             ' default code. For example, year N gives "N-1/N".
