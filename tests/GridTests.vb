@@ -15,6 +15,22 @@ Public Class GridTests
         Return Forms.frmJournalVoucher
     End Function
 
+    ''' <summary>Logs in with one stock item, A001 at 100, and opens the sales form from the ARP menu; an item picked
+    ''' on it is taken 3 times.</summary>
+    Private Shared Function SalesForm() As frmSales
+        LoggedIn()
+        Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure," &
+             "BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
+        Click(Forms.frmParent.PicActRecPay)
+        Forms.frmARPMenu.mnSales.PerformClick()
+        Dialogs("frmChooseItemQty") = Sub(d)
+                                          DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
+                                          Click(DirectCast(d, frmChooseItemQty).btnOK)
+                                      End Sub
+        Forms.frmSales.dgvSales.Focus()
+        Return Forms.frmSales
+    End Function
+
     ''' <summary>Makes a cell current and types Text into its editing box (an amount).</summary>
     Private Shared Sub Type(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As String, ByVal Text As String)
         Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
@@ -117,21 +133,11 @@ Public Class GridTests
     <Fact>
     Public Sub AnItemPickedOnTheSalesFormFillsItsLine()
         Run(Sub()
-                LoggedIn()
-                Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure," &
-                     "BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
-                Click(Forms.frmParent.PicActRecPay)
-                Forms.frmARPMenu.mnSales.PerformClick()
-                Dim g = Forms.frmSales.dgvSales
-                g.Focus()
+                Dim g = SalesForm().dgvSales
                 g.CurrentCell = g.Rows(0).Cells("clmStockItem")
                 g.BeginEdit(True)
                 MoveTo(g, 0, "clmLocation")
                 Dim Line = g.NewRowIndex
-                Dialogs("frmChooseItemQty") = Sub(d)
-                                                  DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
-                                                  Click(DirectCast(d, frmChooseItemQty).btnOK)
-                                              End Sub
                 Pick(g, Line, "clmStockItem", "A001")
                 Assert.Equal({"3 PACK", "300.00"}, {g.Rows(Line).Cells("clmQty").Value, g.Rows(Line).Cells("clmTotal").Value})
             End Sub)
@@ -142,17 +148,7 @@ Public Class GridTests
     <Fact>
     Public Sub TheDeleteKeyAsksBeforeItRemovesALine()
         Run(Sub()
-                LoggedIn()
-                Rows("logs/DBAdmin.mdb", "insert into StockItems(CompanyCode,ItemCode,StockDesc,ItemType,ItemGroup,ItemSubGroup,UnitOfMeasure,AltUnitOfMeasure," &
-                     "BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UnitPrice2) values('01','A001','Apple Juice','Merchandise','GEN','GEN','PACK','',1,100,0,60,0,0)")
-                Click(Forms.frmParent.PicActRecPay)
-                Forms.frmARPMenu.mnSales.PerformClick()
-                Dim f = Forms.frmSales, g = f.dgvSales
-                g.Focus()
-                Dialogs("frmChooseItemQty") = Sub(d)
-                                                  DirectCast(d, frmChooseItemQty).txtUnitQty.Text = "3"
-                                                  Click(DirectCast(d, frmChooseItemQty).btnOK)
-                                              End Sub
+                Dim f = SalesForm(), g = f.dgvSales
                 Pick(g, 0, "clmStockItem", "A001")
                 MoveTo(g, 1, "clmStockItem")
                 Assert.Equal("300.00", f.txtTotalItems.Text)

@@ -74,12 +74,14 @@ Public Class FormDesign
         Dim Row As Integer = -1, Pending As Boolean, Picked As Object = Nothing
         ' The form's BindingContext is made now: made at the first drop-down opened, it rebinds the grid, which ends that edit.
         Grid.BindingContext = Grid.BindingContext
+        ' Raises one of the grid's events through its protected On... method, as the grid itself does.
+        Dim Raise = Sub(Method As String, Args As EventArgs) GetType(DataGridView).GetMethod(Method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {Args})
         Dim Validate = Function() As Boolean
                            ' The new line, left untouched, is not checked: Mono keeps no value that a check sets in it.
                            If Grid.CurrentRow.IsNewRow Then Return False
                            Dim e As New DataGridViewCellCancelEventArgs(Grid.CurrentCell.ColumnIndex, Grid.CurrentCell.RowIndex)
-                           GetType(DataGridView).GetMethod("OnRowValidating", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {e})
-                           If Not e.Cancel Then GetType(DataGridView).GetMethod("OnRowValidated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex)})
+                           Raise("OnRowValidating", e)
+                           If Not e.Cancel Then Raise("OnRowValidated", New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
                            Return e.Cancel
                        End Function
         AddHandler Grid.CurrentCellChanged, Sub(s, e)
@@ -107,10 +109,10 @@ Public Class FormDesign
                                      If e.KeyCode <> Keys.Delete OrElse Not Grid.AllowUserToDeleteRows OrElse Grid.DataSource IsNot Nothing Then Exit Sub
                                      For Each Line As DataGridViewRow In Grid.SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToArray()
                                          Dim Asked As New DataGridViewRowCancelEventArgs(Line)
-                                         GetType(DataGridView).GetMethod("OnUserDeletingRow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {Asked})
+                                         Raise("OnUserDeletingRow", Asked)
                                          If Asked.Cancel Then Continue For
                                          Grid.Rows.Remove(Line)
-                                         GetType(DataGridView).GetMethod("OnUserDeletedRow", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New DataGridViewRowEventArgs(Line)})
+                                         Raise("OnUserDeletedRow", New DataGridViewRowEventArgs(Line))
                                      Next
                                      Grid.ClearSelection()
                                  End Sub
