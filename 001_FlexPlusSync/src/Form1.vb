@@ -43,6 +43,7 @@ Public Class Form1
             "Data Source=" & "|DataDirectory|\logs\DBSystem.mdb" & ";jet OLEDB:Database Password=YOUR_ACCESS_DB_PASSWORD;"
             Conn = New OleDb.OleDbConnection(ConnString)
             Conn.Open()
+            Try
 
             CommandText = "select * from SyncParameters"
             cmdVal = New OleDb.OleDbCommand(CommandText, Conn)
@@ -54,8 +55,10 @@ Public Class Form1
                 RemoteUser = rsVal("DBUser")
                 RemotePassword = rsVal("DBPassword")
             End If
+            Finally
             'close connection
             Conn.Close()
+            End Try
 
             Dim DamRemote As SqlClient.SqlDataAdapter
             Dim cb As SqlClient.SqlCommandBuilder
@@ -199,6 +202,7 @@ ConcatenatedQueryPerform:
                 ' This transaction is on the local database and only deletes the rows just sent,
                 ' so they are removed only if both commits go through.
                 connRemoteTrans = New SqlConnection(ConnStr)
+                Try
                 connRemoteTrans.Open()
                 ' Start a local transaction.
                 TransRemote = connRemoteTrans.BeginTransaction()
@@ -253,8 +257,10 @@ ConcatenatedQueryPerform:
                 ' queued and are sent again on a later tick.
                 TransRemote.Commit()
 
-                conn1.Close()
+                Finally
+                If conn1 IsNot Nothing Then conn1.Close()
                 connRemoteTrans.Close()
+                End Try
 
             Loop
 
