@@ -20,9 +20,9 @@ Partial Public Class AutoVoucherNo
                 OldRecordRow = OldRecordDT.Rows(i)
 
                 If Not IsDBNull(OldRecordRow.Item(OldRecordCodeFieldStr)) Then
-                    ' When several old rows share the item code, only the last one's quantity is
+                    ' When several old rows share the item code, all their quantities are
                     ' counted back in.
-                    If OldRecordRow.Item(OldRecordCodeFieldStr) = ItemCode Then OldRecordQty = OldRecordRow.Item(OldRecordQtyFieldStr)
+                    If OldRecordRow.Item(OldRecordCodeFieldStr) = ItemCode Then OldRecordQty = OldRecordQty + OldRecordRow.Item(OldRecordQtyFieldStr)
                 End If
 
             Next
