@@ -35,6 +35,7 @@ Public Class Form1
         Dim ChkConn As New SqlClient.SqlConnection(SQLCon)
 
         ChkConn.Open()
+        Try
 
         ProgressBar1.Visible = True
         ProgressBar1.Maximum = dss.Tables("table_name").Rows.Count
@@ -61,7 +62,9 @@ Public Class Form1
 
         Next x
 
-        Conn.Close()
+        Finally
+            ChkConn.Close()
+        End Try
         ProgressBar1.Visible = False
         MsgBox("Rows Deleted Successfully")
 
@@ -99,7 +102,7 @@ Public Class Form1
             Cost = (CInt(bal) * CoyDr("BulkRetFactor")) + (CInt(bal2))
 
             If Cost = 0 Then
-                Exit Sub
+                Continue For
             End If
 
 
