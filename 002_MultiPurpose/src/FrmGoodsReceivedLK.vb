@@ -37,6 +37,7 @@ Public Class frmGoodsReceivedLK
     End Sub
     Private Sub SearchGRN(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBCONN.DBSelect(Strquery)
         dgvGRN.Rows.Clear()
         Do While frmParent.display.Read = True
@@ -44,7 +45,9 @@ Public Class frmGoodsReceivedLK
                 .Rows.Add(New Object() {frmParent.display.Item("VoucherNumber"), Format(frmParent.display.Item("TransDate"), "dd/MMM/yyyy"), frmParent.display.Item("ItemDesc")})
             End With
         Loop
+        Finally
         frmParent.Conn.Close()
+        End Try
 
     End Sub
 
