@@ -87,6 +87,12 @@ Public Class frmAccountYear
             Catch ex1 As Exception
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            If frmParent.Conn IsNot Nothing AndAlso frmParent.Conn.State <> ConnectionState.Closed Then
+                frmParent.Conn.Close()
+            End If
+            If frmParent.AudConn IsNot Nothing AndAlso frmParent.AudConn.State <> ConnectionState.Closed Then
+                frmParent.AudConn.Close()
+            End If
         End Try
     End Sub
 
