@@ -39,12 +39,15 @@ Public Class frmAssetComponentLK
     Private Sub SearchComponent(ByVal Strquery)
 
         frmParent.Conn.Open()
-        DBCONN.DBSelect(Strquery)
-        dgvComponent.Rows.Clear()
-        While (frmParent.display.Read)
-            dgvComponent.Rows.Add(frmParent.display.Item("ComponentNumber"), frmParent.display.Item("AssetNumber"), frmParent.display.Item("ComponentDesc"), Format(frmParent.display.Item("TransDate"), "dd/MMM/yyyy"), Format(frmParent.display.Item("ComponentCost"), "Standard"))
-        End While
-        frmParent.Conn.Close()
+        Try
+            DBCONN.DBSelect(Strquery)
+            dgvComponent.Rows.Clear()
+            While (frmParent.display.Read)
+                dgvComponent.Rows.Add(frmParent.display.Item("ComponentNumber"), frmParent.display.Item("AssetNumber"), frmParent.display.Item("ComponentDesc"), Format(frmParent.display.Item("TransDate"), "dd/MMM/yyyy"), Format(frmParent.display.Item("ComponentCost"), "Standard"))
+            End While
+        Finally
+            frmParent.Conn.Close()
+        End Try
 
     End Sub
 
@@ -95,7 +98,14 @@ Public Class frmAssetComponentLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Value = frmParent.lblSysDate.Text
+            PageLoad = ""
+            Try
+                SearchComponent(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
 
     End Sub
