@@ -61,6 +61,7 @@ Public Class frmAssetMgtLK
     ''' </summary>
     Private Sub SearchAsset(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBCONN.DBSelect(Strquery)
 
         dgvAsset.Rows.Clear()
@@ -75,7 +76,9 @@ Public Class frmAssetMgtLK
             EmptyRow(3) = Format(frmParent.display.Item("CostOfPurchase"), "Standard")
             dgvAsset.Rows.Add(EmptyRow)
         Loop
+        Finally
         frmParent.Conn.Close()
+        End Try
 
 
     End Sub
@@ -105,6 +108,7 @@ Public Class frmAssetMgtLK
         Else
             cmbclass.Enabled = False
             cmbclass.SelectedValue = ""
+            cmbclass_SelectionChangeCommitted(cmbclass, EventArgs.Empty)
         End If
     End Sub
 
@@ -122,7 +126,14 @@ Public Class frmAssetMgtLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Value = frmParent.lblSysDate.Text
+            PageLoad = ""
+            Try
+                SearchAsset(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
