@@ -43,6 +43,8 @@ Public Class frmAuthorisation
             frmParent.Conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message, vbInformation, Text)
+            If frmParent.display IsNot Nothing AndAlso Not frmParent.display.IsClosed Then frmParent.display.Close()
+            If frmParent.Conn.State <> System.Data.ConnectionState.Closed Then frmParent.Conn.Close()
         End Try
     End Sub
 
@@ -82,6 +84,7 @@ Public Class frmAuthorisation
             Catch ex1 As Exception
                 MsgBox(ex1.Message, vbInformation, Text)
             End Try
+            If frmParent.AudConn.State <> System.Data.ConnectionState.Closed Then frmParent.AudConn.Close()
         End Try
 
     End Sub
