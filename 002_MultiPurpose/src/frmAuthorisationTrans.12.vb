@@ -93,9 +93,9 @@ Partial Public Class frmAuthorisationTrans
             Exit Sub
         End If
 
-        ' The pending record is deleted only after GL posting succeeds, inside the same stock
+        ' The pending record is deleted only after GL posting succeeds, inside the same GL
         ' transaction that is committed below.
-        DBStockPostTransQuery("delete from CashLodgement2 where CompanyCode='" & frmParent.CoyCode & "' " & _
+        DBGLPostTransQuery("delete from CashLodgement2 where CompanyCode='" & frmParent.CoyCode & "' " & _
                       "and AcctYear='" & frmParent.AcctYear & "' and VoucherNumber='" & Replace(VoucherNumber, "'", "''") & "'")
         frmParent.GLTx.Commit()
         frmParent.StockTx.Commit()
