@@ -106,8 +106,8 @@ Partial Public Class frmAuthorisationTrans
                  "'" & SqlText(frmParent.GlPostdisplay("TotalAmountPaid")) & "','" & SqlText(frmParent.GlPostdisplay("PaymentMode")) & "', " & _
                  "'" & SqlText(frmParent.GlPostdisplay("PaymentCode")) & "','" & SqlText(frmParent.GlPostdisplay("ChequeNumber")) & "', " & _
                  "'" & SqlText(VoucherDate) & "','" & SqlText(frmParent.GlPostdisplay("CustomerMode")) & "', " & _
-                 "'" & SqlText(frmParent.GlPostdisplay("CustomerCode")) & "','" & frmParent.GlPostdisplay("PayeeName").Replace("'", "''") & "', " & _
-                 "'" & frmParent.GlPostdisplay("ItemDesc").Replace("'", "''") & "', " & _
+                 "'" & SqlText(frmParent.GlPostdisplay("CustomerCode")) & "','" & SqlText(frmParent.GlPostdisplay("PayeeName")) & "', " & _
+                 "'" & SqlText(frmParent.GlPostdisplay("ItemDesc")) & "', " & _
                  "'" & SqlText(frmParent.UID) & "','" & SqlText(frmParent.GlPostdisplay("PreparedBy")) & "','" & SqlText(frmParent.GlPostdisplay("IncludeCost")) & "')")
                 '***************************************************************
             Else
@@ -116,7 +116,7 @@ Partial Public Class frmAuthorisationTrans
                 DBCONN.DBGLPostTransQuery("insert into Payments(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc,ItemGlAccount, " & _
                 "ItemAmount,Qty) values('" & SqlText(frmParent.CoyCode) & "','" & SqlText(frmParent.AcctYear) & "', " & _
                 "'" & SqlText(frmParent.GlPostdisplay("VoucherNumber")) & "','" & SqlText(frmParent.GlPostdisplay("SerialNo")) & "', " & _
-                "'" & frmParent.GlPostdisplay("ItemDesc").replace("'", "''") & "', " & _
+                "'" & SqlText(frmParent.GlPostdisplay("ItemDesc")) & "', " & _
                 "'" & SqlText(frmParent.GlPostdisplay("ItemGlAccount")) & "','" & SqlText(frmParent.GlPostdisplay("ItemAmount")) & "', " & _
                 "'" & SqlText(frmParent.GlPostdisplay("Qty")) & "')")
                 ' Each item line is also added to the in-memory Payments table in
@@ -125,7 +125,7 @@ Partial Public Class frmAuthorisationTrans
                 DR = InitialisePostings.ds.Tables("Payments").Rows.Add()
                 DR("SN") = frmParent.GlPostdisplay("SerialNo")
                 ' The description is stored here with its single quotes already doubled.
-                DR("ItemDesc") = frmParent.GlPostdisplay("ItemDesc").replace("'", "''")
+                DR("ItemDesc") = SqlText(frmParent.GlPostdisplay("ItemDesc"))
                 DR("GLAccount") = frmParent.GlPostdisplay("ItemGlAccount")
                 DR("ItemAmount") = frmParent.GlPostdisplay("ItemAmount")
             End If
@@ -144,6 +144,7 @@ Partial Public Class frmAuthorisationTrans
         ' the Payments2 rows are not deleted.
         If DR1.GetUpperBound(0) < 0 Then
             MsgBox("There is no GL Code not registered for Payment Account Code-> " & PaymentCode)
+            ErrorInd = "Y"
             Exit Sub
         End If
         ' If several rows match, the first one supplies the bank GL account.
