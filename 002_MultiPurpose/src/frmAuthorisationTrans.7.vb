@@ -102,7 +102,7 @@ Partial Public Class frmAuthorisationTrans
                 TransDate = Format(frmParent.StockPostdisplay("TransDate"), "dd/MMM/yyyy")
                 TotalInvoiceAmount = frmParent.StockPostdisplay("TotalInvoiceAmount")
 
-                GLDescrip = frmParent.StockPostdisplay("ItemDesc")
+                GLDescrip = frmParent.StockPostdisplay("ItemDesc") & ""
                 CurrencyCode = frmParent.StockPostdisplay("CurrencyCode")
                 ExchangeRate = frmParent.StockPostdisplay("ExchangeRate")
                 CustomerCode = frmParent.StockPostdisplay("CustomerCode")
@@ -120,7 +120,7 @@ Partial Public Class frmAuthorisationTrans
                         ") values('" & frmParent.CoyCode & "', " & "'" & frmParent.AcctYear & "','" & SqlText(frmParent.StockPostdisplay("VoucherNumber")) & "','0', " & _
                          "'" & SqlText(frmParent.StockPostdisplay("CurrencyCode")) & "','" & SqlText(frmParent.StockPostdisplay("ExchangeRate")) & "', " & _
                           "'" & SqlText(frmParent.StockPostdisplay("TotalInvoiceAmount")) & "', " & "'" & Format(frmParent.StockPostdisplay("TransDate"), "dd/MMM/yyyy") & "','" & _
-                          SqlText(frmParent.StockPostdisplay("CustomerCode")) & "', " & "'" & frmParent.StockPostdisplay("ItemDesc").Replace("'", "''") & "', " & _
+                          SqlText(frmParent.StockPostdisplay("CustomerCode")) & "', " & "'" & SqlText(frmParent.StockPostdisplay("ItemDesc")) & "', " & _
                           "'" & SqlText(frmParent.StockPostdisplay("SalesMan")) & "','" & frmParent.UID & "', " & "'" & SqlText(frmParent.StockPostdisplay("Discount")) & "','" & SqlText(frmParent.StockPostdisplay("VAT")) & "', " & _
                           "'" & SqlText(frmParent.StockPostdisplay("Commission")) & "','N','" & SqlText(frmParent.StockPostdisplay("Credtedby")) & "', " & "'" & SqlText(frmParent.StockPostdisplay("InvoiceType")) & "','" & SqlText(frmParent.StockPostdisplay("AttachTo")) & "')"
                 DBStockPostTransQuery(Query)
