@@ -168,7 +168,7 @@ Partial Public Class frmAuthorisationTrans
             row = DS.Tables(0).Rows(i)
 
             Str = "CustomerCode=" & row("CustomerNo") & "/Customer Full Name=" & row("Title") & " " & _
-            row("Surname") & "" & row("FirstName") & " " & row("OtherName") & "/" & _
+            row("Surname") & " " & row("FirstName") & " " & row("OtherName") & "/" & _
             "dob=" & row("DateOfBirth") & "/" & _
             "sex=" & row("Sex") & "/" & _
             "MaritalStat=" & row("MaritalStatus") & "/" & _
