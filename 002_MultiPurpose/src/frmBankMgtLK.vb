@@ -38,13 +38,16 @@ Public Class frmBankMgtLK
 
     Private Sub SearchBank(ByVal Strquery)
         frmParent.Conn.Open()
-        DBCONN.DBSelect(Strquery)
-        lvwBankMgt.Items.Clear()
-        Do While frmParent.display.Read
-            li = Me.lvwBankMgt.Items.Add(frmParent.display.Item("BankCode"))
-            li.SubItems.Add(frmParent.display.item("BankName"))
-        Loop
-        frmParent.Conn.Close()
+        Try
+            DBCONN.DBSelect(Strquery)
+            lvwBankMgt.Items.Clear()
+            Do While frmParent.display.Read
+                li = Me.lvwBankMgt.Items.Add(frmParent.display.Item("BankCode"))
+                li.SubItems.Add(frmParent.display.item("BankName"))
+            Loop
+        Finally
+            frmParent.Conn.Close()
+        End Try
         AlternateGridColour()
     End Sub
 
