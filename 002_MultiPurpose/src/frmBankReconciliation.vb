@@ -192,10 +192,16 @@ Public Class frmBankReconciliation
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             Try
                 frmParent.GLTx.Rollback()
+            Catch ex2 As Exception
+                MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
+            End Try
+            Try
                 frmParent.AudTx.Rollback()
             Catch ex2 As Exception
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            If frmParent.GLPostConn IsNot Nothing Then frmParent.GLPostConn.Close()
+            If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
         End Try
     End Sub
 
@@ -229,13 +235,16 @@ Public Class frmBankReconciliation
             frmParent.DBIndex = 2
             DBCONN.Cx()
             frmParent.Conn.Open()
-            DBSelect("select * from GLBanks where CompanyCode='" & frmParent.CoyCode & "' and BankCode='" & SqlText(Me.cmbBank.SelectedValue) & "'")
-            If frmParent.display.Read Then
-                BankAccount = frmParent.display("GLAccountCode")
-                Currency = frmParent.display("CurrencyCode")
+            Try
+                DBSelect("select * from GLBanks where CompanyCode='" & frmParent.CoyCode & "' and BankCode='" & SqlText(Me.cmbBank.SelectedValue) & "'")
+                If frmParent.display.Read Then
+                    BankAccount = frmParent.display("GLAccountCode")
+                    Currency = frmParent.display("CurrencyCode")
 
-            End If
-            frmParent.Conn.Close()
+                End If
+            Finally
+                frmParent.Conn.Close()
+            End Try
 
 
             ' The bank's GL account and currency are both needed for the balance queries below, so
