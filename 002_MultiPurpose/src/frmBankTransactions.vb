@@ -96,9 +96,10 @@ Public Class frmBankTransactions
         Dim ds As DataSet = Nothing
         LoadDataset(dq, ds, "", "M")
         BankDs = ds
-        ' When the ledger has no rows for the period, the grid and BankDs-based report data are
-        ' not rebuilt, and ErrorInd tells the caller to stop.
+        ' When the ledger has no rows for the period, the grid is emptied, the BankDs-based report
+        ' data are not rebuilt, and ErrorInd tells the caller to stop.
         If ds.Tables(0).Rows.Count = 0 Then
+            dgvBank.Rows.Clear()
             MsgBox("Transaction Not Found")
             ErrorInd = "Y"
             Exit Sub
@@ -239,7 +240,7 @@ Public Class frmBankTransactions
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' The opening rows are added on every successful fetch, so the count is zero only before
-        ' the first fetch.
+        ' the first fetch or after a fetch that found no entries.
         If dgvBank.Rows.Count = 0 Then
             MsgBox("There are no Bank Transactions found in the grid", MsgBoxStyle.Information, Me.Text)
             Exit Sub
