@@ -99,7 +99,7 @@ Public Class frmBarcodeTags
                     ItemBarcode = ""
                     ' The UPC is used for the barcode when it is filled in; otherwise the item
                     ' code is used.
-                    If dr("UPC") <> "" Then ItemBarcode = dr("UPC") Else ItemBarcode = dr("ItemCode")
+                    If Convert.ToString(dr("UPC")) <> "" Then ItemBarcode = dr("UPC") Else ItemBarcode = dr("ItemCode")
                     ' Each BarcodeTag row holds TolCol tags in the numbered columns (ItemCode1,
                     ' ItemCode2, ...). A new row starts only when the slot counter wraps back to
                     ' 1.
@@ -146,7 +146,7 @@ Public Class frmBarcodeTags
                     ItemArr = StockItemDT.Select("ItemCode='" & Replace(Convert.ToString(dgvNoOfTags.Rows(i).Cells("clmStockItem").Value), "'", "''") & "'")
                     If ItemArr.GetUpperBound(0) < 0 Then MsgBox("Stock Item Code-> " & dgvNoOfTags.Rows(i).Cells("clmStockItem").Value & " not existing in the system", MsgBoxStyle.Information, Me.Text) : Exit Sub
                     ItemDesc = ItemArr(0)("StockDesc") : ItemPrice = ItemArr(0)("UnitPrice")
-                    If ItemArr(0)("UPC") <> "" Then ItemBarcode = ItemArr(0)("UPC") Else ItemBarcode = ItemArr(0)("ItemCode")
+                    If Convert.ToString(ItemArr(0)("UPC")) <> "" Then ItemBarcode = ItemArr(0)("UPC") Else ItemBarcode = ItemArr(0)("ItemCode")
                     ' The slot counter carries over between grid rows, so tags of different items
                     ' can share a BarcodeTag row. For example, with 2 columns, item A with 3 tags
                     ' and item B with 1 tag give rows A,A and A,B.
@@ -162,12 +162,13 @@ Public Class frmBarcodeTags
                         If IncrementCount = TolCol Then IncrementCount = 1 Else IncrementCount = IncrementCount + 1
                     Next
                     ' Progress advances once per grid row, while Maximum is the total tag count.
-                    ProgressBar1.Value = i
+                    ProgressBar1.Value = Math.Min(CInt(i), ProgressBar1.Maximum)
                 Next
             End If
             ProgressBar1.Visible = False
             ' Each layout maps to its own report class. Zebra gets no case in GetMaxColumn, so
             ' TolCol stays 1 and each row holds one tag.
+            If crpt IsNot Nothing Then CrystalReportViewer1.ReportSource = Nothing : crpt.Close() : crpt.Dispose()
             Select Case cmbPaperSize.SelectedItem
                 Case "A4 2 Columns" : crpt = New BarcodeTagsCR
                 Case "A4 3 Columns" : crpt = New BarcodeTagsCR2
