@@ -71,15 +71,19 @@ Public Class frmCashLodgementLK
 
     Private Sub SearchCS(ByVal Strquery)
         frmParent.Conn.Open()
-        DBCONN.DBSelect(Strquery)
-        dgvCS.Rows.Clear()
-        While frmParent.display.Read
-            dgvCS.Rows.Add(frmParent.display("VoucherNumber"), _
-            Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), _
-            frmParent.display("LodgersName"), _
-            Format(frmParent.display("TotalAmountLodged"), "Standard"))
-        End While
-        frmParent.Conn.Close()
+        Try
+            DBCONN.DBSelect(Strquery)
+            dgvCS.Rows.Clear()
+            While frmParent.display.Read
+                dgvCS.Rows.Add(frmParent.display("VoucherNumber"), _
+                Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), _
+                frmParent.display("LodgersName"), _
+                Format(frmParent.display("TotalAmountLodged"), "Standard"))
+            End While
+        Finally
+            If frmParent.display IsNot Nothing AndAlso Not frmParent.display.IsClosed Then frmParent.display.Close()
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
