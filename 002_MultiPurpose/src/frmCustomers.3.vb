@@ -191,8 +191,12 @@ Partial Public Class frmCustomers
         Dim DebitYTD As Object = 0.0
         Dim CreditYTD As Object = 0.0
 
-        varDebitYTD = ds.Tables(0).Compute("SUM(TransAmount)", "DebitCredit='D'")
-        varCreditYTD = ds.Tables(0).Compute("SUM(TransAmount)", "DebitCredit='C'")
+        ' When the statement starts on the year start, that day's other rows are listed in the
+        ' period, so only the opening balance rows count here.
+        Dim SourceFilter As String = ""
+        If CDate(dtpStartDate.Text) = frmParent.StartYearDate Then SourceFilter = " and TransSource='Opening Balance'"
+        varDebitYTD = ds.Tables(0).Compute("SUM(TransAmount)", "DebitCredit='D'" & SourceFilter)
+        varCreditYTD = ds.Tables(0).Compute("SUM(TransAmount)", "DebitCredit='C'" & SourceFilter)
 
 
         ' SUM returns DBNull when no row matches, so a side with no transactions counts as 0.
