@@ -53,7 +53,7 @@ Public Class frmDebtorsPaymentReport
                 GetLastMonth = Date.Now.AddMonths(-1).Month
                 ' This gives the last day number of the previous month. Run in April, GetLastMonth
                 ' is 3 and the end day is 31.
-                NoDaysOfWeek = Date.DaysInMonth(2001, GetLastMonth)
+                NoDaysOfWeek = Date.DaysInMonth(CInt(frmParent.AcctYear), GetLastMonth)
                 GetLastMonthDate = DateAdd("m", -1, Now)
                 MonthStr = Format(GetLastMonthDate, "MMM")
                 ' The year is taken from frmParent.AcctYear, not from the current date.
@@ -78,6 +78,15 @@ Public Class frmDebtorsPaymentReport
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmDebtorsPaymentReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
     End Sub
     Private Sub LoadPayments(ByVal RecordSource As Object)
         Dim SRec As DataRow = Nothing
@@ -134,6 +143,10 @@ Public Class frmDebtorsPaymentReport
                 SrialNo = SrialNo + 1
             Next
             'Send Report to Report Viewer
+            If crpt IsNot Nothing Then
+                crpt.Close()
+                crpt.Dispose()
+            End If
             crpt = New DebtorsPaymentRptCR
             ' A new report instance is bound on every load, so it shows only this run's rows.
             crpt.SetDataSource(DSDubtors)
