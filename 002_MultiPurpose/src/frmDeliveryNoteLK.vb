@@ -47,16 +47,21 @@ Public Class frmDeliveryNoteLK
             Call SearchDeliveryNote(PublicStrquery)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        Finally
+            frmParent.Conn.Close()
         End Try
     End Sub
     Private Sub SearchDeliveryNote(ByVal Strquery)
         frmParent.Conn.Open()
-        DBSelect(Strquery)
-        dgvDeliveryNote.Rows.Clear()
-        Do While frmParent.display.Read = True
-            dgvDeliveryNote.Rows.Add(frmParent.display("VoucherNumber"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("CustomerCode"), frmParent.display("SalesVoucherNumber"), frmParent.display("SalesSource"))
-        Loop
-        frmParent.Conn.Close()
+        Try
+            DBSelect(Strquery)
+            dgvDeliveryNote.Rows.Clear()
+            Do While frmParent.display.Read = True
+                dgvDeliveryNote.Rows.Add(frmParent.display("VoucherNumber"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("CustomerCode"), frmParent.display("SalesVoucherNumber"), frmParent.display("SalesSource"))
+            Loop
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -225,6 +230,7 @@ Public Class frmDeliveryNoteLK
     End Sub
 
     Private Sub dgvDeliveryNote_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvDeliveryNote.MouseDoubleClick
+        If dgvDeliveryNote.CurrentRow Is Nothing Then Exit Sub
         frmDeliveryNote.txtDeliveryNoteNumber.Text = dgvDeliveryNote.CurrentRow.Cells(0).Value
         Close()
     End Sub
