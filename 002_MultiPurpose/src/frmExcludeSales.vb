@@ -96,6 +96,9 @@ Public Class frmExcludeSales
                 frmParent.StockTx.Rollback() : frmParent.AudTx.Rollback()
             Catch ex2 As Exception
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
+            Finally
+                If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
+                If frmParent.StockPostConn IsNot Nothing Then frmParent.StockPostConn.Close()
             End Try
         End Try
     End Sub
