@@ -26,6 +26,7 @@ Public Class frmFAMenu
         frmParent.DBIndex = 1
         Cx()
         frmParent.Conn.Open()
+        Try
         ' Single quotes in the company code are doubled so the value stays inside the SQL string
         ' literal.
         DBSelect("select * from SystemParameters where CompanyCode='" & Replace(frmParent.CoyCode, "'", "''") & "' " & _
@@ -42,7 +43,9 @@ Public Class frmFAMenu
                 frmParent.DepreciationMethod = frmParent.display("ParamValue")
             End If
         Loop
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
     Private Sub mnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnClose.Click
         Me.Close()
