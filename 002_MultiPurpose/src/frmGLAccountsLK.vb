@@ -50,6 +50,7 @@ Public Class frmGLAccountsLK
         ' The connection must be closed on entry, because each search opens it and closes it again
         ' after reading.
         frmParent.Conn.Open()
+        Try
         DBSelect(Strquery)
         lvwGLAccount.Items.Clear()
         While frmParent.display.Read
@@ -57,7 +58,9 @@ Public Class frmGLAccountsLK
             li.SubItems.Add(frmParent.display("AcctName"))
 
         End While
+        Finally
         frmParent.Conn.Close()
+        End Try
 
         AlternateListView(lvwGLAccount)
     End Sub
