@@ -198,6 +198,11 @@ Public Class frmGLReport
                             End If
                         End If
                     Next
+                    If crpt IsNot Nothing Then
+                        CrystalReportViewer1.ReportSource = Nothing
+                        crpt.Close()
+                        crpt.Dispose()
+                    End If
                     crpt = New GLReportCR
                     crpt.SetDataSource(ds2)
                     CrystalReportViewer1.ReportSource = crpt
