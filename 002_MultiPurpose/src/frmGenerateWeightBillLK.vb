@@ -139,6 +139,11 @@ Public Class frmGenerateWeightBillLK
         Else
             dtpDate.Enabled = False
             dtpDate.Text = ""
+            Try
+                SearchWeightBill(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
