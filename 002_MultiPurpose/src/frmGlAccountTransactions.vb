@@ -167,7 +167,8 @@ GetNext:
     End Sub
 
     Private Sub dgvGlAcctTrans_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGlAcctTrans.CellDoubleClick
-        TransTypeCheck(dgvGlAcctTrans.CurrentRow.Cells("clmSource").Value, dgvGlAcctTrans.CurrentRow.Cells("clmVoucherNo").Value)
+        If e.RowIndex < 0 Then Exit Sub
+        TransTypeCheck(dgvGlAcctTrans.Rows(e.RowIndex).Cells("clmSource").Value, dgvGlAcctTrans.Rows(e.RowIndex).Cells("clmVoucherNo").Value)
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
