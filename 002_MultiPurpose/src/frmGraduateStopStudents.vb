@@ -106,6 +106,7 @@ Public Class frmGraduateStopStudents
     Private Sub SearchStudents(ByVal Strquery)
         'Search For Student
         frmParent.Conn.Open()
+        Try
         DBSelect(Strquery)
         ' Each search replaces the list, so ticks from an earlier search are lost and never
         ' processed.
@@ -118,7 +119,9 @@ Public Class frmGraduateStopStudents
             ' Dates show as 05/Mar/2014.
             li.SubItems.Add(Format(frmParent.display("RegDate"), "dd/MMM/yyyy"))
         End While
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -184,6 +187,14 @@ Public Class frmGraduateStopStudents
                         sum += 1
                     End If
                 Next
+                If sum = 0 Then
+                    frmParent.AudTx.Rollback()
+                    frmParent.Tx.Rollback()
+                    frmParent.AudConn.Close()
+                    frmParent.Conn.Close()
+                    MsgBox("You must select at least one student before you can Perform task", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
+                    Exit Sub
+                End If
                 Dim AudMsg = "Updated Student Graduation or Exit"
                 Dim audMsg2 = "Updated Student Graduation or Exit"
                 AuditTransaction("Student Graduation", AudMsg, audMsg2)
@@ -209,6 +220,8 @@ Public Class frmGraduateStopStudents
                 Catch exp As Exception
                     MsgBox(exp.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
                 End Try
+                frmParent.AudConn.Close()
+                frmParent.Conn.Close()
             End Try
         End If
         If e.Button.Equals(tbrClose) Then
