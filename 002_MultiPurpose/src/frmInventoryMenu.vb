@@ -39,6 +39,10 @@ Partial Public Class frmInventoryMenu
             ' Any error during load, including from the period lookup, is shown to the user rather
             ' than thrown.
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        Finally
+            If frmParent.Conn.State = System.Data.ConnectionState.Open Then
+                frmParent.Conn.Close()
+            End If
         End Try
     End Sub
     Private Sub mnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnClose.Click
