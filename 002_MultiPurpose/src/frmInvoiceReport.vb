@@ -27,9 +27,8 @@ Public Class frmInvoiceReport
         ' Invoices are the rows with SerialNo=0. The receipts query below takes the rows with
         ' SerialNo<>0.
         mystr = " 03select * from Invoices where CompanyCode='" & frmParent.CoyCode & "' " & "and SerialNo=0"
-        ' Outstanding keeps only unpaid invoices whose due date is today or later.
-        If RptSource = "Outstanding" Then mystr = mystr & " and FinishedPayment='N' " _
-            & "and DueDate>=" & AutoVoucherNo.ConvertDate(Format(Now, "yyyy/MM/dd"))
+        ' Outstanding keeps all unpaid invoices, whatever their due date.
+        If RptSource = "Outstanding" Then mystr = mystr & " and FinishedPayment='N' "
         ' Newest invoice first. The report's running SerialNo follows this order.
         mystr = mystr & " order by TransDate DESC; "
         mystr = mystr & "03select * from Receipts where CompanyCode='" & frmParent.CoyCode & "' and SerialNo<>0"
