@@ -17,6 +17,15 @@ Public Class frmListCustomers
         End Try
     End Sub
 
+    Private Sub frmListCustomers_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
+
     Private Sub LoadCustomers()
         Dim dsCompanyList As DataSet
         Dim ds As DataSet
