@@ -537,7 +537,7 @@ Partial Public Class frmLogin
                     If .POSTrCustMgt = 1 Then
                         .POSTrCustMgtENQ = 1 : .POSTrCustMgtDAT = 1 : .POSTrCustMgtMOD = 1 'POINT OF SALE TRANSACTION CUSTOMER MANAGEMENT (ENQ, DEL, MOD)
                     End If
-                    .POSTrCustMgt = 1
+                    .POSTrCustDebitNote = 1
                     .POSTrCustDebitNoteENQ = 1 : .POSTrCustDebitNoteDAT = 1 : .POSTrCustDebitNoteMOD = 1
                     ' The credit note gets its menu flag and trio on one line with no gating If.
                     .POSTrCustCreditNote = 1 : .POSTrCustCreditNoteENQ = 1 : .POSTrCustCreditNoteDAT = 1 : .POSTrCustCreditNoteMOD = 1
