@@ -104,7 +104,7 @@ Partial Public Class frmLogin
             If r("Operations") = "GLTrCl" Then frmParent.GLTrCl = 1
             If r("Operations") = "GLTrClENQ" Then frmParent.GLTrClENQ = 1
             If r("Operations") = "GLTrClDAT" Then frmParent.GLTrClDAT = 1
-            If r("Operations") = "GLTrClDAT" Then frmParent.GLTrClDAT = 1
+            If r("Operations") = "GLTrClMOD" Then frmParent.GLTrClMOD = 1
             If r("Operations") = "GLTrRen" Then frmParent.GLTrRen = 1
             If r("Operations") = "GLTrRenENQ" Then frmParent.GLTrRenENQ = 1
             If r("Operations") = "GLTrRenDAT" Then frmParent.GLTrRenDAT = 1
@@ -112,7 +112,7 @@ Partial Public Class frmLogin
             If r("Operations") = "GLTrCOST" Then frmParent.GLTrCOST = 1
             If r("Operations") = "GLTrCOSTENQ" Then frmParent.GLTrCOSTENQ = 1
             If r("Operations") = "GLTrCOSTDAT" Then frmParent.GLTrCOSTDAT = 1
-            If r("Operations") = "GLTrRenMOD" Then frmParent.GLTrCOSTMOD = 1
+            If r("Operations") = "GLTrCOSTMOD" Then frmParent.GLTrCOSTMOD = 1
             ' Like "GLTr" above, a "GLBn" row sets the same flag as the next line.
             If r("Operations") = "GLBn" Then frmParent.GLBnBanlMgt = 1
             If r("Operations") = "GLBnBanlMgt" Then frmParent.GLBnBanlMgt = 1
