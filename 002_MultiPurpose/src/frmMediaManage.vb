@@ -61,7 +61,7 @@ Public Class frmMediaManage
         ' Cleared so files from a previously chosen folder are not kept.
         ArrFileName.Clear()
         For Each fl As System.IO.FileInfo In filesList
-            ArrFileName.Add(fl.FullName)
+            If Not ArrFileName.Contains(fl.FullName) Then ArrFileName.Add(fl.FullName)
         Next
 
         ' Ceiling division: 85 files at 40 per page give 2 full pages and a remainder of 5, so 3
@@ -134,10 +134,10 @@ Public Class frmMediaManage
         If ImageSource = "File System" Then
             ' Maximum is the last file index because the bar's value is set to the file index, not
             ' the count shown on this page.
-            ProgressBar1.Maximum = ArrFileName.Count - 1
+            ProgressBar1.Maximum = Math.Max(ArrFileName.Count - 1, 0)
 
             ' The last page stops at the final file, so 85 files end page 3 at index 84.
-            If NoOfPages = PageCount Then
+            If NoOfPages <= PageCount Then
                 StopNo = ArrFileName.Count - 1
             End If
         Else
@@ -182,7 +182,7 @@ Public Class frmMediaManage
             UserControl1.Controls.Add(PicctureBoxLocal)
             UserControl1.Controls.Add(TextCtrl)
 
-            If ImageSource = "File System" Then
+            If ImageSource = "File System" And MediaSource = "Picture" Then
                 PicctureBoxLocal.Image = Image.FromFile(ArrFileName.Item(i))
             Else
 
@@ -202,6 +202,8 @@ Public Class frmMediaManage
             ' repeats until the panel is empty.
             For Each RmvCtrl In UserControl1.Controls
                 UserControl1.Controls.Remove(RmvCtrl)
+                If TypeOf RmvCtrl Is PictureBox AndAlso CType(RmvCtrl, PictureBox).Image IsNot Nothing Then CType(RmvCtrl, PictureBox).Image.Dispose()
+                RmvCtrl.Dispose()
             Next
         Loop While UserControl1.Controls.Count > 0
     End Sub
