@@ -369,7 +369,7 @@ Partial Class frmMembersLK
         '
         'clmFirstName
         '
-        DataGridViewCellStyle7.NullValue = "0"
+        DataGridViewCellStyle7.NullValue = ""
         Me.clmFirstName.DefaultCellStyle = DataGridViewCellStyle7
         Me.clmFirstName.HeaderText = "First Name"
         Me.clmFirstName.Name = "clmFirstName"
