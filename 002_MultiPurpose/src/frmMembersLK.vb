@@ -49,10 +49,11 @@ Public Class frmMembersLK
 
     ''' <summary>
     ''' Expects frmParent.Conn to be closed on entry, because it opens the connection itself. Close
-    ''' is only reached after every row has been read.
+    ''' runs whether or not every row has been read.
     ''' </summary>
     Private Sub SearchMembers(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         Call DBSelect(Strquery)
         ' Clearing first means each search replaces the grid rather than appending to it.
         Me.dgvMembers.Rows.Clear()
@@ -67,7 +68,9 @@ Public Class frmMembersLK
           frmParent.display("Sex"))
 
         End While
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
 
     End Sub
 
@@ -105,8 +108,8 @@ Public Class frmMembersLK
             dtpDob.Enabled = True
         Else
             dtpDob.Enabled = False
-            ' This raises ValueChanged if the picker held another date, which runs a search for
-            ' the system date.
+            ' This raises ValueChanged if the picker held another date, which reloads the full
+            ' list.
             dtpDob.Value = frmParent.lblSysDate.Text
         End If
     End Sub
@@ -209,6 +212,8 @@ Public Class frmMembersLK
         Try
             If PageLoad = "Y" Then
                 Exit Sub
+            ElseIf radDob.Checked = False Then
+                SearchMembers(PublicStrquery)
             Else
                 ' ConvertDate's result is placed without quotes, so it must carry any date
                 ' delimiters the database needs.
@@ -312,6 +317,7 @@ Public Class frmMembersLK
 
     Private Sub dgvMembers_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvMembers.MouseDoubleClick
         ' Cell 0 is MemberNo, so that column must stay first in the grid.
+        If dgvMembers.CurrentRow Is Nothing Then Exit Sub
         frmmembers.txtMemberNo.Text = dgvMembers.CurrentRow.Cells(0).Value
         Me.Close()
     End Sub
