@@ -46,8 +46,8 @@ Public Class frmMobileMoney
             tbrButtons.ImageList = frmParent.ImageList1
 
             VarAction = ""
-            ' A fresh form starts in ADD mode so the generated number can be saved at once.
-            VarAction = "ADD"
+            ' A fresh form starts in ADD mode, for users with the add right, so the generated number can be saved at once.
+            If frmParent.ARPRecTrMobMoneyDAT = 1 Then VarAction = "ADD"
             dtpDate.Format = DateTimePickerFormat.Custom
             dtpDate.CustomFormat = frmParent.Dateformat
             dtpDate.Value = frmParent.lblSysDate.Text
@@ -360,6 +360,7 @@ Public Class frmMobileMoney
             End If
 
         End If
+        frmParent.Conn.Close()
 
     End Sub
     Private Sub DisableControls()
