@@ -34,12 +34,15 @@ Public Class frmMobileMoneyLK
 
     Private Sub SearchMobileMoney(ByVal Strquery)
         frmParent.Conn.Open()
-        DBSelect(Strquery)
-        dgvMobMoney.Rows.Clear()
-        Do While frmParent.display.Read
-            dgvMobMoney.Rows.Add(frmParent.display("VoucherNumber"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("SenderName"), frmParent.display("PhoneNo"), Format(frmParent.display("TransAmount"), "Standard"))
-        Loop
-        frmParent.Conn.Close()
+        Try
+            DBSelect(Strquery)
+            dgvMobMoney.Rows.Clear()
+            Do While frmParent.display.Read
+                dgvMobMoney.Rows.Add(frmParent.display("VoucherNumber"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("SenderName"), frmParent.display("PhoneNo"), Format(frmParent.display("TransAmount"), "Standard"))
+            Loop
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -153,6 +156,7 @@ Public Class frmMobileMoneyLK
             Dim str = "select VoucherNumber,TransDate,SenderName,PhoneNo, TransAmount from MobileMoney where " _
                            & "CompanyCode='" & frmParent.CoyCode & "' " _
                            & "and AcctYear='" & frmParent.AcctYear & "' and TransDate= " & ConvertDate(Format(dtpDate.Value, "yyyy/MM/dd")) & ""
+            If radDate.Checked = False Then str = PublicStrquery
 
             Call SearchMobileMoney(str)
         Catch ex As Exception
@@ -182,6 +186,7 @@ Public Class frmMobileMoneyLK
     End Sub
 
     Private Sub dgvMobMoney_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvMobMoney.MouseDoubleClick
+        If dgvMobMoney.CurrentRow Is Nothing Then Exit Sub
         frmMobileMoney.txtTransNumber.Text = dgvMobMoney.CurrentRow.Cells(0).Value
         Me.Close()
     End Sub
