@@ -56,6 +56,15 @@ Public Class frmMobileMoneyReport
         Me.Close()
     End Sub
 
+    Private Sub frmMobileMoneyReport_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
+
     Private Sub btnDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplay.Click
         Try
             If dtpStartDate.Value > dtpEndDate.Value Then
@@ -119,6 +128,11 @@ Public Class frmMobileMoneyReport
             dr2("CoyName") = frmParent.CoyName
             dr2("OtherInfo") = rptInfo
 
+            If crpt IsNot Nothing Then
+                CrystalReportViewer1.ReportSource = Nothing
+                crpt.Close()
+                crpt.Dispose()
+            End If
             crpt = New MobMoneyReportCR
             crpt.SetDataSource(ds2)
             CrystalReportViewer1.ReportSource = crpt
