@@ -83,17 +83,19 @@ Public Class frmMonthlyPaymentLK
     Private Sub SearchPayDeduct(ByVal Strquery)
 
         frmParent.Conn.Open()
-        DBSelect(Strquery)
+        Try
+            DBSelect(Strquery)
 
-        ' Each search replaces the grid contents rather than adding to them.
-        dgvPayDeduct.Rows.Clear()
-        While frmParent.display.Read
-            ' "Standard" shows two decimals with thousands separators, so 1234.5 shows as
-            ' 1,234.50.
-            dgvPayDeduct.Rows.Add(frmParent.display("TransNo"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("PayItemCode"), Format(frmParent.display("TransAmount"), "Standard"))
-        End While
-
-        frmParent.Conn.Close()
+            ' Each search replaces the grid contents rather than adding to them.
+            dgvPayDeduct.Rows.Clear()
+            While frmParent.display.Read
+                ' "Standard" shows two decimals with thousands separators, so 1234.5 shows as
+                ' 1,234.50.
+                dgvPayDeduct.Rows.Add(frmParent.display("TransNo"), Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), frmParent.display("PayItemCode"), Format(frmParent.display("TransAmount"), "Standard"))
+            End While
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -110,7 +112,15 @@ Public Class frmMonthlyPaymentLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
-            dtpDate.Text = ""
+            Try
+                PageLoad = "Y"
+                dtpDate.Text = ""
+                PageLoad = ""
+                SearchPayDeduct(PublicStrquery)
+            Catch Exp As Exception
+                PageLoad = ""
+                MsgBox(Exp.Message)
+            End Try
         End If
     End Sub
 
