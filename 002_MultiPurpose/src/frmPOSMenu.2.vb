@@ -26,7 +26,8 @@ Partial Public Class frmPOSMenu
                  "or FieldName='POSDefaultVATPer' or FieldName='POSExtraChargeLabel' or FieldName='POSDefaultExtraChargePer' " & _
                  "or FieldName='POSRestrictictPriceMofication' or FieldName='POSIncludeVATOnPrices' " & _
                  "or FieldName='POSLoyaltyGlobalRule' or FieldName='POSLoyaltyGlobalRuleMethod' or FieldName='POSLoyaltyGlobalRuleValue' " & _
-                 "or FieldName='POSShowItemImageOnSales' or FieldName='POSAllowNegativeStockOnSales' or FieldName='POSDeliverItemsOnSales' or FieldName='POSDisableTransDate')")
+                 "or FieldName='POSShowItemImageOnSales' or FieldName='POSAllowNegativeStockOnSales' or FieldName='POSDeliverItemsOnSales' or FieldName='POSDisableTransDate' " & _
+                 "or FieldName='POSIncludeUnitOfMeasureOnReceipt')")
         'Note that Parameter Name and field Name are the same in this case
         While frmParent.display.Read = True
             ' Each row carries one FieldName, so at most one branch matches per row. ParamValue is
@@ -110,6 +111,7 @@ Partial Public Class frmPOSMenu
         ' connection, not from frmParent.Conn.
         data = New OleDbConnection(frmParent.SystemQueryString)
         data.Open()
+        Try
         ' There is no company filter here, and only the first row is read. If the table is empty,
         ' the four receipt settings keep their previous values.
         strquery = "select * from ReceiptPrinterSettings"
@@ -121,7 +123,10 @@ Partial Public Class frmPOSMenu
             frmParent.PrintOnSave = databasedisplay("PrintOnSave")
             frmParent.ReceiptFooter = databasedisplay("RecFooter")
         End If
-        data.Close()
+        Finally
+            If databasedisplay IsNot Nothing Then databasedisplay.Close()
+            data.Close()
+        End Try
     End Sub
 
 #Region "Point Of Sales Menu Region"
