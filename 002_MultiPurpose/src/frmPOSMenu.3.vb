@@ -151,8 +151,8 @@ Partial Public Class frmPOSMenu
         If frmParent.POSProcEndYear <> 1 Then
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
         Else
-            frmNewYearWizard.Owner = Me
             frmNewYearWizard.Close()
+            frmNewYearWizard.Owner = Me
             frmNewYearWizard.Show()
         End If
     End Sub
@@ -249,8 +249,8 @@ Partial Public Class frmPOSMenu
         If frmParent.INVProcEndYr <> 1 Then
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
         Else
-            frmNewYearWizard.Owner = Me
             frmNewYearWizard.Close()
+            frmNewYearWizard.Owner = Me
             frmNewYearWizard.Show()
         End If
     End Sub
@@ -326,8 +326,8 @@ Partial Public Class frmPOSMenu
         If frmParent.INVPrintBarcodeTags <> 1 Then
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
         Else
-            frmBarcodeTags.Owner = Me
             frmBarcodeTags.Close()
+            frmBarcodeTags.Owner = Me
             frmBarcodeTags.Show()
         End If
     End Sub
