@@ -195,8 +195,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmRepostPOSSales.Owner = Me
         frmRepostPOSSales.Close()
+        frmRepostPOSSales.Owner = Me
         frmRepostPOSSales.Show()
     End Sub
 
@@ -205,8 +205,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmInvoiceReport.Owner = Me
         frmInvoiceReport.Close()
+        frmInvoiceReport.Owner = Me
         ' RptSource is set after Close so that the new instance receives it. The invoice report
         ' and the outstanding list share this window.
         frmInvoiceReport.RptSource = "Invoice Report"
@@ -218,8 +218,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmInvoiceReport.Owner = Me
         frmInvoiceReport.Close()
+        frmInvoiceReport.Owner = Me
         frmInvoiceReport.RptSource = "Outstanding"
         frmInvoiceReport.Show()
     End Sub
@@ -229,8 +229,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmDebtorsList.Owner = Me
         frmDebtorsList.Close()
+        frmDebtorsList.Owner = Me
         frmDebtorsList.Show()
     End Sub
 
@@ -239,8 +239,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmListCustomers.Owner = Me
         frmListCustomers.Close()
+        frmListCustomers.Owner = Me
         frmListCustomers.Show()
     End Sub
 
@@ -249,8 +249,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmDebtorsPaymentReport.Owner = Me
         frmDebtorsPaymentReport.Close()
+        frmDebtorsPaymentReport.Owner = Me
         frmDebtorsPaymentReport.Show()
     End Sub
     Private Sub mnSendSMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnSendSMS.Click
@@ -259,8 +259,8 @@ Partial Public Class frmPOSMenu
                 MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
                 Exit Sub
             End If
-            frmSendSMS.Owner = Me
             frmSendSMS.Close()
+            frmSendSMS.Owner = Me
             frmSendSMS.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Text)
@@ -272,8 +272,8 @@ Partial Public Class frmPOSMenu
                 MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
                 Exit Sub
             End If
-            frmSMSSettings.Owner = Me
             frmSMSSettings.Close()
+            frmSMSSettings.Owner = Me
             frmSMSSettings.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Text)
@@ -284,8 +284,8 @@ Partial Public Class frmPOSMenu
             MsgBox("User not allowed to perform this operation", MsgBoxStyle.Information, "Permission Denied")
             Exit Sub
         End If
-        frmUndeliveredSales.Owner = Me
         frmUndeliveredSales.Close()
+        frmUndeliveredSales.Owner = Me
         frmUndeliveredSales.Show()
     End Sub
 
