@@ -18,6 +18,7 @@ Partial Public Class frmPOSMenu
             If frmParent.BaseCurrencyCode = "" Then
                 MsgBox("There is no Base Currency set for this System, please go to System Admin and Click on Base Currency for Base Currency Settings", vbInformation, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
             SetPOSParameters()
 
@@ -97,6 +98,8 @@ Partial Public Class frmPOSMenu
                     Catch ex2 As Exception
                         MsgBox(ex2.Message, vbInformation, Me.Text)
                     End Try
+                    If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
+                    If frmParent.StockPostConn IsNot Nothing Then frmParent.StockPostConn.Close()
                 End Try
 
 
