@@ -41,6 +41,7 @@ Partial Public Class frmPOSQuickEntry
             ElseIf frmParent.PrintOnSave = "Use Selected POS Receipt Printer" Then
                 PrintDocument1.PrinterSettings.PrinterName = frmParent.ReceiptPrinter
                 pname = frmParent.ReceiptPrinter
+                DefaultCopies = 1
             Else
                 'CHOOSE PRINTER TO USE
                 Dim DialogueBox As System.Windows.Forms.DialogResult
@@ -110,8 +111,8 @@ Partial Public Class frmPOSQuickEntry
                     ' supply the printer name.
                     Dim pd As New Printing.PrintDocument
                     report.PrintOptions.PrinterName = pd.PrinterSettings.PrinterName
-                    ' One collated copy of page 1 only.
-                    report.PrintToPrinter(1, True, 1, 1)
+                    ' One collated copy of all pages.
+                    report.PrintToPrinter(1, True, 0, 0)
                 Else
                     report.PrintOptions.PrinterName = pname
                     ' Copies and page range are the values taken from the dialog.
@@ -122,6 +123,9 @@ Partial Public Class frmPOSQuickEntry
                 ' Shows the full exception text, unlike the outer handler, which shows only the
                 ' message.
                 MessageBox.Show(ex.ToString)
+            Finally
+                report.Close()
+                report.Dispose()
             End Try
             Exit Sub
         Catch ex As Exception
