@@ -122,7 +122,7 @@ Partial Public Class frmPOSQuickEntry
                 DiscountAllowed = 0.0
 
                 If frmParent.LoyaltyGlobalRule = "Yes" Then
-                    If frmParent.LoyaltyGlobalRuleMethod = "Percentage of Net Sales Value" Then
+                    If frmParent.LoyaltyGlobalRuleMethod = "Percentage of Net Sales Value" AndAlso dgvSales.Rows.Count > 0 Then
                         ' The loyalty percentage of net sales is split across the rows present
                         ' before this one is added. For example, 5% of 200.00 over 4 rows gives
                         ' 2.50. txtNetSalesValue must hold a number, or CDbl throws.
@@ -159,7 +159,7 @@ Partial Public Class frmPOSQuickEntry
             Exit Sub
         End If
         ' Invalid or short tender resets the tender to the net sales value and zeroes the change.
-        If CDbl(txtTender.Text) < CDbl(txtTotalItems.Text) Then
+        If CDbl(txtTender.Text) < CDbl(txtNetSalesValue.Text) Then
             MsgBox("Tender must not be less than total item amount")
             txtTender.Text = txtNetSalesValue.Text
             txtChange.Text = 0
@@ -167,9 +167,9 @@ Partial Public Class frmPOSQuickEntry
         End If
 
         txtTender.Text = Format(txtTender.Text, "Standard")
-        ' Change is worked out from the formatted text. For example, a tender of 50.00 and items
-        ' of 42.50 give 7.50.
-        txtChange.Text = Format(txtTender.Text - txtTotalItems.Text, "standard")
+        ' Change is worked out from the formatted text. For example, a tender of 50.00 and a net
+        ' sales value of 42.50 give 7.50.
+        txtChange.Text = Format(txtTender.Text - txtNetSalesValue.Text, "standard")
 
     End Sub
 
