@@ -68,6 +68,7 @@ Public Class frmPOSQuickEntryLK
     ''' </summary>
     Private Sub SearchSales(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         Call DBCONN.DBSelect(Strquery)
         ' Each search replaces the grid contents instead of appending.
         dgvSales.Rows.Clear()
@@ -81,7 +82,9 @@ Public Class frmPOSQuickEntryLK
                    Format(frmParent.display(TotalAmtRecField), "Standard")})
             End With
         Loop
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -108,7 +111,14 @@ Public Class frmPOSQuickEntryLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Try
+                SearchSales(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
