@@ -32,7 +32,7 @@ Partial Public Class frmParent
                 End If
 
                 Dim xPath As Object = ""
-                Dim fd As New FolderBrowserDialog
+                Using fd As New FolderBrowserDialog
                 With fd
                     .RootFolder = Environment.SpecialFolder.Desktop
                     .Description = "Select directory"
@@ -44,6 +44,7 @@ Partial Public Class frmParent
                         Exit Sub
                     End If
                 End With
+                End Using
                 ' The success message appears only if DataBaseRestore returns without throwing.
                 ' Any exception is shown as text instead.
                 TableCreation.DataBaseRestore(xPath)
