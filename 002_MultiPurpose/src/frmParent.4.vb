@@ -195,6 +195,7 @@ Partial Public Class frmParent
         Dim FileName1Path As String = "provider=microsoft.jet.OLEDB.4.0;Data Source=|DataDirectory|\logs\DBAIF.mdb;jet OLEDB:Database Password=YOUR_DB_PASSWORD;" : Dim FileName2Path As String = "provider=microsoft.jet.OLEDB.4.0;Data Source=|DataDirectory|\logs\DBGL.mdb;jet OLEDB:Database Password=YOUR_DB_PASSWORD;"
         Dim source As New System.Data.OleDb.OleDbConnection(FileName1Path)
         Dim dest As New System.Data.OleDb.OleDbConnection(FileName2Path)
+        Try
         source.Open() : dest.Open()
         Dim strans As System.Data.OleDb.OleDbTransaction = source.BeginTransaction()
         Dim dtrans As System.Data.OleDb.OleDbTransaction = dest.BeginTransaction()
@@ -220,6 +221,10 @@ Partial Public Class frmParent
             Next
         End If
         strans.Commit() : dtrans.Commit()
+        Finally
+            ' Closing a connection rolls back any transaction left uncommitted on it.
+            source.Close() : dest.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' The list index equals the number. Words(0) to Words(20) are filled, then only multiples of
