@@ -302,6 +302,9 @@ Partial Public Class frmParent
         ' RunWorkerAsync throws if the worker is still running, hence the IsBusy check. A tick
         ' during a run is skipped.
         If BackgroundWorker1.IsBusy <> True Then
+            ' The timer is stopped while depreciation posts. RunWorkerCompleted switches it
+            ' back on.
+            If ModuleFA = 1 Then Timer1.Enabled = False
             ' Start the asynchronous operation.
             BackgroundWorker1.RunWorkerAsync()
         End If
@@ -309,11 +312,7 @@ Partial Public Class frmParent
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
             If ModuleFA = 1 Then
-                ' The timer is stopped while depreciation posts. RunWorkerCompleted switches it
-                ' back on.
-                Timer1.Enabled = False
                 PostDepreciations()
-                System.Windows.Forms.Application.DoEvents()
             End If
             ' Notifications are checked only once an accounting year is held.
             If AcctYear <> Nothing Then
