@@ -15,8 +15,11 @@ Partial Public Class frmParent
         Threaddata.Open()
         Dim ds As DataSet = New DataSet()
         MyCommandBuilder = New OleDbCommandBuilder(da)
-        da.Fill(ds, "StockItems")
-        Threaddata.Close()
+        Try
+            da.Fill(ds, "StockItems")
+        Finally
+            Threaddata.Close()
+        End Try
 
         strquery = "Select * from StockTransactions where CompanyCode=? and AcctYear=?"
         da = New OleDbDataAdapter(strquery, Threaddata)
@@ -25,8 +28,11 @@ Partial Public Class frmParent
         Threaddata.Open()
         Dim DS5 As DataSet = New DataSet
         MyCommandBuilder = New OleDbCommandBuilder(da)
-        da.Fill(DS5, "StockTransactions")
-        Threaddata.Close()
+        Try
+            da.Fill(DS5, "StockTransactions")
+        Finally
+            Threaddata.Close()
+        End Try
 
         ' Stock items and transactions come from ConnStringInd3; locations and the expiry window
         ' come from ConnStringInd1.
@@ -38,8 +44,11 @@ Partial Public Class frmParent
         Threaddata.Open()
         Dim DS4 As DataSet = New DataSet
         MyCommandBuilder = New OleDbCommandBuilder(da)
-        da.Fill(DS4, "Locations")
-        Threaddata.Close()
+        Try
+            da.Fill(DS4, "Locations")
+        Finally
+            Threaddata.Close()
+        End Try
 
         Threaddata = New OleDbConnection(ConnStringInd1)
         strquery = "select * from SystemParameters where CompanyCode=? " & _
@@ -49,8 +58,11 @@ Partial Public Class frmParent
         Threaddata.Open()
         Dim daysds As DataSet = New DataSet
         MyCommandBuilder = New OleDbCommandBuilder(da)
-        da.Fill(daysds)
-        Threaddata.Close()
+        Try
+            da.Fill(daysds)
+        Finally
+            Threaddata.Close()
+        End Try
 
         ' At least one ExpiringItemsInDays row must exist for the company, or Rows(0) throws.
         Dim dayroww As DataRow = daysds.Tables(0).Rows(0)
