@@ -214,6 +214,11 @@ Public Class frmPaySheet
                 ProgressBar1.Value = a
             Next
             ProgressBar1.Visible = False
+            If crpt IsNot Nothing Then
+                CrystalReportViewer1.ReportSource = Nothing
+                crpt.Close()
+                crpt.Dispose()
+            End If
             crpt = New PaySheetCR
             crpt.SetDataSource(PayNewDS)
             CrystalReportViewer1.ReportSource = crpt
@@ -224,5 +229,13 @@ Public Class frmPaySheet
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+    Private Sub frmPaySheet_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
     End Sub
 End Class
