@@ -281,6 +281,7 @@ Public Class frmPayrollItem
                     MsgBox("You can not " & VarAction & " a Pay Item Code that is attached to transactions in the system. " _
                            & "To Achieve this, you will need to first delete " & _
                            "all the transactions relating to this Pay Item Code in the system", 64, Me.Text)
+                    frmParent.StockSelectConn.Close()
                     Exit Sub
                 Else
                     ''Close connection again
@@ -371,11 +372,23 @@ Public Class frmPayrollItem
             MsgBox(ex.Message, 64, Me.Text)
             Try
                 frmParent.StockTx.Rollback()
+            Catch exRoll As Exception
+                MsgBox(exRoll.Message, 64, Me.Text)
+            End Try
+            Try
                 frmParent.ClassTx.Rollback()
+            Catch exRoll As Exception
+                MsgBox(exRoll.Message, 64, Me.Text)
+            End Try
+            Try
                 frmParent.AudTx.Rollback()
             Catch exRoll As Exception
                 MsgBox(exRoll.Message, 64, Me.Text)
             End Try
+            If frmParent.StockSelectConn IsNot Nothing Then frmParent.StockSelectConn.Close()
+            If frmParent.StockPostConn IsNot Nothing Then frmParent.StockPostConn.Close()
+            If frmParent.ClassConn IsNot Nothing Then frmParent.ClassConn.Close()
+            If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
         End Try
     End Sub
 End Class
