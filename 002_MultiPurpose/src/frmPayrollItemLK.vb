@@ -19,12 +19,15 @@ Public Class frmPayrollItemLK
 
     Private Sub SearchPayItem(ByVal Strquery As Object)
         frmParent.Conn.Open()
-        DBSelect(Strquery)
-        Me.dgvPayItem.Rows.Clear()
-        Do While frmParent.display.Read
-            Me.dgvPayItem.Rows.Add(New Object() {frmParent.display("PayItemCode"), frmParent.display("PayItemDesc"), frmParent.display("PayItemType")})
-        Loop
-        frmParent.Conn.Close()
+        Try
+            DBSelect(Strquery)
+            Me.dgvPayItem.Rows.Clear()
+            Do While frmParent.display.Read
+                Me.dgvPayItem.Rows.Add(New Object() {frmParent.display("PayItemCode"), frmParent.display("PayItemDesc"), frmParent.display("PayItemType")})
+            Loop
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
