@@ -33,14 +33,17 @@ Public Class frmPeriodDefinition
         frmParent.DBIndex = 1
         DBCONN.Cx()
         frmParent.Conn.Open()
-        Call DBCONN.DBSelect("select * from PeriodDefinition where CompanyCode='" & frmParent.CoyCode & "' " &
-                             "and AcctYear=" & frmParent.AcctYear & " order by PeriodNo asc")
-        While frmParent.display.Read
-            dgvPeriods.Rows.Add({frmParent.display("PeriodNo"), frmParent.display("Description"), _
-            Format(frmParent.display("PeriodStart"), "dd/MMM/yyyy"), _
-             Format(frmParent.display("PeriodEnd"), "dd/MMM/yyyy")})
-        End While
-        frmParent.Conn.Close()
+        Try
+            Call DBCONN.DBSelect("select * from PeriodDefinition where CompanyCode='" & frmParent.CoyCode & "' " &
+                                 "and AcctYear=" & frmParent.AcctYear & " order by PeriodNo asc")
+            While frmParent.display.Read
+                dgvPeriods.Rows.Add({frmParent.display("PeriodNo"), frmParent.display("Description"), _
+                Format(frmParent.display("PeriodStart"), "dd/MMM/yyyy"), _
+                 Format(frmParent.display("PeriodEnd"), "dd/MMM/yyyy")})
+            End While
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
@@ -80,6 +83,7 @@ Public Class frmPeriodDefinition
             Catch Ex2 As Exception
                 MsgBox(Ex2.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            frmParent.AudConn.Close()
         End Try
     End Sub
 
