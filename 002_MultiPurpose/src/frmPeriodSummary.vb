@@ -39,7 +39,7 @@ Public Class frmPeriodSummary
 
         frmParent.GLSelectConn.Open()
         DBCONN.DBGlPostSelect("select * from GLTransactions where CompanyCode='" & frmParent.CoyCode & "' " & _
-                                    "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & txtAcctCode.Text & "' " & _
+                                    "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
                                     "and CurrencyCode='" & cmbCurrency.SelectedValue & "' and TransSource<>'Opening Balance' " & _
                                     "order by PeriodNo asc")
         While frmParent.GlPostdisplay.Read
@@ -61,7 +61,7 @@ Public Class frmPeriodSummary
 
         frmParent.GLSelectConn.Open()
         DBCONN.DBGlPostSelect("Select * from GLTransactions where CompanyCode='" & frmParent.CoyCode & "' " & _
-                                    "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & txtAcctCode.Text & "' " & _
+                                    "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
                                     "and CurrencyCode='" & cmbCurrency.SelectedValue & "' and DebitCredit='D' " & _
                                     "and TransSource='Opening Balance'")
         If frmParent.GlPostdisplay.Read = True Then
@@ -71,7 +71,7 @@ Public Class frmPeriodSummary
 
         frmParent.GLSelectConn.Open()
         DBCONN.DBGlPostSelect("Select * from GLTransactions where CompanyCode='" & frmParent.CoyCode & "' " & _
-                                   "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & txtAcctCode.Text & "' " & _
+                                   "and AcctYear='" & frmParent.AcctYear & "' and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
                                    "and CurrencyCode='" & cmbCurrency.SelectedValue & "' and DebitCredit='C' " & _
                                    "and TransSource='Opening Balance'")
         If frmParent.GlPostdisplay.Read = True Then
@@ -144,7 +144,7 @@ Public Class frmPeriodSummary
                 "02select * from GLTransactions where " & _
                 "CompanyCode='" & frmParent.CoyCode & "' " & _
                 "and AcctYear='" & frmParent.AcctYear & "' " & _
-                "and AccountNumber='" & txtAcctCode.Text & "' " & _
+                "and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
                 "and CurrencyCode='" & cmbCurrency2.SelectedValue & "' " & _
                 "and TransDate>=" & AutoVoucherNo.ConvertDate(Format(dtpStartDate.Value, "yyyy/MM/dd")) & " " & _
                 "and TransDate<=" & AutoVoucherNo.ConvertDate(Format(dtpEndDate.Value, "yyyy/MM/dd")) & " " & _
@@ -152,7 +152,7 @@ Public Class frmPeriodSummary
                 "02select * from GLTransactions where " & _
                 "CompanyCode='" & frmParent.CoyCode & "' " & _
                 "and AcctYear='" & frmParent.AcctYear & "' " & _
-                "and AccountNumber='" & txtAcctCode.Text & "' " & _
+                "and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
                 "and CurrencyCode='" & cmbCurrency2.SelectedValue & "' " & _
                 "and TransDate>= " & AutoVoucherNo.ConvertDate(opendate) & " " & _
                 "and TransDate<= " & AutoVoucherNo.ConvertDate(closedate) & " " & _
@@ -211,7 +211,7 @@ Public Class frmPeriodSummary
             "02select * from GLTransactions where " & _
             "CompanyCode='" & frmParent.CoyCode & "' " & _
             "and AcctYear='" & frmParent.AcctYear & "' " & _
-            "and AccountNumber='" & txtAcctCode.Text & "' " & _
+            "and AccountNumber='" & Replace(txtAcctCode.Text, "'", "''") & "' " & _
             "and CurrencyCode='" & cmbCurrency.SelectedValue & "' " & _
             "and PeriodNo=" & dgvPeriodSummary.CurrentRow.Cells("clmPeriod").Value & " " & _
             "order by TransDate,VoucherNo,SerialNumber asc"
