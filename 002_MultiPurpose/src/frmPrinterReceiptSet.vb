@@ -127,8 +127,8 @@ Public Class frmPrinterReceiptSet
             End If
             ' With no image the stream is empty, so the Base64 string is "" and RetrieveData shows
             ' the placeholder for it.
-            Dim bytes As Byte() = ms.GetBuffer
-            Dim bytes2 As Byte() = ms2.GetBuffer
+            Dim bytes As Byte() = ms.ToArray
+            Dim bytes2 As Byte() = ms2.ToArray
             Dim strHead As String = System.Convert.ToBase64String(bytes)
             Dim strFoot As String = System.Convert.ToBase64String(bytes2)
             data = New OleDbConnection(frmParent.SystemQueryString)
@@ -168,6 +168,8 @@ Public Class frmPrinterReceiptSet
             Catch ex2 As Exception
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            If data IsNot Nothing Then data.Close()
+            If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
         End Try
 
     End Sub
@@ -205,6 +207,7 @@ Public Class frmPrinterReceiptSet
         txtBranch2.Text = ""
         txtBranch3.Text = ""
         cmbReceiptFormat.SelectedItem = "Standard"
+        cmbDelFormat.SelectedItem = "Format 1"
     End Sub
     Private Sub PicHeader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicHeader.Click
         Dim file As Object = ""
@@ -239,7 +242,11 @@ Public Class frmPrinterReceiptSet
         NewC = New Bitmap(242, 190)
         g = Graphics.FromImage(NewC)
         g.DrawImage(img, 0, 0, NewC.Width + 1, NewC.Height + 1)
+        g.Dispose()
+        img.Dispose()
+        Dim original As Image = PicPictureBox.Image
         PicPictureBox.Image = NewC
+        original.Dispose()
     End Sub
 
     Private Sub PicFooter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicFooter.Click
