@@ -107,6 +107,7 @@ last1:
 
         Call Cx2()
         frmParent.Conn2.Open()
+        Try
 
         ' SerialNumber carries its own operator, so this gives "SerialNo=0" for sales, "SN=0" for
         ' schools and "SerialNo<>0" for church income. Only invoices not marked
@@ -125,7 +126,9 @@ last1:
             dr("InvoiceNo") = frmParent.display2(InvoiceNumber)
             dr("InvoiceAmount") = frmParent.display2(InvoiceAmount)
         End While
-        frmParent.Conn2.Close()
+        Finally
+            frmParent.Conn2.Close()
+        End Try
     End Sub
 
 
