@@ -33,7 +33,7 @@ Partial Public Class frmReceipt
                 SQLStmt = "insert into CustomerDeposit(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc, " & _
                     "ItemGlAccount,ItemAmount) values('" & frmParent.CoyCode & "', " & "'" & frmParent.AcctYear & "','" & _
                     SqlText(txtReceiptNumber.Text) & "','" & SqlText(dgvReceipt.Rows(i).Cells("clmSN").Value) & "', " & "'" & _
-                    dgvReceipt.Rows(i).Cells("clmDesc").Value.Replace("'", "''") & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
+                    SqlText(dgvReceipt.Rows(i).Cells("clmDesc").Value) & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
                     CDbl(dgvReceipt.Rows(i).Cells("clmTotal").Value) & "')"
 
                 DBCONN.DBStockPostTransQuery(SQLStmt)
@@ -46,7 +46,7 @@ Partial Public Class frmReceipt
                 SQLStmt = "insert into StudentReceipt(CompanyCode,VoucherNumber,SerialNo,ItemDesc, " & _
                     "ItemGlAccount,ItemAmount,InvoiceNo,InvoiceAmount) values('" & frmParent.CoyCode & "', " & "'" & _
                     SqlText(txtReceiptNumber.Text) & "','" & SqlText(dgvReceipt.Rows(i).Cells("clmSN").Value) & "', " & "'" & _
-                    dgvReceipt.Rows(i).Cells("clmDesc").Value.Replace("'", "''") & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
+                    SqlText(dgvReceipt.Rows(i).Cells("clmDesc").Value) & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
                     CDbl(dgvReceipt.Rows(i).Cells("clmTotal").Value) & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmInvoiceNumber").Value) & "', " & "'" & _
                     CDbl(dgvReceipt.Rows(i).Cells("clmInvoiceAmount").Value) & "')"
 
@@ -60,7 +60,7 @@ Partial Public Class frmReceipt
                 SQLStmt = "insert into VowsFufilled(CompanyCode,VoucherNumber,SerialNo,ItemDesc, " & _
                     "ItemGlAccount,ItemAmount,InvoiceNo,InvoiceAmount) values('" & frmParent.CoyCode & "', " & "'" & _
                     SqlText(txtReceiptNumber.Text) & "','" & SqlText(dgvReceipt.Rows(i).Cells("clmSN").Value) & "', " & "'" & _
-                    dgvReceipt.Rows(i).Cells("clmDesc").Value.Replace("'", "''") & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
+                    SqlText(dgvReceipt.Rows(i).Cells("clmDesc").Value) & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmGLAccount").Value) & "', " & "'" & _
                     CDbl(dgvReceipt.Rows(i).Cells("clmTotal").Value) & "', " & "'" & SqlText(dgvReceipt.Rows(i).Cells("clmInvoiceNumber").Value) & "', " & "'" & _
                     CDbl(dgvReceipt.Rows(i).Cells("clmInvoiceAmount").Value) & "')"
 
