@@ -79,7 +79,7 @@ Partial Public Class frmReceipt
                 dr = ds.Tables("Receipts").Rows.Add()
                 dr("ReceiptNo") = txtReceiptNumber.Text
                 dr("SerialNumber") = dgvReceipt.Rows(i).Cells("clmSN").Value
-                dr("Description") = dgvReceipt.Rows(i).Cells("clmDesc").Value.replace("'", "''")
+                dr("Description") = Convert.ToString(dgvReceipt.Rows(i).Cells("clmDesc").Value)
                 dr("InvoiceNo") = dgvReceipt.Rows(i).Cells("clmInvoiceNumber").Value
                 dr("Amount") = CDbl(dgvReceipt.Rows(i).Cells("clmTotal").Value)
             Next
@@ -88,6 +88,7 @@ Partial Public Class frmReceipt
             frmReceiptRpt.Close()
             frmReceiptRpt.Show()
         Catch ex As Exception
+            If frmParent.Conn IsNot Nothing AndAlso frmParent.Conn.State <> ConnectionState.Closed Then frmParent.Conn.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
