@@ -16,6 +16,7 @@ Public Class frmSMSSettings
         frmParent.DBIndex = 1
         Cx()
         frmParent.Conn.Open()
+        Try
         DBSelect("select * from SMSSettings where CompanyCode='" & frmParent.CoyCode & "'")
         If frmParent.display.Read = True Then
             txtClientID.Text = frmParent.display("ClientID")
@@ -23,7 +24,9 @@ Public Class frmSMSSettings
             txtSender.Text = frmParent.display("Sender")
             txtMessage.Text = frmParent.display("DefaultSalesMessage")
         End If
+        Finally
         frmParent.Conn.Close()
+        End Try
 
     End Sub
 
@@ -52,6 +55,8 @@ Public Class frmSMSSettings
                 frmParent.AudTx.Rollback()
             Catch ex1 As Exception
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
+            Finally
+                frmParent.AudConn.Close()
             End Try
         End Try
     End Sub
