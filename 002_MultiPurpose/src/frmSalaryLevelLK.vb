@@ -22,6 +22,7 @@ Public Class frmSalaryLevelLK
     Private Sub SearchSalaryLevel(ByVal Strquery)
         Dim cmbData()
         frmParent.Conn.Open()
+        Try
         DBCONN.DBSelect(Strquery)
 
         With dgvPayItem
@@ -33,7 +34,9 @@ Public Class frmSalaryLevelLK
                 dgvPayItem.Rows.Add(cmbData)
             Loop
         End With
+        Finally
         frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
