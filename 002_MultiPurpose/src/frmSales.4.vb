@@ -71,6 +71,10 @@ Partial Public Class frmSales
             MsgBox("Currency cannot be blank", MsgBoxStyle.Information, Me.Text)
             ErrorInd = "Y"
             Exit Sub
+        ElseIf Not IsNumeric(txtExchangeRate.Text) Then
+            MsgBox("Exchange Rate must be numeric", MsgBoxStyle.Information, Me.Text)
+            ErrorInd = "Y"
+            Exit Sub
         ElseIf txtExchangeRate.Text = 0 Then
             MsgBox("Exchange Rate cannot be zero", MsgBoxStyle.Information, Me.Text)
             ErrorInd = "Y"
@@ -358,9 +362,13 @@ Partial Public Class frmSales
             MsgBox("Discount Percentage must not be less than zero")
             txtDiscountPer.Text = 0
             Exit Sub
+        ElseIf CDbl(txtDiscountPer.Text) > 100 Then
+            MsgBox("Discount Percentage cannot be greater than 100")
+            txtDiscountPer.Text = 0
+            Exit Sub
         End If
         ' The discount is the percentage of the items total, not of the sales value. For example,
-        ' 10 on 250 gives 25. Only negative percentages are rejected, so 150 on 200 gives 300.
+        ' 10 on 250 gives 25.
         txtDiscount.Text = txtDiscountPer.Text * txtTotalItems.Text / 100
         CalculateNetValue()
     End Sub
