@@ -21,7 +21,9 @@ Partial Public Class frmSales
             Exit Sub
         End If
         ' Keeps the percentage in step with the amount. For example, 20 off a 200 total gives 10.
-        txtDiscountPer.Text = txtDiscount.Text * 100 / txtTotalItems.Text
+        If CDbl(txtTotalItems.Text) <> 0 Then
+            txtDiscountPer.Text = txtDiscount.Text * 100 / txtTotalItems.Text
+        End If
         CalculateNetValue()
     End Sub
 
@@ -68,7 +70,9 @@ Partial Public Class frmSales
             Exit Sub
         End If
         ' Turns the VAT amount back into a percentage. For example, 9 on 180 gives 5.
-        txtVATPer.Text = txtVAT.Text * 100 / txtLessDiscount.Text
+        If CDbl(txtLessDiscount.Text) <> 0 Then
+            txtVATPer.Text = txtVAT.Text * 100 / txtLessDiscount.Text
+        End If
         CalculateNetValue()
     End Sub
 
