@@ -117,6 +117,9 @@ Partial Public Class frmSales
             If Response = MsgBoxResult.Yes Then
                 frmDeliveryNote.PrintDeliveryItems()
             End If
+        Else
+            frmParent.StockTx.Rollback()
+            frmParent.StockPostConn.Close()
         End If
 
     End Sub
@@ -183,7 +186,7 @@ Partial Public Class frmSales
                 End If
                 frmParent.Conn.Close()
             Else
-                dr("CustomerAddress") = txtCustAddress.Text.Replace("'", "''")
+                dr("CustomerAddress") = txtCustAddress.Text
             End If
 
             dr("SalesDescription") = txtDescription.Text
@@ -203,11 +206,11 @@ Partial Public Class frmSales
 
                 ' An item code not found in StockItems prints the code as its description, with no
                 ' unit names.
-                RowItem = ds1.Tables(0).Select("ItemCode='" & dgvSales.Rows(i).Cells("clmStockItem").Value & "'")
+                RowItem = ds1.Tables(0).Select("ItemCode='" & Replace(dgvSales.Rows(i).Cells("clmStockItem").Value & "", "'", "''") & "'")
                 If RowItem.GetUpperBound(0) < 0 Then
                     dr("Description") = dgvSales.Rows(i).Cells("clmStockItem").Value
                 Else
-                    dr("Description") = RowItem(0)("StockDesc").replace("'", "''")
+                    dr("Description") = RowItem(0)("StockDesc")
                     StockUnit = RowItem(0)("UnitOfMeasure")
                     AltStockUnit = RowItem(0)("AltUnitOfMeasure")
                 End If
