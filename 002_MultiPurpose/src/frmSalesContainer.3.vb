@@ -10,7 +10,7 @@ Partial Public Class frmSalesContainer
             Exit Sub
         End If
 
-        If CDbl(txtTender.Text) < CDbl(txtTotalItems.Text) Then
+        If CDbl(txtTender.Text) < CDbl(txtNetSalesValue.Text) Then
             MsgBox("Tender must not be less than total item amount")
             txtTender.Text = txtNetSalesValue.Text
             txtChange.Text = 0
@@ -20,7 +20,7 @@ Partial Public Class frmSalesContainer
         ' "Standard" formats with two decimals and group separators; CDbl reads that text back
         ' under the current culture.
         txtTender.Text = Format(txtTender.Text, "Standard")
-        txtChange.Text = Format(CDbl(txtTender.Text) - CDbl(txtTotalItems.Text), "standard")
+        txtChange.Text = Format(CDbl(txtTender.Text) - CDbl(txtNetSalesValue.Text), "standard")
     End Sub
 
     Private Sub txtTender_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTender.TextChanged
@@ -194,6 +194,18 @@ Partial Public Class frmSalesContainer
         If txtSearchItem.Text = "" Then txtSearchItem.Text = initText
     End Sub
 
+    Private Function EscapeLikeText(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            If ch = "*"c OrElse ch = "%"c OrElse ch = "["c OrElse ch = "]"c Then
+                sb.Append("[").Append(ch).Append("]")
+            Else
+                sb.Append(ch)
+            End If
+        Next
+        Return sb.ToString().Replace("'", "''")
+    End Function
+
     Private Sub txtSearchItem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearchItem.TextChanged
     End Sub
 
@@ -216,7 +228,7 @@ Partial Public Class frmSalesContainer
         ' The search runs in two passes. This first pass lists descriptions that start with the
         ' typed text, and it records their codes in SummaryTable. Quotes are doubled so the text
         ' stays a valid DataTable filter literal.
-        ParentRow2 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '" & txtSearchItem.Text.Replace("'", "''") & "%')")
+        ParentRow2 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '" & EscapeLikeText(txtSearchItem.Text) & "%')")
 
         ' j is a form-level field that serves as the loop counter in both passes.
         For j = 0 To ParentRow2.GetUpperBound(0)
@@ -230,7 +242,7 @@ Partial Public Class frmSalesContainer
         ' The second pass adds descriptions that contain the text anywhere, skipping codes already
         ' listed. Prefix matches therefore stay on top and no item appears twice. Typing "ab"
         ' lists "Abc Gin" first, then "Tab Wine".
-        ParentRow2 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '%" & txtSearchItem.Text.Replace("'", "''") & "%')")
+        ParentRow2 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '%" & EscapeLikeText(txtSearchItem.Text) & "%')")
         For j = 0 To ParentRow2.GetUpperBound(0)
             ParentRow3 = SummaryTable.Select("ItemCode='" & ParentRow2(j)("ItemCode").replace("'", "''") & "'")
             If ParentRow3.GetUpperBound(0) < 0 Then
@@ -301,7 +313,7 @@ Partial Public Class frmSalesContainer
                 UnitPrice = CDbl(dgvSearchItem.Rows(rowindex).Cells("clmSearchPrice").Value)
             Else
                 UOMQty = ""
-                UOM = 0
+                UOM = (CDbl(dgvSearchItem.Rows(rowindex).Cells("clmSearchQty").Value))
                 UOMDesc = dgvSearchItem.Rows(rowindex).Cells("clmSearchPrice").Value
                 UnitPrice = CDbl(dgvSearchItem.Rows(rowindex).Cells("clmSearchPrice").Value)
             End If
@@ -377,9 +389,15 @@ Partial Public Class frmSalesContainer
             If CDbl(txtExtraCharge.Text) > CDbl(txtLessDiscount.Text) Then
                 MsgBox("Discount cannot be greater than Sales Less Discount")
                 txtExtraCharge.Text = 0
+                txtExtraChargePer.Text = 0
+                CalculateNetValue()
             Else
                 ' This converts back, so 100 on 2,000.00 gives 5 percent.
-                txtExtraChargePer.Text = CDbl(txtExtraCharge.Text) * 100 / CDbl(txtLessDiscount.Text)
+                If CDbl(txtLessDiscount.Text) = 0 Then
+                    txtExtraChargePer.Text = 0
+                Else
+                    txtExtraChargePer.Text = CDbl(txtExtraCharge.Text) * 100 / CDbl(txtLessDiscount.Text)
+                End If
                 CalculateNetValue()
             End If
         End If
