@@ -42,7 +42,7 @@ Partial Public Class frmSalesContainer
     Private Sub dgvSearchItem_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvSearchItem.MouseClick
         ' The image is shown only when the setting is exactly "Yes", and it is taken from the
         ' current row.
-        If frmParent.POSShowItemImageOnSales = "Yes" Then frmPictureDisplay.DisplayInfo(dgvSearchItem.Rows(dgvSearchItem.CurrentRow.Index).Cells("clmSearchItemCode").Value)
+        If frmParent.POSShowItemImageOnSales = "Yes" AndAlso dgvSearchItem.CurrentRow IsNot Nothing Then frmPictureDisplay.DisplayInfo(dgvSearchItem.Rows(dgvSearchItem.CurrentRow.Index).Cells("clmSearchItemCode").Value)
     End Sub
 
 #End Region
@@ -65,11 +65,11 @@ Partial Public Class frmSalesContainer
             ' Only the first line carries the rounding difference; every other line gets the plain
             ' average.
             If i = 0 Then
-                ChangeDisc = AvePerRow + Diff
+                ChangeDisc = AvePerRow - Diff
             End If
             ' The amount is stored as a percentage of the line total, e.g. 3.33 on a total of 50
-            ' gives 6.66. A zero total gives a non-finite rate.
-            dgvSales.Rows(i).Cells("clmDiscountRate").Value = (ChangeDisc / CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)) * 100
+            ' gives 6.66. A zero total gets a rate of 0.
+            dgvSales.Rows(i).Cells("clmDiscountRate").Value = If(CDbl(dgvSales.Rows(i).Cells("clmTotal").Value) = 0, 0, (ChangeDisc / CDbl(dgvSales.Rows(i).Cells("clmTotal").Value)) * 100)
         Next
     End Sub
 #End Region
