@@ -69,11 +69,13 @@ Partial Public Class frmSalesCustom1
             Del = ""
             POSSales.ManageData(Del, SalesInvTransSource, Text, Prefix, AttachTo, txtSalesNumber, dtpDate, cbxRegister, txtGuestName, cmbCustomer, VarAction, dgvSales, cmbLocation.SelectedValue, txtNetSalesValue.Text, txtDescription, cmbPaymentMode, cbxEmployee, txtRoomNumber, chkProfomaInvoice, txtGrandTotal, PaymentModeSplitStr, txtVAT, txtCommission, txtTotalItems.Text, txtDiscount, txtExtraCharge, txtAmtTend, txtTaxAmount, OpDate, cbxOrderTaken, txtOrderNo.Text, SalesDs, dtpDueDate, Nothing)
             ' Only an empty result clears and reloads the form. Any other result leaves the form
-            ' as it is, with no message.
+            ' as it is and shows the message.
             Select Case Del
                 Case ""
                     ClearControls("Yes")
                     RetrieveData("Normal")
+                Case Else
+                    MsgBox(Del, MsgBoxStyle.Information, Text)
             End Select
         End If
         If e.Button.Equals(tbrPrint) Then
@@ -164,6 +166,7 @@ Partial Public Class frmSalesCustom1
             ElseIf frmParent.PrintOnSave = "Use Selected POS Receipt Printer" Then
                 PrintDocument1.PrinterSettings.PrinterName = frmParent.ReceiptPrinter
                 PrinterName = frmParent.ReceiptPrinter
+                PrintCopies = 1
             Else
                 ' Any setting other than the two above shows the print dialog, preselected with
                 ' the receipt printer. Cancel prints nothing.
@@ -197,13 +200,13 @@ Partial Public Class frmSalesCustom1
 
             Author.SetDataSource(ds)
             Try
-                ' The default printer prints one collated copy of page 1 only. Other settings use
-                ' the dialog's copies and page range. For the receipt printer, these stay 0 as set
-                ' above.
+                ' The default printer prints one collated copy of every page. Other settings use
+                ' the dialog's copies and page range; the receipt printer gets one copy of every
+                ' page.
                 If frmParent.PrintOnSave = "Use Default Printer" Then
                     Dim PrintDocument As New Printing.PrintDocument()
                     Author.PrintOptions.PrinterName = PrintDocument.PrinterSettings.PrinterName
-                    Author.PrintToPrinter(1, True, 1, 1)
+                    Author.PrintToPrinter(1, True, 0, 0)
                 Else
                     Author.PrintOptions.PrinterName = PrinterName
                     Author.PrintToPrinter(PrintCopies, False, PrintFromPage, PrintToPage)
@@ -211,6 +214,9 @@ Partial Public Class frmSalesCustom1
                 MessageBox.Show("Receipt finished printing!")
             Catch ex11 As Exception
                 MessageBox.Show(ex11.ToString)
+            Finally
+                Author.Close()
+                Author.Dispose()
             End Try
 
         Catch ex As Exception
