@@ -31,7 +31,7 @@ Partial Public Class frmSalesCustom1
         Else
             ' This keeps the percentage in step with the amount. For example, 10 on a discounted
             ' total of 200 gives 5.
-            txtExtraChargePer.Text = (CDbl(txtExtraCharge.Text) * 100) / CDbl(txtLessDiscount.Text)
+            txtExtraChargePer.Text = If(CDbl(txtLessDiscount.Text) = 0, 0, (CDbl(txtExtraCharge.Text) * 100) / CDbl(txtLessDiscount.Text))
             Me.CalculateNetValue()
         End If
     End Sub
@@ -70,7 +70,7 @@ Partial Public Class frmSalesCustom1
             End If
             ' The grid stores a rate, not an amount. For example, a share of 3.34 on a row total
             ' of 50 gives 6.68.
-            dgvSales.Rows.Item(i).Cells("clmDiscountRate").Value = (DiscountOnItemLocal / CDbl(dgvSales.Rows.Item(i).Cells("clmTotal").Value)) * 100
+            dgvSales.Rows.Item(i).Cells("clmDiscountRate").Value = If(CDbl(dgvSales.Rows.Item(i).Cells("clmTotal").Value) = 0, DiscountOnZero, (DiscountOnItemLocal / CDbl(dgvSales.Rows.Item(i).Cells("clmTotal").Value)) * 100)
         Next
     End Sub
 
