@@ -54,4 +54,13 @@ Public Class frmSalesPrint
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmSalesPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            Me.CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
