@@ -396,9 +396,17 @@ Partial Public Class frmSalesReport
                             CustomerDR = ds.Tables(1).Select("VoucherNumber= '" & dr("VoucherNumber") & "' and TransSource='" & dr("TransSource") & "'")
                             Dim Rows As Integer = CustomerDR.GetUpperBound(0) + 1
                             For j = 0 To CustomerDR.GetUpperBound(0)
-                                ' Without Details builds no line rows but still jumps to the
-                                ' payment-mode tally.
+                                Dim ItemAmt As Double = 0
+                                ' Without Details builds no line rows but still works out the
+                                ' line total and jumps to the payment-mode tally.
                                 If cmbFormat.SelectedItem = "Dynamic Without Details" Then
+                                    Dim LineVAT As Double = dr("VAT")
+                                    If dr("VAT") > 0 Then LineVAT = dr("VAT") / Rows
+                                    If frmParent.IncludeVATOnPrices = "No" Then
+                                        ItemAmt = CustomerDR(j)("ItemAmount") + LineVAT - CustomerDR(j)("Discount")
+                                    Else
+                                        ItemAmt = CustomerDR(j)("ItemAmount") - CustomerDR(j)("Discount")
+                                    End If
                                     GoTo Line1
                                 End If
 
@@ -446,7 +454,6 @@ Partial Public Class frmSalesReport
                                 End If
 
                                 dr2("Discount") = CustomerDR(j)("Discount")
-                                Dim ItemAmt As Double = 0
                                 ' When prices exclude VAT the line total is amount + VAT −
                                 ' discount, so 100 + 10 − 5 = 105. Otherwise it is 100 − 5 = 95.
                                 If frmParent.IncludeVATOnPrices = "No" Then
@@ -1011,7 +1018,7 @@ Line3:
                         dr2("VoucherNumber") = dr("VoucherNumber")
                         dr2("MaterialCustomerName") = CustomerName
 
-                        dr2("Amount") = CustomerDR(0)("ItemAmount")
+                        dr2("Amount") = CustomerDR(j)("ItemAmount")
                         Ph = ""
                         StockCode = CustomerDR(j)("StockItem")
                         ItemDR = ds.Tables(2).Select("ItemCode= '" & StockCode & "'")
@@ -1029,7 +1036,7 @@ Line3:
                             MatRow = RmDS.Tables(0).Rows(k)
                             If MatRow("ItemCode") = CustomerDR(j)("StockItem") Then
                                 dr2("Material" & k) = CustomerDR(j)("ItemQty")
-                                dr2("UnitPrice") = CustomerDR(0)("ItemAmount") / CustomerDR(j)("ItemQty")
+                                dr2("UnitPrice") = CustomerDR(j)("ItemAmount") / CustomerDR(j)("ItemQty")
                                 Exit For
 
                             End If
