@@ -129,6 +129,8 @@ noItem:
             txtAltPrice.Text = Format(txtAltPrice.Text, "Standard")
             If Not lblUnit.Text = "" Then
                 Dim Seperator As Object = " "
+                ScreenQty = ""
+                ScreenPrice = ""
                 If CInt(txtQty.Text) > 0 Then ScreenQty = CInt(txtQty.Text) & " " & lblUnit.Text
                 ' The separator becomes ", " once a main quantity is in the text, giving for
                 ' example "2 Box, 3 Piece".
@@ -248,7 +250,7 @@ noItem:
             lblUnitCostPrice.Text = dr(0)("UnitCostPrice")
             lblAltUnitCostPrice.Text = dr(0)("AltUnitCostPrice")
             lblBulkPrice.Text = dr(0)("UnitPrice2")
-            lblUnitPrice.Text = dr(0)("UnitPrice2")
+            lblUnitPrice.Text = dr(0)("UnitPrice")
             lblBulkQty.Text = dr(0)("BulkQty")
             lblBulkRetFact.Text = dr(0)("BulkRetFactor")
             If EditMode = "add" Then
