@@ -49,6 +49,7 @@ Partial Public Class frmSalesTouchScreen
             ElseIf frmParent.PrintOnSave = "Use Selected POS Receipt Printer" Then
                 PrintDocument1.PrinterSettings.PrinterName = frmParent.ReceiptPrinter
                 selectedPrinter = frmParent.ReceiptPrinter
+                intcopies = 1
             Else
                 ' The dialog opens with the receipt printer preselected. Cancel leaves without
                 ' printing.
@@ -132,8 +133,8 @@ Partial Public Class frmSalesTouchScreen
                     ' is where its name is taken from.
                     Dim printDoc As New System.Drawing.Printing.PrintDocument
                     rptCR.PrintOptions.PrinterName = printDoc.PrinterSettings.PrinterName
-                    ' The default printer always gets one collated copy of page 1 only.
-                    rptCR.PrintToPrinter(1, True, 1, 1)
+                    ' The default printer always gets one collated copy of every page.
+                    rptCR.PrintToPrinter(1, True, 0, 0)
 
                 Else
                     rptCR.PrintOptions.PrinterName = selectedPrinter
@@ -142,6 +143,9 @@ Partial Public Class frmSalesTouchScreen
                 MessageBox.Show("Receipt finished printing!")
             Catch ex As Exception
                 MessageBox.Show(ex.ToString)
+            Finally
+                rptCR.Close()
+                rptCR.Dispose()
             End Try
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
@@ -281,7 +285,7 @@ Partial Public Class frmSalesTouchScreen
             MsgBox("Tender must be numeric", MsgBoxStyle.Information, Me.Text)
             txtTender.Text = lblNetSalesValue.Text
             txtChange.Text = 0
-        ElseIf CDbl(txtTender.Text) < CDbl(lblTotalItems.Text) Then
+        ElseIf CDbl(txtTender.Text) < CDbl(lblNetSalesValue.Text) Then
             MsgBox("Tender must not be less than total item amount")
             txtTender.Text = lblNetSalesValue.Text
             txtChange.Text = 0
@@ -289,7 +293,7 @@ Partial Public Class frmSalesTouchScreen
             ' "Standard" formatting adds group separators and two decimals. CDbl on the next line
             ' reads the value back.
             txtTender.Text = Format(txtTender.Text, "Standard")
-            txtChange.Text = Format(CDbl(txtTender.Text) - CDbl(lblTotalItems.Text), "standard")
+            txtChange.Text = Format(CDbl(txtTender.Text) - CDbl(lblNetSalesValue.Text), "standard")
         End If
     End Sub
 
@@ -325,6 +329,12 @@ Partial Public Class frmSalesTouchScreen
                 End If
                 If CDbl(txtDiscountPer.Text) < 0 Then
                     MsgBox("Discount Percentage must not be less than zero")
+                    txtDiscountPer.Text = 0
+                    ChangedDiscountPerValue = 0
+                    Exit Sub
+                End If
+                If CDbl(txtDiscountPer.Text) > 100 Then
+                    MsgBox("Discount Percentage cannot be greater than 100")
                     txtDiscountPer.Text = 0
                     ChangedDiscountPerValue = 0
                     Exit Sub
