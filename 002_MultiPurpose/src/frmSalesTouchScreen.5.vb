@@ -16,7 +16,9 @@ Partial Public Class frmSalesTouchScreen
         Else
             ' An amount above txtLessDiscount is rejected just above, so the percentage here never
             ' exceeds 100. For example, 15 on 100 gives 15.
-            txtVATPer.Text = (txtVAT.Text * 100) / txtLessDiscount.Text
+            If CDbl(txtLessDiscount.Text) <> 0 Then
+                txtVATPer.Text = (txtVAT.Text * 100) / txtLessDiscount.Text
+            End If
             CalculateNetValue()
         End If
 
@@ -45,6 +47,7 @@ Partial Public Class frmSalesTouchScreen
         frmParent.DBIndex = 3
         Cx()
         frmParent.Conn.Open()
+        Try
         ' Single quotes in the barcode are doubled so that they stay inside the SQL string
         ' literal.
         Dim SelectSQLcmd = "select * from StockItems where CompanyCode='" & frmParent.CoyCode & "' " & "and UPC='" & Replace(txtBarcode.Text, "'", "''") & "'"
@@ -120,6 +123,10 @@ Partial Public Class frmSalesTouchScreen
             frmParent.Conn.Close()
             MsgBox("Barcode not found in the system, you can attached a Barcode to your preferred Stock Item in the Stock Management module", MsgBoxStyle.Information, Me.Text)
         End If
+        Catch
+            frmParent.Conn.Close()
+            Throw
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -172,7 +179,9 @@ Partial Public Class frmSalesTouchScreen
             MsgBox("Discount cannot be greater than Sales Less Discount")
             txtExtraCharge.Text = 0
         Else
-            txtExtraChargePer.Text = (txtExtraCharge.Text * 100) / txtLessDiscount.Text
+            If CDbl(txtLessDiscount.Text) <> 0 Then
+                txtExtraChargePer.Text = (txtExtraCharge.Text * 100) / txtLessDiscount.Text
+            End If
             CalculateNetValue()
         End If
     End Sub
