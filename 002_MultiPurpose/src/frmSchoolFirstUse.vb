@@ -71,13 +71,19 @@ Public Class frmSchoolFirstUse
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             Try
-                ' Both rollbacks share one Try, so if the first throws, the second is not
+                ' Each rollback has its own Try, so if the first throws, the second is still
                 ' attempted.
                 frmParent.Tx.Rollback()
+            Catch ex2 As Exception
+                MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
+            End Try
+            Try
                 frmParent.Tx2.Rollback()
             Catch ex2 As Exception
                 MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            If frmParent.Conn IsNot Nothing Then frmParent.Conn.Close()
+            If frmParent.Conn2 IsNot Nothing Then frmParent.Conn2.Close()
         End Try
     End Sub
 
@@ -189,6 +195,7 @@ Public Class frmSchoolFirstUse
         Try
             ' Commits any cell still being edited, so the checks below see the value just typed.
             dgvInvoiceItems.EndEdit()
+            If dgvInvoiceItems.Rows(e.RowIndex).IsNewRow Then Exit Sub
             ' Blank quantity and cost become 0 before the numeric checks, so an empty cell passes
             ' as zero.
             If dgvInvoiceItems.CurrentRow.Cells("clmQty").Value = Nothing Then
