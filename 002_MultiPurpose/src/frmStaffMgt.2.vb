@@ -83,6 +83,7 @@ Partial Public Class frmStaffMgt
             frmParent.DBIndex = 4
             Cx()
             frmParent.Conn.Open()
+            Try
             ' Quotes are doubled to keep the values inside the SQL literals. Sorting by SerialNo
             ' keeps the stored item order.
             DBSelect("select * from SalaryLevel where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & "and SalaryLevelCode='" & Replace(cmbSalaryLevel.SelectedValue & "", "'", "''") & "' order by SerialNo asc")
@@ -92,7 +93,9 @@ Partial Public Class frmStaffMgt
                     .Add(New Object() {frmParent.display("SerialNo"), frmParent.display("PayItemCode"), frmParent.display("AnualAmount")})
                 End With
             End While
-            frmParent.Conn.Close()
+            Finally
+                frmParent.Conn.Close()
+            End Try
         End If
     End Sub
 #Region "Images Load"
@@ -163,13 +166,17 @@ Partial Public Class frmStaffMgt
 
     Private Sub ImageResize(ByVal PicPictureBox As PictureBox)
         Dim Scalefactor As Single = Single.Parse("1")
+        Dim oldImage As Image = PicPictureBox.Image
         Dim myBitmap As Bitmap = New Bitmap(PicPictureBox.Image)
         Dim myThumbnail As Bitmap = New Bitmap(242, 190)
         Dim myGraphic As Graphics = Graphics.FromImage(myThumbnail)
         ' The source is stretched to fill 242 by 190 whatever its aspect ratio. For example, a 484
         ' by 190 image is squashed to half its width.
         myGraphic.DrawImage(myBitmap, 0, 0, myThumbnail.Width + 1, myThumbnail.Height + 1)
+        myGraphic.Dispose()
+        myBitmap.Dispose()
         PicPictureBox.Image = myThumbnail
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 
