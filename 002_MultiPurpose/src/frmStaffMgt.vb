@@ -110,9 +110,9 @@ Partial Public Class frmStaffMgt
         End If
 
 
-        imgOneData = imgOneStream.GetBuffer()
-        imgTwoData = imgTwoStream.GetBuffer()
-        imgThreeData = imgThreeStream.GetBuffer()
+        imgOneData = imgOneStream.ToArray()
+        imgTwoData = imgTwoStream.ToArray()
+        imgThreeData = imgThreeStream.ToArray()
 
         imgOneString = Convert.ToBase64String(imgOneData)
         imgTwoString = Convert.ToBase64String(imgTwoData)
