@@ -93,6 +93,7 @@ Public Class frmStockBalanceGridInput
             frmStockBalancesGrid.Close()
             frmStockBalancesGrid.Show()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
 
