@@ -248,7 +248,7 @@ Public Class frmStockBalances
                 If ProgramSource = "Stock Statement" Then
                     Dim temqty As Object = Nothing, temqty2 As Object = Nothing
                     Dim openbal = 0, purchasesqty = 0, salesqty = 0
-                    debitDr = dt.Tables(1).Select("ItemCode='" & dr("ItemCode") & "' " _
+                    debitDr = dt.Tables(1).Select("ItemCode='" & SqlText(dr("ItemCode")) & "' " _
                                                     & "and StockLocations='" & cmbLocation.SelectedValue _
                                                     & "' and TransSource='Opening Balance'")
                     ' An upper bound of -1 means no opening-balance row was found. Only the first
@@ -259,10 +259,10 @@ Public Class frmStockBalances
                     ' Compute returns DBNull when no rows match the filter, so the IsDBNull checks
                     ' below leave the total at zero.
                     temqty = dt.Tables(1).Compute("SUM(ItemQty)", "DebitCredit='D' and StockLocations='" & cmbLocation.SelectedValue _
-                                                  & "' and ItemCode='" & dr("ItemCode") & "' " _
+                                                  & "' and ItemCode='" & SqlText(dr("ItemCode")) & "' " _
                                                     & "and TransSource<>'Opening Balance' and TransDate<='" & Format(dtpAsAt.Value, "yyyy/MM/dd") & "'")
                     temqty2 = dt.Tables(1).Compute("SUM(ItemQty)", "DebitCredit='C' and StockLocations='" & cmbLocation.SelectedValue _
-                                                   & "' and ItemCode='" & dr("ItemCode") & "' " _
+                                                   & "' and ItemCode='" & SqlText(dr("ItemCode")) & "' " _
                                                    & "and TransSource<>'Opening Balance' and TransDate<='" & Format(dtpAsAt.Value, "yyyy/MM/dd") & "'")
                     If Not IsDBNull(temqty) Then
                         purchasesqty = CDbl(temqty)
@@ -295,6 +295,12 @@ Public Class frmStockBalances
 
             ' The report layout depends on the mode, the chosen format and the group-display
             ' option.
+            If crpt IsNot Nothing Then
+                CrystalReportViewer1.ReportSource = Nothing
+                crpt.Close()
+                crpt.Dispose()
+                crpt = Nothing
+            End If
             If ProgramSource = "Stock Statement" Then
                 If cmbFormat.SelectedItem = "Format 1" Then
                     crpt = New StockStatementCR()
