@@ -96,9 +96,11 @@ Partial Public Class frmStockItem
             cmbItemSubGroup.SelectedValue = ""
             cmbBrand.SelectedValue = ""
             cmbLocations.SelectedValue = ""
-            ' Defaults to the first location. With no stock locations, Rows(0) throws, and the
-            ' Catch skips the lookup button setup below.
-            cmbOpeningLocation.SelectedValue = Ds1.Tables(0).Rows(0)("EntryCode")
+            ' Defaults to the first location. With no stock locations, the opening location is
+            ' left unset.
+            If Ds1.Tables(0).Rows.Count > 0 Then
+                cmbOpeningLocation.SelectedValue = Ds1.Tables(0).Rows(0)("EntryCode")
+            End If
 
             ' When AddItem is "Y", the form opens blank for a new item with lookup hidden. Any
             ' other value allows lookup.
