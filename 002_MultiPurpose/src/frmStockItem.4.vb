@@ -13,6 +13,7 @@ Partial Public Class frmStockItem
         DBCONN.Cx()
 
         frmParent.Conn.Open()
+        Try
         ' Single quotes are doubled so the company code and item code stay inside their SQL string
         ' literals.
         DBCONN.DBSelect("select * from StockItems where CompanyCode='" & Replace(CStr(frmParent.CoyCode), "'", "''") & "' and ItemCode='" & txtItemCode.Text.Replace("'", "''") & "'")
@@ -128,6 +129,10 @@ Partial Public Class frmStockItem
         End Try
 
         frmParent.Conn.Close()
+        Catch
+            frmParent.Conn.Close()
+            Throw
+        End Try
     End Sub
     ''' <summary>
     ''' Lets the user replace the picture. The new picture is only shown on the form here.
@@ -148,10 +153,12 @@ Partial Public Class frmStockItem
             If CheckSize > 51200 Then
                 MsgBox("Picture Size must not be greater than 50kb", MsgBoxStyle.Information, Me.Text)
             Else
-                PicStocks.Image = Image.FromFile(fbPath)
+                Dim loadedImage As Image = Image.FromFile(fbPath)
+                PicStocks.Image = loadedImage
                 ' ImageResize reads PicStocks.Image, so it must run after the new picture is
                 ' loaded.
                 Call ImageResize()
+                loadedImage.Dispose()
             End If
         End If
     End Sub
@@ -170,6 +177,8 @@ Partial Public Class frmStockItem
         Dim grpBits As Graphics = Graphics.FromImage(trImage)
         ' The picture is drawn one pixel larger than the target, at 243×191.
         grpBits.DrawImage(bmp, 0, 0, trImage.Width + 1, trImage.Height + 1)
+        grpBits.Dispose()
+        bmp.Dispose()
         PicStocks.Image = trImage
     End Sub
 End Class
