@@ -56,6 +56,7 @@ Public Class frmStockItemLK
     ''' </summary>
     Private Sub SearchStockItem(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBSelect(Strquery)
         dgvStock.Rows.Clear()
         While frmParent.display.Read
@@ -63,7 +64,9 @@ Public Class frmStockItemLK
             ' clmPaymentMode holds ItemGroup.
             dgvStock.Rows.Add(New Object() {frmParent.display("ItemCode"), frmParent.display("StockDesc"), frmParent.display("ItemGroup"), frmParent.display("UnitOfMeasure"), frmParent.display("AltUnitOfMeasure")})
         End While
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radItemCode_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radItemCode.CheckedChanged
