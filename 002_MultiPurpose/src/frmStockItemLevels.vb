@@ -34,6 +34,14 @@ Public Class frmStockItemLevels
         Me.Close()
     End Sub
 
+    Private Sub frmStockItemLevels_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close() : crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
+
 
     Private Sub btnDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplay.Click
         Dim dsStockReport As DataSet, sqlSR
@@ -98,14 +106,14 @@ Public Class frmStockItemLevels
 
 
                 Dim Display As Object = ""
-                If drSR("UnitOfMeasure") <> "" Then
+                If drSR("AltUnitOfMeasure") <> "" Then
                     ' Converts the level into the unit the balance is counted in, e.g. level 5
                     ' with BulkRetFactor 12 gives 60.
                     TransQty = LevelQty * drSR("BulkRetFactor")
                     Display = LevelQty & " " & drSR("UnitOfMeasure")
                 Else
                     TransQty = LevelQty
-                    Display = LevelQty & " " & drSR("AltUnitOfMeasure")
+                    Display = LevelQty & " " & drSR("UnitOfMeasure")
                 End If
                 ' Rows that pass: for Maximum Levels, balance above the threshold; for the other
                 ' three types, balance below it. Equal balances are always skipped.
@@ -141,6 +149,10 @@ Public Class frmStockItemLevels
             drTLabel("ReportHeading") = RepLabel
             drTLabel("LevelLabel") = LevelType
 
+            If crpt IsNot Nothing Then
+                CrystalReportViewer1.ReportSource = Nothing
+                crpt.Close() : crpt.Dispose()
+            End If
             crpt = New StockReportCR
             crpt.SetDataSource(dsTLabel)
             CrystalReportViewer1.ReportSource = crpt : CrystalReportViewer1.Refresh()
