@@ -36,17 +36,20 @@ Public Class frmStockTakeLK
     End Sub
 
     Private Sub SearchStockTake(ByVal Strquery)
-        frmParent.Conn.Open()
-        DBCONN.DBSelect(Strquery)
-        dgvGRN.Rows.Clear()
+        Try
+            frmParent.Conn.Open()
+            DBCONN.DBSelect(Strquery)
+            dgvGRN.Rows.Clear()
 
-        While (frmParent.display.Read())
+            While (frmParent.display.Read())
 
-            dgvGRN.Rows.Add(frmParent.display("VoucherNumber"), _
-                            Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), _
-                            frmParent.display("ItemDesc"))
-        End While
-        frmParent.Conn.Close()
+                dgvGRN.Rows.Add(frmParent.display("VoucherNumber"), _
+                                Format(frmParent.display("TransDate"), "dd/MMM/yyyy"), _
+                                frmParent.display("ItemDesc"))
+            End While
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -72,7 +75,10 @@ Public Class frmStockTakeLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Call SearchStockTake(PublicStrquery)
         End If
     End Sub
 
@@ -129,6 +135,7 @@ Public Class frmStockTakeLK
     End Sub
 
     Private Sub dgvGRN_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvGRN.MouseDoubleClick
+        If dgvGRN.CurrentRow Is Nothing Then Exit Sub
         frmStockTake.txtVoucherNumber.Text = CStr(dgvGRN.CurrentRow.Cells(0).Value)
         Me.Close()
     End Sub
