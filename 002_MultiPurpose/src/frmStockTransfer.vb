@@ -83,7 +83,7 @@ Public Class frmStockTransfer
             ItmQty = CDbl(dgvStockTransfer.Rows(i).Cells("clmUnitQty").Value) : ModItmQty = 0 : UnitOfMeasure = ""
             ' ArrUnitQty is matched by row position. This holds only while row i is still the item
             ' loaded at position i.
-            If VarAction = "MODIFY" Then ModItmQty = CDbl(ArrUnitQty(i).ToString()) 'For Modification Purposes
+            If VarAction = "MODIFY" And i < ArrUnitQty.Count Then ModItmQty = CDbl(ArrUnitQty(i).ToString()) 'For Modification Purposes
             AltUnitOfMeasure = "" : Dim StockItemsRow As DataRow(), UnitsLatestTotal, DispRows2, SkItmTotal, FinalTotal As Object
             StockItemsRow = frmParent.StockItemDs.Tables(0).Select("ItemCode='" & dgvStockTransfer.Rows(i).Cells("clmStockItem").Value & "'")
             ' BulkRetFact is refreshed from the item master on every check, so the hidden column
@@ -94,16 +94,17 @@ Public Class frmStockTransfer
             If CInt(dgvStockTransfer.Rows(i).Cells("clmAltUnitQty").Value) >= CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value) Then MsgBox("Alternative Unit of measure Quantity cannot be Greater than or Equal to No of equivalent unit of measure quantity on Row-> " & i + 1, vbInformation, Me.Text) : ErrorInd = "Y" : Exit Sub
             If AltUnitOfMeasure <> "" Then
                 ' Converts to the smallest unit. For example, 3 units at factor 12 plus 5 gives
-                ' 3*12+5 = 41. CInt rounds a fractional unit quantity here. Items with no
+                ' 3*12+5 = 41. A fractional unit quantity is kept, as in AddItems. Items with no
                 ' alternative unit keep the Double as entered.
-                ItmQty = CInt(ItmQty) * CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value) + CInt(dgvStockTransfer.Rows(i).Cells("clmAltUnitQty").Value)
-                If VarAction = "MODIFY" Then ModItmQty = CInt(ModItmQty) * CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value) + CInt(ArrAltUnitQty(i).ToString()) 'For Modification Purposes
+                ItmQty = CDbl(ItmQty) * CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value) + CInt(dgvStockTransfer.Rows(i).Cells("clmAltUnitQty").Value)
+                If VarAction = "MODIFY" And i < ArrAltUnitQty.Count Then ModItmQty = CInt(ModItmQty) * CInt(dgvStockTransfer.Rows(i).Cells("clmBulkRetFact").Value) + CInt(ArrAltUnitQty(i).ToString()) 'For Modification Purposes
             End If
             'Sending Location Check
             UnitsLatestTotal = 0 : FinalTotal = 0
             ' The balance is taken as of today, not the transaction date, and is compared in
             ' smallest units.
             AutoVoucherNo.GetStockBalance(StockSellDs.Tables(0), Format(Now, "yyyy/MM/dd"), cmbSendingLoc.SelectedValue, dgvStockTransfer.Rows(i).Cells("clmStockItem").Value, UnitsLatestTotal)
+            If VarAction = "MODIFY" AndAlso cmbSendingLoc.SelectedValue = SendingLocOld AndAlso i < ArrStockItem.Count AndAlso dgvStockTransfer.Rows(i).Cells("clmStockItem").Value = ArrStockItem(i).ToString() Then UnitsLatestTotal = UnitsLatestTotal + ModItmQty
             If UnitsLatestTotal < ItmQty Then MsgBox("Current Stock Balance of " & dgvStockTransfer.Rows(i).Cells("clmStockItem").FormattedValue.ToString() & " for location-> " & cmbSendingLoc.Text & " is not enough to carry on with the Stock Transfer", vbInformation, Me.Text) : ErrorInd = "Y" : Exit Sub
             'Receiving Location Check
             Dim RRAltTotal
@@ -430,6 +431,13 @@ PostedRecord:
             Try
                 frmParent.StockTx.Rollback() : frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
             Catch ex3 As Exception : MsgBox(ex3.Message, vbInformation, Me.Text)
+            End Try
+        Finally
+            Try
+                If frmParent.StockPostConn IsNot Nothing Then frmParent.StockPostConn.Close()
+                If frmParent.ClassConn IsNot Nothing Then frmParent.ClassConn.Close()
+                If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
+            Catch ex4 As Exception : MsgBox(ex4.Message, vbInformation, Me.Text)
             End Try
         End Try
     End Sub
