@@ -102,7 +102,10 @@ Public Class frmStockTransferLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Call SearchStockTransfer(PublicStrquery)
         End If
     End Sub
 
@@ -184,11 +187,11 @@ Public Class frmStockTransferLK
                 Exit Sub
             End If
             Dim Arr() As Object
-            ' The element after "=" is the EntryCode. Trim removes the space the load loop puts
+            ' The element after the last "=" is the EntryCode. Trim removes the space the load loop puts
             ' around "=".
             Arr = cmbSendingLoc.SelectedItem.Split("=")
             Dim Str
-            Str = Trim(Arr(1).ToString)
+            Str = Trim(Arr(UBound(Arr)).ToString)
 
             Dim STRq
             STRq = "select VoucherNumber,TransDate,SendingLoc, ReceivingLoc from StockTransfer where CompanyCode='" & frmParent.CoyCode & "' " & _
@@ -210,7 +213,7 @@ Public Class frmStockTransferLK
             Dim Arr() As Object
             Arr = cmbReceivingLoc.SelectedItem.Split("=")
             Dim Str
-            Str = Trim(Arr(1).ToString)
+            Str = Trim(Arr(UBound(Arr)).ToString)
 
             Dim STRq
             STRq = "select VoucherNumber,TransDate,SendingLoc, ReceivingLoc from StockTransfer where CompanyCode='" & frmParent.CoyCode & "' " & _
