@@ -30,6 +30,7 @@ Partial Public Class frmStudentMgt
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
 
             dtpFinStartDate.Format = DateTimePickerFormat.Custom
