@@ -101,6 +101,9 @@ Partial Public Class frmStudentMgt
         txtsurname.Text = ""
         txtfirst.Text = ""
         txtotherName.Text = ""
+        txtsurname2.Text = ""
+        txtfirst2.Text = ""
+        txtotherName2.Text = ""
         ' Day and month are both 01, so the string gives 1 January 1900 whether the culture reads
         ' day or month first.
         dtpdob.Value = "01/01/1900"
