@@ -12,6 +12,7 @@ Partial Public Class frmStudentMgt
 
         Cx()
         frmParent.Conn.Open()
+        Try
         DBSelect("select * from Students where CompanyCode='" & Replace(frmParent.CoyCode, "'", "''") & "' and StudentNo='" & Replace(txtStudentNo.Text, "'", "''") & "'")
         ' No matching student means the number is new. Add mode opens only for users with the add
         ' right; for anyone else the method just returns.
@@ -81,7 +82,9 @@ Partial Public Class frmStudentMgt
             PicStudent.Image = frmParent.PicNoImage.Image
         End Try
 
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
 
         ' Without a parent ID, or with no matching parent row, the parent fields are not touched
         ' here.
