@@ -77,8 +77,12 @@ Partial Public Class frmStudentMgt
         ' Draw the original bitmap resized
         ' to the new bitmap
         g.DrawImage(OrigBmp, 0, 0, NewBmp.Width + 1, NewBmp.Height + 1)
+        g.Dispose()
+        OrigBmp.Dispose()
         ' Set the Image property of your picturebox to newBmp
+        Dim OldImage As Image = PicPictureBox.Image
         PicPictureBox.Image = NewBmp
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     Private Sub PicParent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PicParent.Click
@@ -148,11 +152,11 @@ Partial Public Class frmStudentMgt
         ds = Nothing
         Call DBCONN.LoadDataset(StrSql, ds, "", "M")
 
+        dgvActivities.Rows.Clear()
         If ds.Tables(0).Rows.Count = 0 Then
             MsgBox("There are no activities for the selected range")
             Exit Sub
         End If
-        dgvActivities.Rows.Clear()
         ProgressBar2.Visible = True
         ProgressBar2.Maximum = ds.Tables(0).Rows.Count
         drv = Nothing
