@@ -46,6 +46,7 @@ Public Class frmStudentMgtLK
     ''' </summary>
     Private Sub SearchStudents(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBCONN.DBSelect(Strquery)
         dgvStudent.Rows.Clear()
         Do While frmParent.display.Read
@@ -58,7 +59,9 @@ Public Class frmStudentMgtLK
             kk(2) = frmParent.display("StudentStatus")
             dgvStudent.Rows.Add(kk)
         Loop
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Close()
@@ -205,6 +208,7 @@ Public Class frmStudentMgtLK
 
     Private Sub dgvStudent_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvStudent.MouseDoubleClick
         ' Only the student code in column 0 is handed back to the management screen.
+        If dgvStudent.CurrentRow Is Nothing Then Exit Sub
         frmStudentMgt.txtStudentNo.Text = dgvStudent.CurrentRow.Cells(0).Value
         Me.Close()
     End Sub
