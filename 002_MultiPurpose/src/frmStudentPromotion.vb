@@ -132,6 +132,13 @@ Public Class frmStudentPromotion
                 itmCounter += 1
             Next
 
+            If itmCounter = 0 Then
+                frmParent.AudTx.Rollback()
+                frmParent.Tx.Rollback()
+                MsgBox("You must select at least one student before you can Perform Studnet Promotion task", MsgBoxStyle.Information, Text)
+                Exit Sub
+            End If
+
             Dim ObjectDesc As String = ""
             Dim AuditDesc As String = ""
 
@@ -149,11 +156,7 @@ Public Class frmStudentPromotion
 
             frmParent.AudTx.Commit()
             frmParent.Tx.Commit()
-
-            If itmCounter = 0 Then
-                MsgBox("You must select at least one student before you can Perform Studnet Promotion task", MsgBoxStyle.Information, Text)
-                Exit Sub
-            End If
+            frmParent.Conn.Close()
 
             '==========================Re-populate ListView ============================='
             frmParent.DBIndex = 6
@@ -178,6 +181,9 @@ Public Class frmStudentPromotion
             Catch ex1 As Exception
                 MsgBox(ex1.Message, MsgBoxStyle.Information, Text)
             End Try
+        Finally
+            If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
+            If frmParent.Conn IsNot Nothing Then frmParent.Conn.Close()
         End Try
     End Sub
 
