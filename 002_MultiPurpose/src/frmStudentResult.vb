@@ -21,6 +21,7 @@ Public Class frmStudentResult
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
             tbrButtons.ImageList = frmParent.ImageList1
             Dim SelectOptionr = " 01select * from Entries where CompanyCode='" & frmParent.CoyCode & "' " & "and EntryType='Student Class' order by Description; " & "01select * from Entries where CompanyCode='" & frmParent.CoyCode & "' " & "and EntryType='Academic Session' order by Description; " & "01select * from Entries where CompanyCode='" & frmParent.CoyCode & "' " & "and EntryType='Student Sub Class' order by Description"
@@ -181,12 +182,15 @@ Public Class frmStudentResult
             frmParent.Conn.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+            ErrorInd = "Y"
             Try
                 frmParent.AudTx.Rollback()
                 frmParent.Tx.Rollback()
             Catch err As Exception
                 MsgBox(err.Message, MsgBoxStyle.Information, Me.Text)
             End Try
+            frmParent.AudConn.Close()
+            frmParent.Conn.Close()
         End Try
     End Sub
     Private Sub AddOrdinal(ByVal j, ByRef num)
