@@ -21,4 +21,13 @@ Public Class frmStudentResultRpt
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmStudentResultRpt_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        CrystalReportViewer1.ReportSource = Nothing
+        If crpt IsNot Nothing Then
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
