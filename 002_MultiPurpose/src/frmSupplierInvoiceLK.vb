@@ -49,6 +49,7 @@ Public Class frmSupplierInvoiceLK
             Call SearchSupplierInvoice(PublicStrquery)
 
         Catch ex As Exception
+            If frmParent.Conn.State = System.Data.ConnectionState.Open Then frmParent.Conn.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
@@ -63,6 +64,7 @@ Public Class frmSupplierInvoiceLK
     ''' </summary>
     Private Sub SearchSupplierInvoice(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBSelect(Strquery)
         dgvSupplierInvoice.Rows.Clear()
         While frmParent.display.Read
@@ -74,7 +76,9 @@ Public Class frmSupplierInvoiceLK
             End With
 
         End While
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -122,7 +126,14 @@ Public Class frmSupplierInvoiceLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Try
+                Call SearchSupplierInvoice(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -252,6 +263,7 @@ Public Class frmSupplierInvoiceLK
     Private Sub dgvSupplierInvoice_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvSupplierInvoice.MouseDoubleClick
         ' Cells 0 and 1 are the invoice number and the vendor, in the order SearchSupplierInvoice
         ' adds them.
+        If dgvSupplierInvoice.CurrentRow Is Nothing Then Exit Sub
         frmSupplierInvoice.txtInvoiceNumber.Text = dgvSupplierInvoice.CurrentRow.Cells(0).Value
         frmSupplierInvoice.VendorCode = dgvSupplierInvoice.CurrentRow.Cells(1).Value
         Me.Close()
