@@ -48,6 +48,7 @@ Public Class frmSystemParameters
         ' row from shifting the indexes.
         Dim Index = 0, RowCount = 0
         Call frmParent.Conn.Open()
+        Try
         DBCONN.DBSelect("select * from SystemParameters where CompanyCode='" & Replace(frmParent.CoyCode & "", "'", "''") & "' " & "and ModuleName='" & Replace(frmParent.ModuleName & "", "'", "''") & "' order by GroupIndexNo")
         While frmParent.display.Read = True
             ' Index starts at 0, so a first group numbered 0 gets no header row.
@@ -75,6 +76,7 @@ Public Class frmSystemParameters
                     dgvParameters.Item("clmValue", RowCount).Value = cellValue
                 Case "CheckBox"
                     dgvParameters.Rows(RowCount).Cells("clmValue") = New DataGridViewCheckBoxCell()
+                    dgvParameters.Item("clmValue", RowCount).Value = frmParent.display("ParamValue")
             End Select
             ' Mono's cell collection inserts a cell set in place instead of replacing the old one,
             ' which then sits under the next column; it is dropped so each column keeps its value.
@@ -84,7 +86,10 @@ Public Class frmSystemParameters
             RowCount += 1
             Index = frmParent.display("GroupIndexNo")
         End While
+        Finally
+        If frmParent.display IsNot Nothing Then frmParent.display.Close()
         frmParent.Conn.Close()
+        End Try
     End Sub
     'http://www.codeproject.com/KB/database/DataGridView_ComboBoxes.aspx - combo data binding example
     Private Sub AddComboBoxItems(ByVal GridRowIndex, ByRef ComboValue)
@@ -229,12 +234,12 @@ Public Class frmSystemParameters
         Dim cellValue As String, StringSplitter()
         For i = 0 To CInt(dgvParameters.Rows.Count - 1)
             'This Logic is to address the fact that a variable with an '=' sign is appended to the cellvalue when an item is selected from the dropdown list
-            cellValue = dgvParameters.Rows(i).Cells("clmValue").Value
-            ' Combo items look like "Name = Code", and only the part after the first "=" is
+            cellValue = dgvParameters.Rows(i).Cells("clmValue").Value & ""
+            ' Combo items look like "Name = Code", and only the part after the last "=" is
             ' stored. Example: "Cash = 1000" is saved as "1000".
-            If cellValue.Contains("=") Then
+            If TypeOf dgvParameters.Rows(i).Cells("clmValue") Is DataGridViewComboBoxCell AndAlso cellValue.Contains("=") Then
                 StringSplitter = cellValue.Split("=")
-                cellValue = Trim(StringSplitter(1).ToString)
+                cellValue = Trim(StringSplitter(StringSplitter.GetUpperBound(0)).ToString)
             End If
             DBCONN.DBAudTransQuery("update SystemParameters set ParamValue='" & Replace(cellValue, "'", "''") & "', " & _
             "Description='" & Replace(dgvParameters.Rows(i).Cells("clmDesc").Value & "", "'", "''") & "' " & _
@@ -340,6 +345,7 @@ Public Class frmSystemParameters
                 Catch ex1 As Exception
                     MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
                 End Try
+                If frmParent.AudConn IsNot Nothing Then frmParent.AudConn.Close()
             End Try
         End If
         If tbClicked.Equals(tbrClose) Then
