@@ -168,7 +168,7 @@ Partial Public Class frmmembers
 
             DBStockPostTransQuery("insert into MembersMultipleEntry values('" & frmParent.CoyCode & _
                                   "','" & txtMemberNo.Text.Replace("'", "''") & "', " & _
-                                  "'Groups','" & String.Format(item.SubItems(0).Text).Replace("'", "''") & "')")
+                                  "'Groups','" & item.SubItems(0).Text.Replace("'", "''") & "')")
 
         Next
 
@@ -178,7 +178,7 @@ Partial Public Class frmmembers
 
             DBStockPostTransQuery("insert into MembersMultipleEntry values('" & frmParent.CoyCode & _
                                   "','" & txtMemberNo.Text.Replace("'", "''") & "', " & _
-                                  "'Dept','" & String.Format(item.SubItems(0).Text).Replace("'", "''") & "')")
+                                  "'Dept','" & item.SubItems(0).Text.Replace("'", "''") & "')")
 
         Next
     End Sub
