@@ -49,7 +49,11 @@ Partial Public Class frmmembers
         ' Drawing one pixel wider and taller lets the image reach past the right and bottom edges
         ' of the new bitmap.
         NewBmpDraw.DrawImage(BitMap, 0, 0, NewImage.Width + 1, NewImage.Height + 1)
+        NewBmpDraw.Dispose()
+        BitMap.Dispose()
+        Dim OldImage As Image = PicMembers.Image
         PicMembers.Image = NewImage
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
 
