@@ -49,6 +49,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             DataSource = dataSet
         End Sub
 
+        ' Closing a report lets go of its data; no engine job stands behind it here.
+        Public Sub Close()
+            DataSource = Nothing
+        End Sub
+
         ' Without a layout the receipt printer stand-in prints the data source's rows as text.
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
             ReceiptPrinter.Print(PrintOptions.PrinterName, DataSource, nCopies)
