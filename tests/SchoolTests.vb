@@ -307,6 +307,12 @@ Public Class SchoolTests
                 Press(F.tbrProcess)
                 Assert.Equal({"Current Student Class and Next Student Class cannot be the same"}, Messages)
                 F.cmbNextClass.SelectedValue = "JSS2"
+                F.lvwstudent.Items(0).Checked = False
+                Messages.Clear()
+                Press(F.tbrProcess)
+                Assert.Equal({"You must select at least one student before you can Perform Studnet Promotion task"}, Messages)
+                Assert.Empty(Column("select TransSource from GlStatement where TransSource='Student Promotion / Demotion'"))
+                F.lvwstudent.Items(0).Checked = True
                 Press(F.tbrProcess)
                 Assert.Equal({"STU1 JSS2", "STU2 JSS1"}, Column("select StudentNo||' '||StudentClass from Students order by StudentNo"))
                 Assert.Equal({"STU2"}, F.lvwstudent.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
@@ -325,6 +331,10 @@ Public Class SchoolTests
                 Menu(Forms.frmSchoolMenu.mnGradStopAdm)
                 Dim F = Forms.frmGraduateStopStudents
                 Pick(F.cmbclass, "JSS1")
+                Press(F.tbrProcess)
+                Assert.Equal({"You must select at least one student before you can Perform task"}, Messages)
+                Assert.Empty(Column("select TransSource from GlStatement where TransSource='Student Graduation'"))
+                Messages.Clear()
                 F.lvwstudent.Items(0).Checked = True
                 Press(F.tbrProcess)
                 Assert.Equal({"Student's Admission Terminated Successfully"}, Messages)
