@@ -574,4 +574,42 @@ Public Class GLTests
             End Sub)
     End Sub
 
+    ' J27 with payment authorisation on: a pending payment whose bank has gone is refused when authorised; the run
+    ' stops there, reports no success and leaves the voucher pending and unposted.
+    <Fact>
+    Public Sub AuthorisingAPaymentWithoutItsBankIsRefused()
+        Run(Sub()
+                LoggedIn()
+                Seed(Bank)
+                Click(Forms.frmParent.PicAdmin)
+                Forms.frmAdminMenu.mnAuthSetup.PerformClick()
+                Forms.frmAuthorisation.TreeView1.Nodes(0).Nodes(0).Checked = True
+                Click(Forms.frmAuthorisation.btnUpdate)
+                TakeMessages("Authorisation Updated Successfully")
+                GLMenu(Function(m) m.mnPayments)
+                Dim p = Forms.frmPayments
+                Pick(p.cmbPaymentMode, "Bank")
+                Pick(p.cmbBankCash, "B1")
+                p.txtChequeNumber.Text = "000123"
+                p.txtPayeeName.Text = "Landlord"
+                p.txtDesc.Text = "Rent"
+                p.dgvPayments.Rows.Add(Nothing, "Office rent", "6402", "250")
+                Click(p.btnSave)
+                Messages.Clear()
+                Assert.Equal({"0", "1"}, Text("select SerialNo from Payments2 where VoucherNumber='PV1' order by SerialNo"))
+                Seed("delete from GLBanks where BankCode='B1'")
+
+                Click(Forms.frmParent.PicAdmin)
+                Forms.frmAdminMenu.mnAuthTrans.PerformClick()
+                Dim f = Forms.frmAuthorisationTrans
+                Assert.Equal({"PV1", "Payments"}, {f.dgvAuthorise.Rows(0).Cells("clmVoucherNumber").Value, f.dgvAuthorise.Rows(0).Cells("clmTransSource").Value})
+                f.dgvAuthorise.Rows(0).Cells("clmSelect").Value = True
+                Click(f.btnAuthorise)
+                TakeMessages("There is no GL Code not registered for Payment Account Code-> B1")
+                Assert.Equal({"0", "1"}, Text("select SerialNo from Payments2 where VoucherNumber='PV1' order by SerialNo"))
+                Assert.Equal(0L, Count("Payments"))
+                Assert.Empty(GL("VoucherNo='PV1'"))
+            End Sub)
+    End Sub
+
 End Class
