@@ -612,4 +612,23 @@ Public Class GLTests
             End Sub)
     End Sub
 
+    ' J32: a bank with no entries in the period empties the grid the previous bank filled, and there is nothing to print.
+    <Fact>
+    Public Sub BankTransactionsOfABankWithNoEntriesClearTheGrid()
+        Run(Sub()
+                LoggedIn()
+                Seed(Bank, Bank.Replace("'B1','First Bank'", "'B2','Second Bank'").Replace("'1102'", "'1103'"),
+                     Line("1102", "D", 400, "V1", "Journal Voucher", "01/10"))
+                GLMenu(Function(m) m.mnBankTransactions)
+                Dim f = Forms.frmBankTransactions
+                Pick(f.cmbBank, "B1")
+                Assert.Contains("10/Jan/" & Year & " 10/Jan/" & Year & " V1  Journal Voucher 400.00 0.00 400.00", Grid(f.dgvBank))
+                Pick(f.cmbBank, "B2")
+                TakeMessages("Transaction Not Found")
+                Assert.Empty(Grid(f.dgvBank))
+                Click(f.btnPrint)
+                TakeMessages("There are no Bank Transactions found in the grid")
+            End Sub)
+    End Sub
+
 End Class
