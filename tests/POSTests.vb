@@ -866,4 +866,43 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' Rule (Classic): the tender is checked and the change worked out against the net value, after the discount.
+    <Fact>
+    Public Sub ClassicWindowGivesChangeFromTheNetValue()
+        Run(Sub()
+                Menu("Classic").mnSales.PerformClick()
+                Dim f = Forms.frmPOSQuickEntry
+                AddRiceAndSoap(f)
+                f.txtTender.Text = "330"
+                Raise(f.txtTender, "OnLostFocus", EventArgs.Empty)
+                Assert.Empty(Messages)
+                Assert.Equal({"330.00", "5.00"}, {f.txtTender.Text, f.txtChange.Text})
+                Press(f.tbrSave)
+                Assert.Equal({"330|5"}, Values("select Tender,Change from Sales where VoucherNumber='POS1' and SerialNo=0"))
+            End Sub)
+    End Sub
+
+    ' Rule (Touch Screen): with price modification restricted, a quantity from the bulk quantity up takes the bulk
+    ' price, and a smaller one the unit price again.
+    <Fact>
+    Public Sub TouchScreenSellsBelowTheBulkQuantityAtTheUnitPrice()
+        Run(Sub()
+                Dim M = Menu("Touch Screen", "POSRestrictictPriceMofication=Yes")
+                Post(3, "update StockItems set UnitPrice2=200,BulkQty=10 where ItemCode='RICE'")
+                M.mnSales.PerformClick()
+                Dim f = Forms.frmSalesTouchScreen
+                f.lvwStockItems.FocusedItem = f.lvwStockItems.Items(0)
+                Raise(f.lvwStockItems, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                f.lvwStockItems.FocusedItem = f.lvwStockItems.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Rice Bag")
+                Raise(f.lvwStockItems, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                f.txtQty.Text = "10"
+                Assert.Equal("200.00", f.txtPrice.Text)
+                f.txtQty.Text = "2"
+                Assert.Equal("250.00", f.txtPrice.Text)
+                Click(f.btnAddItem)
+                Click(f.btnSell)
+                Assert.Equal({"1|RICE|2|500"}, Values("select SerialNo,StockItem,ItemQty,ItemAmount from Sales where VoucherNumber='POS1' and SerialNo=1"))
+            End Sub)
+    End Sub
+
 End Class
