@@ -465,4 +465,27 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
+    ' J52: a saved transfer called up again is changed: the quantity of a line that took the whole balance is
+    ' lowered and a line is added; the sending location gets back what the old lines took before the check.
+    <Fact>
+    Public Sub StockTransferIsModifiedWithALowerQuantityAndANewLine()
+        Run(Sub()
+                Dim m = MenuWithItems()
+                m.mStockTransfer.PerformClick()
+                Dim t = Forms.frmStockTransfer
+                t.txtDescription.Focus() : t.txtDescription.Text = "To the shop"
+                t.cmbSendingLoc.SelectedValue = "main" : t.cmbReceivingLoc.SelectedValue = "SHOP"
+                Line(t.dgvStockTransfer, "clmStockItem", "B001", "clmUnitQty", 10, "clmAltUnitQty", 0)
+                Press(t.tbrSave)
+                Assert.Equal({"Stock Transfer with Stock Transfer No-> TRF1 Added Successfully"}, Messages.ToArray())
+                Messages.Clear()
+                Assert.Equal("DELETE", t.VarAction)
+                t.dgvStockTransfer.Rows(0).Cells("clmUnitQty").Value = 9
+                Line(t.dgvStockTransfer, "clmStockItem", "A001", "clmUnitQty", 1, "clmAltUnitQty", 0)
+                Press(t.tbrSave)
+                Assert.Equal({"Stock Transfer with Stock Transfer No-> TRF1 Modified Successfully"}, Messages.ToArray())
+                Assert.Equal({1.0, 9.0, 17.0, 12.0}, {Balance("B001", "main"), Balance("B001", "SHOP"), Balance("A001", "main"), Balance("A001", "SHOP")})
+            End Sub)
+    End Sub
+
 End Class
