@@ -484,4 +484,26 @@ Public Class ARPTests
             End Sub)
     End Sub
 
+    ' J36, J37: a statement from the start of the year opens on the opening balance alone; the year's first day's
+    ' invoice is listed once, in the period.
+    <Fact>
+    Public Sub AStatementFromTheYearStartCountsItsFirstDayOnce()
+        Run(Sub()
+                Dim m = Menu()
+                Dim YearStart As New Date(Now.Year, 1, 1)
+                Rows(Db, "insert into CustomerTransactions values('01',?,'C1','OB','Opening Balance',?,'D',500,'Opening Balance','')", Now.Year.ToString(), YearStart)
+                Rows(Db, "insert into CustomerTransactions values('01',?,'C1','INV9','Invoice',?,'D',300,'Juice','')", Now.Year.ToString(), YearStart)
+                m.mnCustMgt.PerformClick()
+                Dim f = Forms.frmCustomers
+                CallUpCustomer(f, "Okafor")
+                f.TabControl1.SelectedTab = f.btnDisplay.Parent
+                f.dtpStartDate.Value = YearStart
+                f.dtpEndDate.Value = Now.Date
+                Click(f.btnDisplay)
+                Assert.Empty(Messages)
+                Assert.Equal({"Opening Balance 500.00 DR", "Invoice 800.00 DR"},
+                             f.dgvCustomer.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("clmTransSource").Value) <> "").Select(Function(r) r.Cells("clmTransSource").Value & " " & r.Cells("clmBalance").Value).ToArray())
+            End Sub)
+    End Sub
+
 End Class
