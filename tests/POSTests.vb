@@ -905,4 +905,16 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' J75: an invoice left unpaid past its due date stays on the outstanding list.
+    <Fact>
+    Public Sub AnOverdueInvoiceStaysOutstanding()
+        Run(Sub()
+                Dim M = Menu("Classic")
+                ClassicInvoice(M, "100")
+                Post(3, Stmt("update Invoices set DueDate=? where VoucherNumber='INV1'", Now.Date.AddDays(-30)))
+                M.mnOutstandingInv.PerformClick()
+                Assert.Equal({"INV1|OWING"}, Shown(Forms.frmInvoiceReport.CrystalReportViewer1).Tables("InvoiceReport").Rows.Cast(Of DataRow).Select(Function(r) r("VoucherNumber") & "|" & r("InvoiceStatus")))
+            End Sub)
+    End Sub
+
 End Class
