@@ -488,4 +488,30 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
+    ' J51 in MODIFY: a voucher's old lines of an item all count back into the balance, so saving a change to an
+    ' issue that took the whole balance in two lines of the same item goes through.
+    <Fact>
+    Public Sub ModifiedStockIssueCountsEveryOldLineOfAnItem()
+        Run(Sub()
+                Dim m = MenuWithItems()
+                m.mnStockIssues.PerformClick()
+                Dim s = Forms.frmStockIssue
+                s.txtDescription.Focus() : s.txtDescription.Text = "To kitchen" : s.txtIssueTo.Text = "Kitchen"
+                Line(s.dgvStockIssue, "clmStockItem", "A001", "clmLocation", "main", "clmUnitQty", 1, "clmAltUnitQty", 5)
+                Line(s.dgvStockIssue, "clmStockItem", "A001", "clmLocation", "main", "clmUnitQty", 1, "clmAltUnitQty", 0)
+                Press(s.tbrSave)
+                Assert.Equal({"Stock Issue with Voucher-> ISS1 Added Successfully"}, Messages.ToArray())
+                Assert.Equal(0.0, Balance("A001", "main"))
+                Messages.Clear()
+                Dialogs("frmStockIssueLK") = Sub(x) PickFirst(x, "dgvStockIssue")
+                Click(s.btnLookup)
+                Assert.Equal({"ISS1", "DELETE"}, {s.txtVoucherNumber.Text, s.VarAction})
+                s.txtDescription.Text = "To the kitchen"
+                Press(s.tbrSave)
+                Assert.Equal({"Stock Issue with Voucher-> ISS1 Modified Successfully"}, Messages.ToArray())
+                Assert.Equal(0.0, Balance("A001", "main"))
+                Assert.Equal({"17 C", "12 C"}, Query("select ItemQty,DebitCredit from StockTransactions where VoucherNumber='ISS1' order by SerialNo"))
+            End Sub)
+    End Sub
+
 End Class
