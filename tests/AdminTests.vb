@@ -606,4 +606,24 @@ Public Class AdminTests
             End Sub)
     End Sub
 
+    ' J20 with an account list: the account chosen is saved as its code, whatever its name holds, and shown again.
+    <Fact>
+    Public Sub AccountParameterIsSavedAsTheAccountCode()
+        Run(Sub()
+                LoggedIn()
+                Post(2, "insert into GLAccounts values('01','6100','Depreciation = Plant','','NGN','Expenses','N')")
+                Click(Forms.frmParent.PicFA)
+                Forms.frmFAMenu.mnParameters.PerformClick()
+                Dim f = Forms.frmSystemParameters
+                Dim Row = Function(Name As String) f.dgvParameters.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("clmFieldName").Value) = Name)
+                Row("DepreciationAccount").Cells("clmValue").Value = "Depreciation = Plant = 6100"
+                Press(f.tbrSave)
+                Assert.Equal({"FA Parameters Updated Successfully"}, Messages.ToArray())
+                Assert.Equal({"6100"}, Admin("select ParamValue from SystemParameters where ModuleName='FA' and FieldName='DepreciationAccount'"))
+                Forms.frmFAMenu.mnParameters.PerformClick()
+                f = Forms.frmSystemParameters
+                Assert.Equal("Depreciation = Plant = 6100", Row("DepreciationAccount").Cells("clmValue").Value)
+            End Sub)
+    End Sub
+
 End Class
