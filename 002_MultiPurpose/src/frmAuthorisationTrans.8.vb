@@ -73,13 +73,13 @@ Partial Public Class frmAuthorisationTrans
                         "'" & SqlQuote(.AcctYear) & "','" & SqlQuote(VoucherNumber) & "','0','" & SqlQuote(CurrencyCode) & "', " & _
                         "'" & SqlQuote(ExchangeRate) & "','" & SqlQuote(Amount) & "','" & SqlQuote(ReceivingMode) & "', " & _
                         "'" & SqlQuote(ReceivingCode) & "','" & SqlQuote(ChequeNumber) & "','" & SqlQuote(PostedDate) & "','" & SqlQuote(CustomerCode) & "', " & _
-                        "'" & ItemDescription.Replace("'", "''") & "','" & SqlQuote(.UID) & "','" & SqlQuote(CreatedBy) & "')")
+                        "'" & SqlQuote(ItemDescription) & "','" & SqlQuote(.UID) & "','" & SqlQuote(CreatedBy) & "')")
                     'Multiline Insert into Transaction Tables    
                 Else 'Post received Goods Item Lines in Receipt
                     DBCONN.DBStockPostTransQuery("insert into Receipts(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc, " & _
                         "ItemGlAccount,ItemAmount,InvoiceNo,InvoiceAmount) values('" & SqlQuote(.CoyCode) & "', " & _
                         "'" & SqlQuote(.AcctYear) & "','" & SqlQuote(VoucherNumber) & "','" & SqlQuote(.StockPostdisplay("SerialNo")) & "', " & _
-                        "'" & .StockPostdisplay("ItemDesc").Replace("'", "''") & "','" & SqlQuote(.StockPostdisplay("ItemGlAccount")) & "', " & _
+                        "'" & SqlQuote(.StockPostdisplay("ItemDesc")) & "','" & SqlQuote(.StockPostdisplay("ItemGlAccount")) & "', " & _
                         "'" & SqlQuote(.StockPostdisplay("ItemAmount")) & "','" & SqlQuote(.StockPostdisplay("InvoiceNo")) & "', " & _
                         "'" & SqlQuote(.StockPostdisplay("InvoiceAmount")) & "')")
 
@@ -97,7 +97,7 @@ Partial Public Class frmAuthorisationTrans
 
             ErrorDescription = ""
             ' The description is passed with its single quotes already doubled.
-            Call InitialisePostings.Receipts("ADD", ErrorDescription, ErrorInd, ChequeNumber, VoucherNumber, "Receipt", "ARP", Amount, PostedDate, ItemDescription.Replace("'", "''"), CurrencyCode _
+            Call InitialisePostings.Receipts("ADD", ErrorDescription, ErrorInd, ChequeNumber, VoucherNumber, "Receipt", "ARP", Amount, PostedDate, SqlQuote(ItemDescription), CurrencyCode _
                                       , ExchangeRate, ReceivingMode, ReceivingCode, "Yes", CustomerCode, "", "", "", "") 'Post voucher Header
             ' On error no transaction is committed and the staged Receipts2 rows are not deleted,
             ' so the voucher stays pending.
