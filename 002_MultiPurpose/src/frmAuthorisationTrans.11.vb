@@ -94,7 +94,7 @@ Partial Public Class frmAuthorisationTrans
 
                 row = ds.Tables("DBCRNote").Rows.Add()
                 row("SN") = frmParent.GlPostdisplay("SerialNo")
-                row("ItemDesc") = frmParent.GlPostdisplay("ItemDesc").replace("'", "''")
+                row("ItemDesc") = SqlText(frmParent.GlPostdisplay("ItemDesc"))
                 row("GLAccount") = frmParent.GlPostdisplay("ItemGlAccount")
                 row("ItemAmount") = frmParent.GlPostdisplay("ItemAmount")
             End If
@@ -110,9 +110,9 @@ Partial Public Class frmAuthorisationTrans
         If ErrorInd = "Y" Then
             MsgBox(ErrorMsg1, 64, Me.Text)
         Else
-            ' The pending copy is deleted inside the stock transaction, so it goes only when that
+            ' The pending copy is deleted inside the GL transaction, so it goes only when that
             ' transaction commits.
-            DBStockPostTransQuery("delete from DebitCreditNote2 where CompanyCode='" & SqlText(frmParent.CoyCode) & "' " & _
+            DBGLPostTransQuery("delete from DebitCreditNote2 where CompanyCode='" & SqlText(frmParent.CoyCode) & "' " & _
             "and AcctYear='" & SqlText(frmParent.AcctYear) & "' and VoucherNumber='" & SqlText(VoucherNumber) & "' and TransType='" & SqlText(TransType) & "'")
             ' Each database commits separately, so these four commits are not atomic as a group.
             frmParent.GLTx.Commit()
