@@ -64,18 +64,18 @@ Partial Public Class frmAuthorisationTrans
                 DBGLPostTransQuery("insert into CashLodgement(CompanyCode,AcctYear,VoucherNumber,SerialNo,CurrencyCode,ExchangeRate, " & _
                                "CashAccount,TotalAmountLodged,TransDate,LodgersName,ItemDesc,Authorise,PreparedBy) " & _
                                "values('" & frmParent.CoyCode & "','" & frmParent.AcctYear & "', '" & SqlLiteral(frmParent.GlPostdisplay("VoucherNumber")) & "','0','" & SqlLiteral(frmParent.GlPostdisplay("CurrencyCode")) & "','" & SqlLiteral(frmParent.GlPostdisplay("ExchangeRate")) & "', " & _
-                               "'" & SqlLiteral(frmParent.GlPostdisplay("CashAccount")) & "','" & SqlLiteral(frmParent.GlPostdisplay("TotalAmountLodged")) & "','" & TransDate & "', '" & frmParent.GlPostdisplay("LodgersName").Replace("'", "''") & "','" & frmParent.GlPostdisplay("ItemDesc").replace("'", "''") & "', '" & frmParent.UID & "','" & SqlLiteral(frmParent.GlPostdisplay("PreparedBy")) & "')")
+                               "'" & SqlLiteral(frmParent.GlPostdisplay("CashAccount")) & "','" & SqlLiteral(frmParent.GlPostdisplay("TotalAmountLodged")) & "','" & TransDate & "', '" & SqlLiteral(frmParent.GlPostdisplay("LodgersName")) & "','" & SqlLiteral(frmParent.GlPostdisplay("ItemDesc")) & "', '" & frmParent.UID & "','" & SqlLiteral(frmParent.GlPostdisplay("PreparedBy")) & "')")
             Else
                 DBGLPostTransQuery("insert into CashLodgement(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc,ReceivingBank, ItemAmount) " & _
                                 "values('" & frmParent.CoyCode & "','" & frmParent.AcctYear & "', '" & SqlLiteral(frmParent.GlPostdisplay("VoucherNumber")) & "','" & SqlLiteral(frmParent.GlPostdisplay("SerialNo")) & "', " & _
-                               "'" & frmParent.GlPostdisplay("ItemDesc").replace("'", "''") & "','" & SqlLiteral(frmParent.GlPostdisplay("ReceivingBank")) & "', '" & SqlLiteral(frmParent.GlPostdisplay("ItemAmount")) & "')")
+                               "'" & SqlLiteral(frmParent.GlPostdisplay("ItemDesc")) & "','" & SqlLiteral(frmParent.GlPostdisplay("ReceivingBank")) & "', '" & SqlLiteral(frmParent.GlPostdisplay("ItemAmount")) & "')")
                 Dim NewRow As DataRow
 
                 NewRow = ds.Tables("CashLodgement").Rows.Add()
                 NewRow("SN") = frmParent.GlPostdisplay("SerialNo")
                 ' Apostrophes are already doubled in the stored ItemDesc, for example O'Neil
                 ' becomes O''Neil.
-                NewRow("ItemDesc") = frmParent.GlPostdisplay("ItemDesc").replace("'", "''")
+                NewRow("ItemDesc") = SqlLiteral(frmParent.GlPostdisplay("ItemDesc"))
                 NewRow("BankGLAccountCode") = frmParent.GlPostdisplay("ReceivingBank")
                 NewRow("ItemAmount") = frmParent.GlPostdisplay("ItemAmount")
 
