@@ -32,12 +32,12 @@ Partial Public Class frmAuthorisationTrans
                 SqlText(frmParent.StockPostdisplay.Item("CurrencyCode")) & "', " & "'" & frmParent.StockPostdisplay.Item("ExchangeRate") & "','" & _
                 frmParent.StockPostdisplay.Item("ItemAmount") & "', " & "'" & Format(frmParent.StockPostdisplay.Item("TransDate"), "dd/MMM/yyyy") & "', " & "'" & _
                 Format(frmParent.StockPostdisplay.Item("ExpiryDate"), "dd/MMM/yyyy") & "','" & SqlText(frmParent.StockPostdisplay.Item("Supplier")) & "', " & _
-                "'" & frmParent.StockPostdisplay.Item("ItemDesc").Replace("'", "''") & "','" & SqlText(frmParent.UID) & "', " & "'" & SqlText(frmParent.StockPostdisplay.Item("PreparedBy")) & _
+                "'" & SqlText(frmParent.StockPostdisplay.Item("ItemDesc")) & "','" & SqlText(frmParent.UID) & "', " & "'" & SqlText(frmParent.StockPostdisplay.Item("PreparedBy")) & _
                 "','" & SqlText(frmParent.StockPostdisplay.Item("OrderType")) & "')")
             Else
                 Call DBStockPostTransQuery("insert into PurchaseOrder(CompanyCode,AcctYear,VoucherNumber,SerialNo,ItemDesc,StockItem, " & _
                 "Qty,UnitPrice,ItemAmount) values('" & SqlText(frmParent.CoyCode) & "','" & SqlText(frmParent.AcctYear) & "', " & "'" & SqlText(frmParent.StockPostdisplay.Item("VoucherNumber")) & _
-                "','" & frmParent.StockPostdisplay.Item("SerialNo") & "', " & "'" & frmParent.StockPostdisplay.Item("ItemDesc").replace("'", "''") & "', " & _
+                "','" & frmParent.StockPostdisplay.Item("SerialNo") & "', " & "'" & SqlText(frmParent.StockPostdisplay.Item("ItemDesc")) & "', " & _
                 "'" & SqlText(frmParent.StockPostdisplay.Item("StockItem")) & "','" & frmParent.StockPostdisplay.Item("Qty") & "', '" & frmParent.StockPostdisplay.Item("UnitPrice") & _
                 "','" & frmParent.StockPostdisplay.Item("ItemAmount") & "')")
             End If
