@@ -25,7 +25,7 @@ Partial Public Class frmAuthorisationTrans
         ' With no rows, Count - 1 is -1, so the loop does not run and no grid row is added.
         For i = 0 To dsdeposits.Tables(0).Rows.Count - 1
             lnrow = dsdeposits.Tables(0).Rows(i)
-            sdesc = "StaffNo=" & lnrow.Item("StaffNo") & "/Staff Full Name=" & lnrow.Item("Title") & " " & lnrow.Item("Surname") & "" & lnrow.Item("FirstName") & " " & _
+            sdesc = "StaffNo=" & lnrow.Item("StaffNo") & "/Staff Full Name=" & lnrow.Item("Title") & " " & lnrow.Item("Surname") & " " & lnrow.Item("FirstName") & " " & _
             lnrow.Item("OtherName") & "/dob=" & lnrow.Item("DateOfBirth") & "/sex=" & lnrow.Item("Sex") & "/MaritalStat=" & lnrow.Item("MaritalStatus") & "/Religion=" & lnrow.Item("Religion") & "/Nationality=" & lnrow.Item("Nationality") & "/State=" & lnrow.Item("StateOfOrigin") & _
             "/Lg=" & lnrow.Item("LocalGovt") & "/AppointDate=" & lnrow.Item("AppointDate") & "/ConfStatus=" & lnrow.Item("ConfStatus") & "/ConfDate=" & lnrow.Item("ConfDate") & "/ProbPeriod=" & lnrow.Item("ProbPeriod") & _
             "/Dept=" & lnrow.Item("Department") & "/Designation=" & lnrow.Item("Designation") & _
