@@ -66,6 +66,7 @@ Public Class frmBankTransactions
                 CurrencyCode = frmParent.display.Item("CurrencyCode")
             Else
                 MsgBox("Bank not found on the Banks table", MsgBoxStyle.Information, Me.Text)
+                frmParent.Conn.Close()
                 Exit Sub
             End If
             frmParent.Conn.Close()
