@@ -16,6 +16,7 @@ Public Class frmGraduateStopStudents
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
             Dim Strquery = " 01select * from Entries where CompanyCode='" & frmParent.CoyCode & "' " & _
                            "and EntryType='Student Class' order by Description"
