@@ -11,6 +11,7 @@ Public Class frmStudentPromotion
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Text)
                 Me.Close()
+                Exit Sub
             End If
             tbrButtons.ImageList = frmParent.ImageList1
             Dim SQL = " 01select * from Entries where CompanyCode='" & frmParent.CoyCode & "' " & _
