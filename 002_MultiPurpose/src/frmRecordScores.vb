@@ -14,6 +14,7 @@ Public Class frmRecordScores
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
 
             Dim SQLstr, DefaultMSG As Object
