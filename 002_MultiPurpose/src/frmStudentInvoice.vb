@@ -24,6 +24,7 @@ Public Class frmStudentInvoice
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Text)
                 Me.Close()
+                Exit Sub
             End If
 
             Dim sSQL As String = " 01select * from Entries where CompanyCode='" & SqlValue(frmParent.CoyCode) & "' " & "and EntryType='Student Class'"
