@@ -91,6 +91,7 @@ Partial Public Class frmStudentMgt
         If txtParentID.Text <> "" Then
 
             frmParent.Conn.Open()
+            Try
             DBSelect("select * from Parents where CompanyCode='" & Replace(frmParent.CoyCode, "'", "''") & "' and UserId='" & Replace(txtParentID.Text, "'", "''") & "'")
             If frmParent.display.Read = True Then
 
@@ -139,7 +140,9 @@ Partial Public Class frmStudentMgt
                 End Try
 
             End If
-            frmParent.Conn.Close()
+            Finally
+                frmParent.Conn.Close()
+            End Try
         End If
 
         frmParent.DBIndex = 6
@@ -155,9 +158,12 @@ Partial Public Class frmStudentMgt
         ' read.
         Dim StartDate As Object = frmParent.StartYearDate
         frmParent.Conn.Open()
+        Try
         DBSelect("select TransDate from StudentTransactions where CompanyCode='" & Replace(frmParent.CoyCode, "'", "''") & "' " & "and StudentNo='" & Replace(txtStudentNo.Text, "'", "''") & "' order by TransDate desc")
         If frmParent.display.Read = True Then StartDate = Format(frmParent.display("TransDate"), "dd/MMM/yyyy")
-        frmParent.Conn.Close()
+        Finally
+            frmParent.Conn.Close()
+        End Try
         lblCurBalance.Text = "Current Balance As At " & StartDate
 
         ' The snapshot is taken after every control is set, so it holds what is displayed. That
