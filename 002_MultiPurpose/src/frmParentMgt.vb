@@ -41,6 +41,7 @@ Public Class frmParentMgt
             If frmParent.AcademicSession = "" Then
                 MsgBox("Academic Session is not present in the system, please goto parameters and do appropriate settings", MsgBoxStyle.Information, Me.Text)
                 Me.Close()
+                Exit Sub
             End If
             dtpFinStartDate.Format = DateTimePickerFormat.Custom
             dtpFinStartDate.CustomFormat = frmParent.Dateformat
@@ -95,7 +96,7 @@ Public Class frmParentMgt
         If PicParent.Image Is Nothing = False Then
             PicParent.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
-        ImageBytes = ms.GetBuffer()
+        ImageBytes = ms.ToArray()
         ' The parent's picture goes in as the @Parent parameter of the insert.
         frmParent.StockTabledata.Parameters.Clear()
         frmParent.StockTabledata.Parameters.AddWithValue("@Parent", ImageBytes)
@@ -550,9 +551,13 @@ Public Class frmParentMgt
         ' Create a graphics object with the resized image
         Dim GraphicsObject As Graphics = Graphics.FromImage(resizedBitmapImage)
         GraphicsObject.DrawImage(bitmapImage, 0, 0, resizedBitmapImage.Width + 1, resizedBitmapImage.Height + 1)
+        GraphicsObject.Dispose()
+        bitmapImage.Dispose()
 
         ' Display resized image in PictureBox
+        Dim oldImage As Image = PicPictureBox.Image
         PicPictureBox.Image = resizedBitmapImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
     Private Sub PicParent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicParent.Click
