@@ -291,8 +291,8 @@ Partial Public Class frmStudentMgt
             PicParent.Image.Save(instream2, System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
 
-        Dim imageData1() As Byte = inStream1.GetBuffer()
-        Dim imageData2() As Byte = instream2.GetBuffer()
+        Dim imageData1() As Byte = inStream1.ToArray()
+        Dim imageData2() As Byte = instream2.ToArray()
 
         ' The student's picture goes in as the @Student parameter of the insert.
         frmParent.StockTabledata.Parameters.Clear()
