@@ -126,7 +126,7 @@ Partial Public Class frmmembers
             PicMembers.Image.Save(strm, System.Drawing.Imaging.ImageFormat.Jpeg)
         End If
 
-        arrImage = strm.GetBuffer()
+        arrImage = strm.ToArray()
 
         ' The picture goes in as the @Picture parameter of the insert.
         frmParent.StockTabledata.Parameters.Clear()
