@@ -44,9 +44,9 @@ Public Class frmPOSVATReport
                 dtpStartDate.Value = Format(Now.AddDays(-7), "dd/MMM/yyyy")
                 dtpEndDate.Value = Format(Now, "dd/MMM/yyyy")
             Case "Last Month"
-                ' Year 2001 is not a leap year, so a previous month of February always ends on the
-                ' 28th.
-                days = Date.DaysInMonth(2001, DateAdd("m", -1, Now).Month)
+                ' The month length is taken in frmParent.AcctYear, so a leap-year February ends on
+                ' the 29th.
+                days = Date.DaysInMonth(CInt(frmParent.AcctYear), DateAdd("m", -1, Now).Month)
                 yDate = DateAdd("m", -1, Now)
                 sMonth = Format(yDate, "MMM")
 
