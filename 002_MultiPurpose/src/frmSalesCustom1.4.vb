@@ -126,6 +126,18 @@ Partial Public Class frmSalesCustom1
 
     End Sub
 
+    Private Function EscapeLikeText(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            If ch = "*"c OrElse ch = "%"c OrElse ch = "["c OrElse ch = "]"c Then
+                sb.Append("[").Append(ch).Append("]")
+            Else
+                sb.Append(ch)
+            End If
+        Next
+        Return sb.ToString().Replace("'", "''")
+    End Function
+
     Private Sub txtSearchItem_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchItem.KeyUp
         ' Empty text hides the result grid instead of listing every item.
         If txtSearchItem.Text = "" Then
@@ -149,7 +161,7 @@ Partial Public Class frmSalesCustom1
             StockItemRow = Nothing
             ' Descriptions that start with the text are listed first, then those that only contain
             ' it.
-            foundRows1 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '" & txtSearchItem.Text.Replace("'", "''") & "%')")
+            foundRows1 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '" & EscapeLikeText(txtSearchItem.Text) & "%')")
             ' An empty result has an upper bound of -1, so the loop body does not run.
             For j = 0 To foundRows1.GetUpperBound(0)
                 ' The values follow dgvSearchItem column order, with the quantity defaulting to 1.
@@ -167,7 +179,7 @@ Partial Public Class frmSalesCustom1
                 StockItemRow("ItemCode") = foundRows1(j)("ItemCode")
 
             Next j
-            foundRows1 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '%" & txtSearchItem.Text.Replace("'", "''") & "%')")
+            foundRows1 = frmParent.StockItemDs.Tables(0).Select("(StockDesc LIKE '%" & EscapeLikeText(txtSearchItem.Text) & "%')")
             For j = 0 To foundRows1.GetUpperBound(0)
                 ' Quotes in the item code are doubled for the filter expression.
                 foundRows2 = StockItemTable.Select("ItemCode='" & foundRows1(j)("ItemCode").replace("'", "''") & "'")
