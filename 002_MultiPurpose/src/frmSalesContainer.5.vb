@@ -423,6 +423,7 @@ Partial Public Class frmSalesContainer
     ''' frmSalesPrint; the receipt of a sale goes to the printer that PrintOnSave names.
     ''' </summary>
     Private Sub AutoPrint()
+        Dim report As Object = Nothing
         Try
             POSSales.ProcessPrint(SalesDs, ds, SalesInvTransSource, Me.Text, Image, InvHeaderImage, InvFooterImage, InvoiceFooter & "", PhoneNo & "", PrintCustomerName & "", ProformaInvoiceFooter & "", "", "", "", "", "", "", frmParent.BaseCurrencyName & "")
             If SalesInvTransSource = "Invoice" Or SalesInvTransSource = "Proforma Invoice" Then
@@ -434,7 +435,7 @@ Partial Public Class frmSalesContainer
                 Exit Sub
             End If
             If frmParent.PrintOnSave = "Disable" Then Exit Sub
-            Dim report As Object = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+            report = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
             Select Case frmParent.SalesReceiptFormat & ""
                 Case "Standard A4 Paper" : report = New CashSalesCR
                 Case "Standard POS 58(48) X 3276" : report = New CashSalesCR2
@@ -455,10 +456,15 @@ Partial Public Class frmSalesContainer
             Else
                 report.PrintOptions.PrinterName = New Printing.PrintDocument().PrinterSettings.PrinterName
             End If
-            report.PrintToPrinter(1, True, 1, 1)
+            report.PrintToPrinter(1, True, 0, 0)
             MessageBox.Show("Receipt finished printing!")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        Finally
+            If report IsNot Nothing Then
+                report.Close()
+                report.Dispose()
+            End If
         End Try
     End Sub
 End Class
