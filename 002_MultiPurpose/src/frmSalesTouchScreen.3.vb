@@ -12,8 +12,10 @@ Partial Public Class frmSalesTouchScreen
             txtExtraCharge.Text = Format(txtExtraChargePer.Text * txtLessDiscount.Text / 100, "Standard")
             ' Rounds the percentages to match the two-decimal amounts. For example, 16% of 33.33
             ' is stored as 5.33, so the VAT rate becomes 5.33 * 100 / 33.33, about 15.99.
-            txtVATPer.Text = txtVAT.Text * 100 / txtLessDiscount.Text
-            txtExtraChargePer.Text = txtExtraCharge.Text * 100 / txtLessDiscount.Text
+            If CDbl(txtLessDiscount.Text) <> 0 Then
+                txtVATPer.Text = txtVAT.Text * 100 / txtLessDiscount.Text
+                txtExtraChargePer.Text = txtExtraCharge.Text * 100 / txtLessDiscount.Text
+            End If
             'Check if prices include VAT
             If frmParent.IncludeVATOnPrices = "No" Then
                 lblNetSalesValue.Text = Format(CDbl(txtLessDiscount.Text) + CDbl(txtVAT.Text) + CDbl(txtExtraCharge.Text), "Standard")
