@@ -96,7 +96,7 @@ Public Class frmGenerateWeightBillLK
     ''' </summary>
     Private Sub SearchWeightBill(ByVal Strquery)
         frmParent.Conn.Open()
-
+        Try
         DBCONN.DBSelect(Strquery)
         ' The grid is cleared after the query has run and before reading, so every search replaces
         ' the old rows rather than adding to them.
@@ -120,7 +120,9 @@ Public Class frmGenerateWeightBillLK
 
             End While
         End With
+        Finally
         frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
@@ -288,6 +290,7 @@ Public Class frmGenerateWeightBillLK
     Private Sub dgvWeightBill_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvWeightBill.MouseDoubleClick
         ' Cells(0) is the permit number, because clmVoucherNo is the first column added to the
         ' grid.
+        If dgvWeightBill.CurrentRow Is Nothing Then Exit Sub
         frmGenerateWeightBill.txtLoadingPermitNumber.Text = dgvWeightBill.CurrentRow.Cells(0).Value
 
         Me.Close()
