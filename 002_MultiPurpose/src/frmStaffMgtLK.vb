@@ -45,6 +45,7 @@ Public Class frmStaffMgtLK
   ''' </summary>
   Private Sub SearchStaff(Strquery)
     frmParent.Conn.Open()
+    Try
     DBSelect(Strquery)
     dgvStaff.Rows.Clear()
     While frmParent.display.Read
@@ -52,7 +53,9 @@ Public Class frmStaffMgtLK
       ' shows as "Smith John ".
       dgvStaff.Rows.Add(frmParent.display("StaffNo"), frmParent.display("Surname") & " " & frmParent.display("FirstName") & " " & frmParent.display("OtherName"), frmParent.display("Department"))
     End While
+    Finally
     frmParent.Conn.Close()
+    End Try
   End Sub
 
   Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
