@@ -19,12 +19,15 @@ Public Class frmParentMgtLK
 
     Private Sub SearchParents(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         Call DBCONN.DBSelect(Strquery)
         dgvParent.Rows.Clear()
         Do While frmParent.display.Read
             dgvParent.Rows.Add(frmParent.display("UserId"), frmParent.display("Surname") & " " & frmParent.display("FirstName") & " " & frmParent.display("OtherName"), frmParent.display("Email"))
         Loop
+        Finally
         frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
