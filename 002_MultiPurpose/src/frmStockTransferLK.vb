@@ -64,6 +64,7 @@ Public Class frmStockTransferLK
     ''' </summary>
     Private Sub SearchStockTransfer(ByVal Strquery)
         frmParent.Conn.Open()
+        Try
         DBSelect(Strquery)
         dgvStockTransfer.Rows.Clear()
         While frmParent.display.Read
@@ -74,7 +75,9 @@ Public Class frmStockTransferLK
                                         frmParent.display("SendingLoc"), _
                                         frmParent.display("ReceivingLoc"))
         End While
+        Finally
         frmParent.Conn.Close()
+        End Try
     End Sub
 
     Private Sub radVoucherNumber_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radVoucherNumber.CheckedChanged
