@@ -74,7 +74,14 @@ Public Class frmGoodsReceivedLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Try
+                SearchGRN(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
