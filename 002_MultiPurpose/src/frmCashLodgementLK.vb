@@ -109,7 +109,14 @@ Public Class frmCashLodgementLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Try
+                SearchCS(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -241,6 +248,7 @@ Public Class frmCashLodgementLK
 
     End Sub
     Private Sub dgvSales_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvCS.MouseDoubleClick
+        If dgvCS.CurrentRow Is Nothing Then Exit Sub
         frmCashLodgement.txtVoucherNumber.Text = dgvCS.CurrentRow.Cells(0).Value
         Me.Close()
     End Sub
