@@ -87,7 +87,14 @@ Public Class frmDeliveryNoteLK
             dtpDate.Enabled = True
         Else
             dtpDate.Enabled = False
+            PageLoad = "Y"
             dtpDate.Text = ""
+            PageLoad = ""
+            Try
+                SearchDeliveryNote(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -114,7 +121,14 @@ Public Class frmDeliveryNoteLK
             dtpSalesDate.Enabled = True
         Else
             dtpSalesDate.Enabled = False
+            PageLoad = "Y"
             dtpSalesDate.Text = ""
+            PageLoad = ""
+            Try
+                SearchDeliveryNote(PublicStrquery)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -162,7 +176,7 @@ Public Class frmDeliveryNoteLK
             Else
                 Dim arr, cCode, StrQuery
                 arr = cmbCustomer.SelectedItem.Split("=")
-                cCode = Trim(arr(1).ToString)
+                cCode = Trim(arr(UBound(arr)).ToString)
                 StrQuery = "select VoucherNumber,TransDate,CustomerCode,SalesVoucherNumber, SalesSource from DeliveryNote where CompanyCode='" & frmParent.CoyCode & "' " & _
                     "and AcctYear='" & frmParent.AcctYear & "' and SerialNo=0 and CustomerCode='" & Replace(cCode, "'", "''") & "'"
                 SearchDeliveryNote(StrQuery)
