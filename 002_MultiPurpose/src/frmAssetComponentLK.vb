@@ -192,6 +192,7 @@ Public Class frmAssetComponentLK
     End Sub
 
     Private Sub dgvComponent_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvComponent.MouseDoubleClick
+        If dgvComponent.CurrentRow Is Nothing Then Exit Sub
         frmAssetComponent.txtCompNumber.Text = dgvComponent.CurrentRow.Cells(0).Value
         Me.Close()
     End Sub
