@@ -114,9 +114,9 @@ Public Class frmBaseCurrency
     End Sub
 
     Private Sub cmbCurrency_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCurrency.SelectionChangeCommitted
-        ' Items are built as "Description = Code", so the part after "=" is the code. For example,
+        ' Items are built as "Description = Code", so the part after the last "=" is the code. For example,
         ' "US Dollar = USD" gives "USD" once trimmed.
         Dim SplitStr() As String = cmbCurrency.SelectedItem.Split("=")
-        CurrencyCode = Trim(SplitStr(1).ToString)
+        CurrencyCode = Trim(SplitStr(UBound(SplitStr)).ToString)
     End Sub
 End Class
