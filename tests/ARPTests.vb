@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Jobs J36 to J45: receivables, payables and sales through frmARPMenu, as the Admin of a Demo company meets them
+' Receivables, payables and sales through frmARPMenu, as the Admin of a Demo company meets them
 ' (see ProgramFixture), and the rules they rest on.
 <Collection("Program")>
 Public Class ARPTests
@@ -143,10 +143,10 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J36 customers.
+    ' Customers.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J36: two customers are added on the numbers the screen offers; one with transactions cannot be deleted,
+    ' Two customers are added on the numbers the screen offers; one with transactions cannot be deleted,
     ' one without can.
     <Fact>
     Public Sub CustomersAreAddedAndOneWithTransactionsIsKept()
@@ -199,10 +199,10 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J37 opening balances, J38 sales and invoices, J39 receipts.
+    ' Opening balances, sales and invoices, receipts.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J37: opening balances typed per customer are stored at the start of the year (a negative one as a credit)
+    ' Opening balances typed per customer are stored at the start of the year (a negative one as a credit)
     ' and shown on the customer.
     <Fact>
     Public Sub CustomerOpeningBalancesAreStoredAndShownOnTheCustomer()
@@ -226,7 +226,7 @@ Public Class ARPTests
             End Sub)
     End Sub
 
-    ' J38: a cash sale from the ARP menu, as the menu opens frmSales, is saved with its line, marks the registered
+    ' A cash sale from the ARP menu, as the menu opens frmSales, is saved with its line, marks the registered
     ' customer, and posts the till against the sales account.
     <Fact>
     Public Sub ACashSalePostsTheTillAgainstTheSalesAccount()
@@ -258,7 +258,7 @@ Public Class ARPTests
             End Sub)
     End Sub
 
-    ' J38, J39: an invoice charges the customer and receivables; a receipt for part of it leaves it open, the
+    ' An invoice charges the customer and receivables; a receipt for part of it leaves it open, the
     ' receipt of the rest marks it paid and it is no longer offered.
     <Fact>
     Public Sub AReceiptMarksTheInvoiceItPaysInFull()
@@ -305,10 +305,10 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J40 debit and credit notes.
+    ' Debit and credit notes.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J40: a debit note charges the customer and credits its lines' accounts against receivables; a credit note
+    ' A debit note charges the customer and credits its lines' accounts against receivables; a credit note
     ' does the reverse.
     <Fact>
     Public Sub DebitAndCreditNotesPostToTheCustomerAndTheLedger()
@@ -336,12 +336,12 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J41, J42 mobile money.
+    ' Mobile money.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J41: charge bands are set, a transfer takes its band's charge; a save refused for a bad phone number leaves
+    ' Charge bands are set, a transfer takes its band's charge; a save refused for a bad phone number leaves
     ' nothing behind, and the corrected transfer is stored and posted (till debited, mobile money account and
-    ' income credited). J42: the report lists it for all users and for the user who made it.
+    ' income credited). The report lists it for all users and for the user who made it.
     <Fact>
     Public Sub AMobileMoneyTransferTakesItsChargeAndIsReported()
         Run(Sub()
@@ -383,10 +383,10 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J43 supplier invoices, J44 vendors.
+    ' Supplier invoices, vendors.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J44: a vendor is added on the number offered, listed, and the next number offered.
+    ' A vendor is added on the number offered, listed, and the next number offered.
     <Fact>
     Public Sub VendorIsAddedAndListed()
         Run(Sub()
@@ -403,7 +403,7 @@ Public Class ARPTests
             End Sub)
     End Sub
 
-    ' J43: a supplier invoice refused (its total differs from its lines) leaves nothing behind; corrected, it is
+    ' A supplier invoice refused (its total differs from its lines) leaves nothing behind; corrected, it is
     ' stored, credits the vendor and posts its lines against the credit account; the vendor then shows the
     ' balance and cannot be deleted.
     <Fact>
@@ -456,10 +456,10 @@ Public Class ARPTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J45 price list.
+    ' Price list.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J45: the price list finds items by search text; Update writes only the prices changed, and the item offers
+    ' The price list finds items by search text; Update writes only the prices changed, and the item offers
     ' the new price on the next sale.
     <Fact>
     Public Sub ThePriceListUpdatesTheChangedPrices()
@@ -484,7 +484,7 @@ Public Class ARPTests
             End Sub)
     End Sub
 
-    ' J36, J37: a statement from the start of the year opens on the opening balance alone; the year's first day's
+    ' A statement from the start of the year opens on the opening balance alone; the year's first day's
     ' invoice is listed once, in the period.
     <Fact>
     Public Sub AStatementFromTheYearStartCountsItsFirstDayOnce()

@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Jobs J08 to J22: system administration through frmParent's icons and the System Admin menu (see ProgramFixture).
+' System administration through frmParent's icons and the System Admin menu (see ProgramFixture).
 <Collection("Program")>
 Public Class AdminTests
 
@@ -45,7 +45,7 @@ Public Class AdminTests
                 Stmt("insert into StockTransactions values('01',?,'OB1','main','Opening Balance','ITM1',10,?,1,1,0,'D',2)", CStr(Y), "01/Jan/" & Y))
     End Sub
 
-    ' J08: the old password must match; the new one is stored encoded and is the one the next login takes.
+    ' The old password must match; the new one is stored encoded and is the one the next login takes.
     <Fact>
     Public Sub PasswordChangeNeedsTheOldPassword()
         Run(Sub()
@@ -75,7 +75,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J14: a user's type and ticked permissions are saved, shown again, and govern his next login: a menu item whose
+    ' A user's type and ticked permissions are saved, shown again, and govern his next login: a menu item whose
     ' flag he lacks is refused. The demo licence's single user stays in force.
     <Fact>
     Public Sub UserPermissionsAreSavedReloadedAndApplied()
@@ -136,7 +136,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J12: Ctrl+R copies the business database back from the folder the user picks; only a local database is restored.
+    ' Ctrl+R copies the business database back from the folder the user picks; only a local database is restored.
     <Fact>
     Public Sub CtrlRRestoresTheLocalDatabaseFromAFolder()
         Run(Sub()
@@ -162,7 +162,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J13: Ctrl+D edits the data source in DBSettings (the password stored encoded); Remote needs SQL Server and
+    ' Ctrl+D edits the data source in DBSettings (the password stored encoded); Remote needs SQL Server and
     ' Network a location.
     <Fact>
     Public Sub CtrlDSavesTheDataSource()
@@ -188,7 +188,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J15: the base currency is picked from the currencies and written to SystemParameters, with an audit entry.
+    ' The base currency is picked from the currencies and written to SystemParameters, with an audit entry.
     <Fact>
     Public Sub BaseCurrencyIsSaved()
         Run(Sub()
@@ -208,7 +208,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J16, J17: with Stock Issue set to need authorisation, a stock issue waits in StockIssue2 without posting; the
+    ' With Stock Issue set to need authorisation, a stock issue waits in StockIssue2 without posting; the
     ' authoriser ticks it and it moves to StockIssue, signed by him, and posts its stock line.
     <Fact>
     Public Sub AuthorisingAPendingStockIssueMovesItLive()
@@ -256,7 +256,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J18: the audit trail lists the day's entries and narrows them by memo; a reversed range is refused.
+    ' The audit trail lists the day's entries and narrows them by memo; a reversed range is refused.
     <Fact>
     Public Sub AuditTrailSearchesByDateAndMemo()
         Run(Sub()
@@ -284,7 +284,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J19: an entry is added, listed, modified and deleted; its code is unique (Jet compares without case), the demo
+    ' An entry is added, listed, modified and deleted; its code is unique (Jet compares without case), the demo
     ' plan keeps one currency and one store, and the base currency stays.
     <Fact>
     Public Sub EntriesDefinitionAddsEntriesWithinTheRules()
@@ -333,7 +333,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J19 from a list: "New" in the stock item's group list adds the group in the entries window, and the list selects it.
+    ' From a list: "New" in the stock item's group list adds the group in the entries window, and the list selects it.
     <Fact>
     Public Sub NewInAListAddsTheEntryAndSelectsIt()
         Run(Sub()
@@ -355,7 +355,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J20: module parameters are edited in the grid, saved and shown again; a numeric parameter refuses text.
+    ' Module parameters are edited in the grid, saved and shown again; a numeric parameter refuses text.
     <Fact>
     Public Sub SystemParametersAreSavedAndShownAgain()
         Run(Sub()
@@ -384,7 +384,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J21: the sync credentials are saved (committed) as the single settings row and shown again.
+    ' The sync credentials are saved (committed) as the single settings row and shown again.
     <Fact>
     Public Sub SyncSetupIsSavedAndShownAgain()
         Run(Sub()
@@ -409,7 +409,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J10: a company without periods is sent to period definition from a module icon; the default 12 months, edited
+    ' A company without periods is sent to period definition from a module icon; the default 12 months, edited
     ' in the grid, become the accounting year.
     <Fact>
     Public Sub PeriodsAreDefinedWhenAModuleFindsNone()
@@ -454,7 +454,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J22: the year-end wizard defines next year's periods from this year's and carries each item's closing balance
+    ' The year-end wizard defines next year's periods from this year's and carries each item's closing balance
     ' per store; run again, it keeps the periods and replaces the balances.
     <Fact>
     Public Sub NewYearWizardPreparesTheNextYear()
@@ -485,7 +485,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J09: the year label changes the working year to one of the defined years; an earlier year takes the
+    ' The year label changes the working year to one of the defined years; an earlier year takes the
     ' previous-year restrictions, and each change is audited.
     <Fact>
     Public Sub AccountYearChangeLoadsTheYearAndItsRestrictions()
@@ -521,7 +521,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J11: the chosen theme is kept in DBSettings and paints the windows.
+    ' The chosen theme is kept in DBSettings and paints the windows.
     <Fact>
     Public Sub ThemeIsSavedAndApplied()
         Run(Sub()
@@ -538,7 +538,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J16, J17 for an invoice: with Invoice set to need authorisation, an invoice from the ARP menu's sales window
+    ' For an invoice: with Invoice set to need authorisation, an invoice from the ARP menu's sales window
     ' waits in Invoices2 without posting; authorised, it moves to Invoices and posts receivables (ARP parameter)
     ' against the sales account (POS parameter POSSalesGLAccount).
     <Fact>
@@ -606,7 +606,7 @@ Public Class AdminTests
             End Sub)
     End Sub
 
-    ' J20 with an account list: the account chosen is saved as its code, whatever its name holds, and shown again.
+    ' With an account list: the account chosen is saved as its code, whatever its name holds, and shown again.
     <Fact>
     Public Sub AccountParameterIsSavedAsTheAccountCode()
         Run(Sub()

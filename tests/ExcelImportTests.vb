@@ -60,7 +60,7 @@ Public Class ExcelImportTests
                                 End Sub
     End Sub
 
-    ' J46 (Excel load): two items in a workbook go into StockItems under the company, with one audit row; the
+    ' Excel load: two items in a workbook go into StockItems under the company, with one audit row; the
     ' file name and preview are shown and the window closes with the count.
     <Fact>
     Public Sub StockItemsAreLoadedFromAnExcelWorkbook()
@@ -94,7 +94,7 @@ Public Class ExcelImportTests
             End Sub)
     End Sub
 
-    ' J46 (Excel load): the demo plan's limit of 25 stock items holds for a workbook too: 26 items are refused, none loaded.
+    ' Excel load: the demo plan's limit of 25 stock items holds for a workbook too: 26 items are refused, none loaded.
     <Fact>
     Public Sub ExcelLoadKeepsTheDemoLimitOfStockItems()
         Run(Sub()

@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Jobs J80 to J93: fixed assets (frmFAMenu) and payroll (frmPAYROLLMenu) through the program's own windows,
+' Fixed assets (frmFAMenu) and payroll (frmPAYROLLMenu) through the program's own windows,
 ' logged in as Admin (see ProgramFixture). Rows of other areas (GL accounts, banks, parameters, entries) are
 ' written straight to the database.
 <Collection("Program")>
@@ -36,7 +36,7 @@ Public Class FAPayrollTests
 
     ''' <summary>
     ''' Logged in, with the GL accounts, the bank and the FA depreciation account, whose settings are read as
-    ''' frmParent's timer reads them after login; the timer itself is stopped, so that only J84's test runs it.
+    ''' frmParent's timer reads them after login; the timer itself is stopped, so that only the monthly posting's test runs it.
     ''' </summary>
     Private Shared Sub Ready()
         LoggedIn()
@@ -131,7 +131,7 @@ Public Class FAPayrollTests
     ' Fixed assets
     '---------------------------------------------------------------------------------------------------------
 
-    ' J80: asset classes are added (a depreciable one and one that is not), changed, listed and deleted.
+    ' Asset classes are added (a depreciable one and one that is not), changed, listed and deleted.
     <Fact>
     Public Sub AssetClassesAreAddedChangedListedAndDeleted()
         Run(Sub()
@@ -162,7 +162,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J81 and the straight-line rule: an asset bought on 15 January for 3,600 in a 36-month class is registered with
+    ' The straight-line rule: an asset bought on 15 January for 3,600 in a 36-month class is registered with
     ' its ledgers and purchase line, and written off by 100 a month from the month after purchase, over 36 months.
     <Fact>
     Public Sub AnAssetIsRegisteredWithItsStraightLineSchedule()
@@ -208,7 +208,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J82: a component adds its cost to the asset (FATransactions 'Components') and its own schedule over the class
+    ' A component adds its cost to the asset (FATransactions 'Components') and its own schedule over the class
     ' life; the asset then shows it in its net book value and cannot be deleted while the component stands.
     <Fact>
     Public Sub AComponentAddsToTheAssetAndItsSchedule()
@@ -242,7 +242,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J83: the schedule report has one row per asset and year, with each month's depreciation (an asset's component
+    ' The schedule report has one row per asset and year, with each month's depreciation (an asset's component
     ' added in) and the year's total.
     <Fact>
     Public Sub TheDepreciationScheduleShowsEachAssetsMonths()
@@ -271,7 +271,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J84: after login frmParent's timer posts, in the background, every month due since the last posting: one
+    ' After login frmParent's timer posts, in the background, every month due since the last posting: one
     ' FATransactions line per asset and month (its component's share added in) and the GL pair, debit the
     ' depreciation account and credit the asset's accumulated depreciation; a month is never posted twice.
     <Fact>
@@ -380,7 +380,7 @@ Public Class FAPayrollTests
         Next
     End Sub
 
-    ' J93: opening the payroll menu on a database without the payroll tables creates them.
+    ' Opening the payroll menu on a database without the payroll tables creates them.
     <Fact>
     Public Sub OpeningPayrollCreatesItsMissingTables()
         Run(Sub()
@@ -394,7 +394,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J87: a pay item is added with its type and GL account, changed, and kept while processed pay uses it.
+    ' A pay item is added with its type and GL account, changed, and kept while processed pay uses it.
     <Fact>
     Public Sub PayItemsAreAddedChangedAndKeptWhileUsed()
         Run(Sub()
@@ -423,7 +423,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J88: a salary level holds its pay items with their annual amounts, numbered in order.
+    ' A salary level holds its pay items with their annual amounts, numbered in order.
     <Fact>
     Public Sub SalaryLevelsHoldTheirPayItems()
         Run(Sub()
@@ -446,7 +446,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J86: a staff member is added with his own pay items and photo, called up again, and cannot be deleted once
+    ' A staff member is added with his own pay items and photo, called up again, and cannot be deleted once
     ' pay has been processed for him.
     <Fact>
     Public Sub StaffAreAddedWithPayItemsAndPhoto()
@@ -494,7 +494,7 @@ Public Class FAPayrollTests
         End Function
     End Class
 
-    ' J89: a month's payments and deductions are saved under one number for the month of their date; once
+    ' A month's payments and deductions are saved under one number for the month of their date; once
     ' January is processed they cannot be deleted until the processing is reversed.
     <Fact>
     Public Sub MonthlyPaymentsAreSavedAndHeldByProcessing()
@@ -527,7 +527,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J90 and the pay rule: a month's pay is the salary level's items (or the staff member's own) at a twelfth of
+    ' The pay rule: a month's pay is the salary level's items (or the staff member's own) at a twelfth of
     ' their annual amounts, plus the month's payments and deductions; staff appointed after the first of the month
     ' are left out. The GL gets each item's total (payments debited, deductions credited) and the net pay credited
     ' to the bank. Processing the month again replaces it; reversing it leaves no transactions.
@@ -557,7 +557,7 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
-    ' J91: the pay sheet of January lists each paid staff member of a department, his earnings beside his deductions,
+    ' The pay sheet of January lists each paid staff member of a department, his earnings beside his deductions,
     ' with his net pay; the pay slip does so for one staff member.
     <Fact>
     Public Sub ThePaySheetShowsEarningsDeductionsAndNetPay()

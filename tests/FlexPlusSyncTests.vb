@@ -27,7 +27,7 @@ Public Class FlexPlusSyncTests
         End Using
     End Function
 
-    ' J107: while the remote server named by SyncParameters can't be reached a tick leaves the queue as
+    ' While the remote server named by SyncParameters can't be reached a tick leaves the queue as
     ' it is; once it can, a tick replays the queued statements (plain and with an image) there, then
     ' empties the local queue.
     <Fact>

@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Jobs J23 to J35: the general ledger and banks, reached from the GL module menu as the Admin (see ProgramFixture),
+' The general ledger and banks, reached from the GL module menu as the Admin (see ProgramFixture),
 ' and the posting rules they rest on.
 <Collection("Program")>
 Public Class GLTests
@@ -102,10 +102,10 @@ Public Class GLTests
     Private Shared ReadOnly Month As String = " " & Now.Month
 
     '---------------------------------------------------------------------------------------------------------
-    ' J26 journal vouchers and the posting rules.
+    ' Journal vouchers and the posting rules.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J26: a JV whose debits and credits differ is refused and writes nothing; balanced, it is saved and posted.
+    ' A JV whose debits and credits differ is refused and writes nothing; balanced, it is saved and posted.
     <Fact>
     Public Sub JournalVoucherPostsOnlyWhenDebitsEqualCredits()
         Run(Sub()
@@ -154,7 +154,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J26 lookup, modify and delete: a voucher called up through the lookup and changed replaces its lines and postings;
+    ' Lookup, modify and delete: a voucher called up through the lookup and changed replaces its lines and postings;
     ' unchanged it is not saved again; deleted, its lines and postings go.
     <Fact>
     Public Sub ModifyingAJournalVoucherReplacesItsLines()
@@ -194,10 +194,10 @@ Public Class GLTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J23 to J25: accounts, heads, opening balances.
+    ' Accounts, heads, opening balances.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J23: a head and its accounts are added; an account with GL transactions cannot be deleted, one without can.
+    ' A head and its accounts are added; an account with GL transactions cannot be deleted, one without can.
     <Fact>
     Public Sub GLAccountsAddsHeadsAndAccountsAndKeepsAccountsWithTransactions()
         Run(Sub()
@@ -242,7 +242,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J24: a head needs its summary account; a change of its group is carried to the accounts under it.
+    ' A head needs its summary account; a change of its group is carried to the accounts under it.
     <Fact>
     Public Sub AccountHeadsCarryTheirGroupToTheirAccounts()
         Run(Sub()
@@ -270,7 +270,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J25: opening balances must balance; they post at the year start in period 0 and a new update replaces them.
+    ' Opening balances must balance; they post at the year start in period 0 and a new update replaces them.
     <Fact>
     Public Sub OpeningBalancesMustBalanceAndReplaceTheOldOnes()
         Run(Sub()
@@ -299,10 +299,10 @@ Public Class GLTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J27 to J32: payments, lodgements, banks and cash accounts.
+    ' Payments, lodgements, banks and cash accounts.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J27: a bank payment debits its lines, credits the bank's GL account, writes the withdrawal and prints.
+    ' A bank payment debits its lines, credits the bank's GL account, writes the withdrawal and prints.
     <Fact>
     Public Sub PaymentVoucherPostsAndPrints()
         Run(Sub()
@@ -335,7 +335,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J28: a lodgement debits the receiving bank, credits the cash account, writes the deposit; the lookup calls it up.
+    ' A lodgement debits the receiving bank, credits the cash account, writes the deposit; the lookup calls it up.
     <Fact>
     Public Sub CashLodgementPostsToTheBankAndIsFoundByTheLookup()
         Run(Sub()
@@ -367,7 +367,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J29: a bank needs all its fields; saved, it is found by the lookup with its GL account.
+    ' A bank needs all its fields; saved, it is found by the lookup with its GL account.
     <Fact>
     Public Sub BankManagementAddsABankTheLookupFinds()
         Run(Sub()
@@ -397,7 +397,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J29: the bank is saved with the GL account picked by its name in the (sorted) list.
+    ' The bank is saved with the GL account picked by its name in the (sorted) list.
     <Fact>
     Public Sub BankSavesTheGLAccountPickedInItsList()
         Run(Sub()
@@ -416,7 +416,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J30: a cash account is saved with its GL account and offered to payments in cash.
+    ' A cash account is saved with its GL account and offered to payments in cash.
     <Fact>
     Public Sub CashManagementAddsACashAccountPaymentsOffer()
         Run(Sub()
@@ -437,7 +437,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J31: ticked lines are saved as reconciled, the others as not; the statement lists what is not reconciled.
+    ' Ticked lines are saved as reconciled, the others as not; the statement lists what is not reconciled.
     <Fact>
     Public Sub BankReconciliationMarksTheTickedLines()
         Run(Sub()
@@ -462,7 +462,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J32: the bank's GL lines with their cheque numbers and running balance from the opening balance, and the
+    ' The bank's GL lines with their cheque numbers and running balance from the opening balance, and the
     ' bank balances list.
     <Fact>
     Public Sub BankTransactionsAndBalancesShowTheRunningBalance()
@@ -486,10 +486,10 @@ Public Class GLTests
     End Sub
 
     '---------------------------------------------------------------------------------------------------------
-    ' J33 to J35: enquiries and reports.
+    ' Enquiries and reports.
     '---------------------------------------------------------------------------------------------------------
 
-    ' J33: an account's period summary from the accounts screen, and its transactions from there.
+    ' An account's period summary from the accounts screen, and its transactions from there.
     <Fact>
     Public Sub PeriodSummaryDrillsIntoTheTransactions()
         Run(Sub()
@@ -521,7 +521,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J34: the GL report gives each account its opening balance and running balance; a later start date carries
+    ' The GL report gives each account its opening balance and running balance; a later start date carries
     ' the earlier lines into the opening balance.
     <Fact>
     Public Sub GLReportRunsTheBalanceFromTheOpeningBalance()
@@ -545,7 +545,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J35: the trial balance's totals are equal; profit and loss and the balance sheet agree with it; the
+    ' The trial balance's totals are equal; profit and loss and the balance sheet agree with it; the
     ' statement prints.
     <Fact>
     Public Sub FinancialStatementsBalance()
@@ -574,7 +574,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J27 with payment authorisation on: a pending payment whose bank has gone is refused when authorised; the run
+    ' With payment authorisation on: a pending payment whose bank has gone is refused when authorised; the run
     ' stops there, reports no success and leaves the voucher pending and unposted.
     <Fact>
     Public Sub AuthorisingAPaymentWithoutItsBankIsRefused()
@@ -612,7 +612,7 @@ Public Class GLTests
             End Sub)
     End Sub
 
-    ' J32: a bank with no entries in the period empties the grid the previous bank filled, and there is nothing to print.
+    ' A bank with no entries in the period empties the grid the previous bank filled, and there is nothing to print.
     <Fact>
     Public Sub BankTransactionsOfABankWithNoEntriesClearTheGrid()
         Run(Sub()

@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Voucher grids under Mono (FormDesign.GridBehaviour): the journal voucher's grid (J26) driven as the screen drives
+' Voucher grids under Mono (FormDesign.GridBehaviour): the journal voucher's grid driven as the screen drives
 ' it: the current cell set, the cell edited through its editing control, then another row made current.
 <Collection("Program")>
 Public Class GridTests
@@ -54,7 +54,7 @@ Public Class GridTests
         Application.DoEvents()
     End Sub
 
-    ' 1. Leaving a row raises RowValidating: the voucher's totals follow a changed line.
+    ' Leaving a row raises RowValidating: the voucher's totals follow a changed line.
     <Fact>
     Public Sub LeavingAChangedRowUpdatesTheTotals()
         Run(Sub()
@@ -68,7 +68,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 2. A drop-down cell keeps the code of the account picked, and shows its name.
+    ' A drop-down cell keeps the code of the account picked, and shows its name.
     <Fact>
     Public Sub ADropDownCellKeepsTheAccountCode()
         Run(Sub()
@@ -82,7 +82,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 3. The first row, there before the column got its list in Load, offers the accounts too.
+    ' The first row, there before the column got its list in Load, offers the accounts too.
     <Fact>
     Public Sub TheFirstRowOffersTheAccounts()
         Run(Sub()
@@ -93,7 +93,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 4. Leaving a new line whose credit is still empty does not end the program (UserDeletedRow follows there).
+    ' Leaving a new line whose credit is still empty does not end the program (UserDeletedRow follows there).
     <Fact>
     Public Sub LeavingANewLineWithAnEmptyAmount()
         Run(Sub()
@@ -106,7 +106,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 5. After one line's drop-down was opened and left unpicked, "--New GL Account--" on the next line opens the
+    ' After one line's drop-down was opened and left unpicked, "--New GL Account--" on the next line opens the
     '    account entry, and the account added there is the one picked.
     <Fact>
     Public Sub ANewAccountFromTheNextLine()
@@ -128,7 +128,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 6. On the full sales form (J38), an item picked on the new line after another line's drop-down was left unpicked
+    ' On the full sales form, an item picked on the new line after another line's drop-down was left unpicked
     '    asks its quantity and fills its line.
     <Fact>
     Public Sub AnItemPickedOnTheSalesFormFillsItsLine()
@@ -143,7 +143,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 6b. The Delete key on a sales line selected by its header asks first (J38): No keeps the line, Yes removes it
+    ' The Delete key on a sales line selected by its header asks first: No keeps the line, Yes removes it
     '     and the total follows.
     <Fact>
     Public Sub TheDeleteKeyAsksBeforeItRemovesALine()
@@ -169,7 +169,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 7. Going back up from the untouched new line raises no check on it.
+    ' Going back up from the untouched new line raises no check on it.
     <Fact>
     Public Sub GoingBackUpFromTheNewLine()
         Run(Sub()
@@ -184,7 +184,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 8. A line's drop-down opened and left unpicked keeps its account empty, not the one picked on the line before.
+    ' A line's drop-down opened and left unpicked keeps its account empty, not the one picked on the line before.
     <Fact>
     Public Sub AnUnpickedDropDownLeavesTheAccountEmpty()
         Run(Sub()
@@ -199,7 +199,7 @@ Public Class GridTests
             End Sub)
     End Sub
 
-    ' 9. On the stock issue (J51), "--New Stock Item--" picked on the next line, after line 1's drop-down was opened
+    ' On the stock issue, "--New Stock Item--" picked on the next line, after line 1's drop-down was opened
     '    and left unpicked, opens the stock item entry.
     <Fact>
     Public Sub ANewStockItemFromTheStockIssuesNextLine()

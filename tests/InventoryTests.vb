@@ -1,6 +1,6 @@
 Imports MultiPurpose
 
-' Jobs J46 to J58: the inventory module through frmInventoryMenu, as the Admin of a Demo company meets it.
+' The inventory module through frmInventoryMenu, as the Admin of a Demo company meets it.
 ' Quantities are stored in alternative units: A001 is sold in CARTONs of 12 PACKs, so 2 cartons 5 packs is 29.
 <Collection("Program")>
 Public Class InventoryTests
@@ -96,7 +96,7 @@ Public Class InventoryTests
         Raise(g, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))
     End Sub
 
-    ' J46: a new item is saved with its opening quantity as an 'Opening Balance' at the start of the year; the
+    ' A new item is saved with its opening quantity as an 'Opening Balance' at the start of the year; the
     ' lookup calls it up, a change saves as a modification, the stock card shows its balance, and an item with
     ' transactions cannot be deleted.
     <Fact>
@@ -126,7 +126,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J46 rules: an opening quantity of alternative units that makes a whole unit is refused, and the demo
+    ' Rules: an opening quantity of alternative units that makes a whole unit is refused, and the demo
     ' edition's limit of 25 stock items stops the 26th with the plan's message.
     <Fact>
     Public Sub StockItemRefusesABadOpeningQuantityAndTheItemPastTheDemoLimit()
@@ -147,7 +147,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J46: prices of many items change together (frmStockItemMultiple) and the export lists the items.
+    ' Prices of many items change together (frmStockItemMultiple) and the export lists the items.
     <Fact>
     Public Sub ManyItemsChangeTogetherAndTheExportListsThem()
         Run(Sub()
@@ -171,7 +171,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J47: barcode tags of one item, as many as asked, fill the two columns of the A4 layout row by row.
+    ' Barcode tags of one item, as many as asked, fill the two columns of the A4 layout row by row.
     <Fact>
     Public Sub BarcodeTagsFillTheColumnsOfTheLayout()
         Run(Sub()
@@ -188,7 +188,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J48: a stock take posts the difference from the balance so the balance equals the count (a shortage as
+    ' A stock take posts the difference from the balance so the balance equals the count (a shortage as
     ' C, a surplus as D); a changed count is posted again from the balance before it.
     <Fact>
     Public Sub StockTakeAdjustsTheBalancesToTheCount()
@@ -213,7 +213,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J49: the opening balances grid replaces the year's opening rows of every item and location; the single
+    ' The opening balances grid replaces the year's opening rows of every item and location; the single
     ' item tab replaces one.
     <Fact>
     Public Sub OpeningBalancesReplaceTheOpeningRows()
@@ -240,7 +240,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J50: a goods received note adds its quantity and value to the location; the lookup calls it up again and
+    ' A goods received note adds its quantity and value to the location; the lookup calls it up again and
     ' it prints.
     <Fact>
     Public Sub GoodsReceivedAddsToTheBalance()
@@ -265,7 +265,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J51 and the balance rule: an issue beyond the balance is refused and writes nothing; an issue within it
+    ' The balance rule: an issue beyond the balance is refused and writes nothing; an issue within it
     ' takes its quantity from the location.
     <Fact>
     Public Sub StockIssueTakesFromTheBalanceAndIsRefusedBeyondIt()
@@ -287,7 +287,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J52 and the balance rule: a transfer beyond the sending location's balance is refused; a transfer takes
+    ' The balance rule: a transfer beyond the sending location's balance is refused; a transfer takes
     ' from the sending location and adds to the receiving one.
     <Fact>
     Public Sub StockTransferMovesStockBetweenLocations()
@@ -313,7 +313,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J53: a delivery note delivers part of an invoice's lines from stock; the next note offers only the rest and
+    ' A delivery note delivers part of an invoice's lines from stock; the next note offers only the rest and
     ' refuses more.
     <Fact>
     Public Sub DeliveryNotesDeliverAnInvoiceInParts()
@@ -347,7 +347,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J54: the brand restriction of each user is saved and shown again.
+    ' The brand restriction of each user is saved and shown again.
     <Fact>
     Public Sub BrandRestrictionIsSavedPerUser()
         Run(Sub()
@@ -365,7 +365,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J54: the brand restriction of the user who logs in narrows the stock items that the windows offer to that brand.
+    ' The brand restriction of the user who logs in narrows the stock items that the windows offer to that brand.
     <Fact>
     Public Sub BrandRestrictionNarrowsTheItemsAtLogin()
         Run(Sub()
@@ -384,7 +384,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J55: the level reports list the items of a location whose balance is past the level (in whole units).
+    ' The level reports list the items of a location whose balance is past the level (in whole units).
     <Fact>
     Public Sub LevelReportsListTheItemsPastTheirLevels()
         Run(Sub()
@@ -404,7 +404,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J56: the balance, valuation (at cost: whole units and the rest) and statement reports of a location.
+    ' The balance, valuation (at cost: whole units and the rest) and statement reports of a location.
     <Fact>
     Public Sub BalanceValuationAndStatementReports()
         Run(Sub()
@@ -427,7 +427,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J57: the grid of balances by location, with the total of each item, for all items or those chosen.
+    ' The grid of balances by location, with the total of each item, for all items or those chosen.
     <Fact>
     Public Sub BalancesByLocationGrid()
         Run(Sub()
@@ -449,7 +449,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J58: after login the main window's timer checks the stock in the background and warns in the tray of an
+    ' After login the main window's timer checks the stock in the background and warns in the tray of an
     ' item at or below its reorder level.
     <Fact>
     Public Sub BackgroundCheckWarnsOfAnItemBelowItsReorderLevel()
@@ -465,7 +465,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J52: a saved transfer called up again is changed: the quantity of a line that took the whole balance is
+    ' A saved transfer called up again is changed: the quantity of a line that took the whole balance is
     ' lowered and a line is added; the sending location gets back what the old lines took before the check.
     <Fact>
     Public Sub StockTransferIsModifiedWithALowerQuantityAndANewLine()
@@ -488,7 +488,7 @@ Public Class InventoryTests
             End Sub)
     End Sub
 
-    ' J51 in MODIFY: a voucher's old lines of an item all count back into the balance, so saving a change to an
+    ' In MODIFY: a voucher's old lines of an item all count back into the balance, so saving a change to an
     ' issue that took the whole balance in two lines of the same item goes through.
     <Fact>
     Public Sub ModifiedStockIssueCountsEveryOldLineOfAnItem()

@@ -4,11 +4,11 @@ Imports System.Net.Sockets
 Imports System.Data.SqlClient
 Imports MultiPurpose
 
-' Issue 12: MultiPurpose with the MSSQL database type, against the SQL Server stand-in (stubs/SqlServer).
+' MultiPurpose with the MSSQL database type, against the SQL Server stand-in (stubs/SqlServer).
 <Collection("Program")>
 Public Class MSSQLTests
 
-    ' J03/J05 with MSSQL: first use creates the catalog DBFlexOPeration on the server and seeds it there, the
+    ' With MSSQL: first use creates the catalog DBFlexOPeration on the server and seeds it there, the
     ' Demo activation follows, and the Admin's login reaches the modules through SqlClient.
     <Fact>
     Public Sub FirstUseWithMSSQLCreatesTheCatalogAndLogsIn()

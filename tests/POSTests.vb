@@ -1,7 +1,7 @@
 Imports System.IO
 Imports MultiPurpose
 
-' Jobs J59 to J79: point of sale through frmPOSMenu as the program joins it (see ProgramFixture). Each test logs in
+' Point of sale through frmPOSMenu as the program joins it (see ProgramFixture). Each test logs in
 ' as Admin, records two stock items (Rice Bag 250.00 with a 10% line discount, barcode 222; Bath Soap 100.00,
 ' barcode 111), a registered customer, the payment modes Cash and Cash/Card, and opens the POS menu with the sales
 ' window that the POSSalesWindow parameter picks. Receipts go to the receipt printer stand-in, in the program folder.
@@ -96,7 +96,7 @@ Public Class POSTests
         Return f
     End Function
 
-    ' J59: the menu seeds the quick-sale defaults once, and its dashboard shows today's and this period's sales and the year's chart.
+    ' The menu seeds the quick-sale defaults once, and its dashboard shows today's and this period's sales and the year's chart.
     <Fact>
     Public Sub MenuSeedsQuickSaleDefaultsOnceAndShowsTheSales()
         Run(Sub()
@@ -123,7 +123,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J60, J64 (Classic): a sale of two items, found by search and by barcode, is saved with its line discount,
+    ' Classic: a sale of two items, found by search and by barcode, is saved with its line discount,
     ' posted to sales and stock, and its receipt printed on the receipt printer; the window moves to the next number.
     <Fact>
     Public Sub ClassicWindowSavesPostsAndPrintsASale()
@@ -146,7 +146,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J60 (Touch Screen): an item picked from its subgroup's list with a quantity, another scanned; sold and printed.
+    ' Touch Screen: an item picked from its subgroup's list with a quantity, another scanned; sold and printed.
     <Fact>
     Public Sub TouchScreenWindowSellsFromTheItemListAndByBarcode()
         Run(Sub()
@@ -173,7 +173,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J60 (Custom 1): a sale to a registered customer is saved without moving stock, whose delivery the delivery
+    ' Custom 1: a sale to a registered customer is saved without moving stock, whose delivery the delivery
     ' note that opens next records; printing waits for that delivery note.
     <Fact>
     Public Sub Custom1WindowSellsToACustomerAndLeavesDeliveryToTheDeliveryNote()
@@ -205,7 +205,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J60 (Container Count): each line carries the containers (count and kind) the goods leave in; they are saved
+    ' Container Count: each line carries the containers (count and kind) the goods leave in; they are saved
     ' with the sale and printed on the receipt.
     <Fact>
     Public Sub ContainerWindowSavesTheContainersOfEachLine()
@@ -247,7 +247,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J61, J64: a credit invoice to a registered customer, part paid, debits the customer, records the payment as a
+    ' A credit invoice to a registered customer, part paid, debits the customer, records the payment as a
     ' receipt and opens frmSalesPrint with the invoice for printing.
     <Fact>
     Public Sub InvoiceDebitsTheCustomerRecordsThePaymentAndOpensForPrinting()
@@ -280,7 +280,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J62, J64: a proforma invoice for a walk-in customer is only a quotation: saved, previewed, neither posted nor stocked.
+    ' A proforma invoice for a walk-in customer is only a quotation: saved, previewed, neither posted nor stocked.
     <Fact>
     Public Sub ProformaInvoiceIsSavedAndPreviewedWithoutPosting()
         Run(Sub()
@@ -302,7 +302,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J63: a sales order is taken without posting; the sales window offers it, a sale made from it takes its lines
+    ' A sales order is taken without posting; the sales window offers it, a sale made from it takes its lines
     ' and uses it up, and a used-up order can no longer be changed.
     <Fact>
     Public Sub SalesOrderIsTakenSoldAndUsedUp()
@@ -337,7 +337,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J64: a saved sale called up again prints again on the receipt printer; an unsaved one does not print.
+    ' A saved sale called up again prints again on the receipt printer; an unsaved one does not print.
     <Fact>
     Public Sub SavedSaleReprintsOnTheReceiptPrinter()
         Run(Sub()
@@ -355,7 +355,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J65: a return against a sale takes back no more than was bought and puts the goods back in stock;
+    ' A return against a sale takes back no more than was bought and puts the goods back in stock;
     ' the lookup lists it.
     <Fact>
     Public Sub ReturnAgainstASaleRestocksNoMoreThanWasBought()
@@ -392,7 +392,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J66: an expense is saved with the next voucher number, listed with the total, called up again and printed as a voucher.
+    ' An expense is saved with the next voucher number, listed with the total, called up again and printed as a voucher.
     <Fact>
     Public Sub ExpenseIsSavedListedAndPrinted()
         Run(Sub()
@@ -419,7 +419,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J67: under the global loyalty rule a registered customer earns a share of the net sale in points, shown in the
+    ' Under the global loyalty rule a registered customer earns a share of the net sale in points, shown in the
     ' loyalty window and on the next sale; points cannot pay for more than the customer has.
     <Fact>
     Public Sub SalesEarnLoyaltyPointsThatCanOnlyPayUpToTheBalance()
@@ -449,7 +449,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J68, J60: a sale to a registered customer texts the customer through the SMS gateway, and so do messages to
+    ' A sale to a registered customer texts the customer through the SMS gateway, and so do messages to
     ' the ticked customers; while the gateway cannot be reached, the sale's message waits in SMSLog for later sending.
     <Fact>
     Public Sub SMSGoesThroughTheGatewayOrWaitsInTheLog()
@@ -493,7 +493,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J69: the SMS gateway account is saved for the company and shown again.
+    ' The SMS gateway account is saved for the company and shown again.
     <Fact>
     Public Sub SMSSettingsAreSavedAndShownAgain()
         Run(Sub()
@@ -510,7 +510,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J70: the receipt and invoice settings are saved, shown again and used: with printing on save disabled a sale
+    ' The receipt and invoice settings are saved, shown again and used: with printing on save disabled a sale
     ' prints nothing, and invoices preview in the chosen format.
     <Fact>
     Public Sub ReceiptPrinterSettingsAreSavedAndUsed()
@@ -544,7 +544,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J71: the quick-sale defaults and the display pole settings reach the sales window: it starts with the walk-in
+    ' The quick-sale defaults and the display pole settings reach the sales window: it starts with the walk-in
     ' name and description, and the pole shows the running total with its prefix.
     <Fact>
     Public Sub QuickDefaultsAndTheDisplayPoleReachTheSalesWindow()
@@ -595,7 +595,7 @@ Public Class POSTests
         Press(f.tbrSave)
     End Sub
 
-    ' J72: the sales report, summary, analysis and summary by dates show the day's sale (and the summary by dates the
+    ' The sales report, summary, analysis and summary by dates show the day's sale (and the summary by dates the
     ' day's expenses); the view of excluded sales leaves out an excluded voucher.
     <Fact>
     Public Sub SalesReportsShowTheDaysSales()
@@ -624,7 +624,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J73: the Admin ticks a goods received voucher to leave it out of the sales and VAT figures; the tick is kept.
+    ' The Admin ticks a goods received voucher to leave it out of the sales and VAT figures; the tick is kept.
     <Fact>
     Public Sub ExcludeSalesKeepsTheTickedGoodsReceivedVouchers()
         Run(Sub()
@@ -645,7 +645,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J74, J60: a sale posted to the GL debits the paying account and cost of sales and credits sales, VAT and
+    ' A sale posted to the GL debits the paying account and cost of sales and credits sales, VAT and
     ' inventory; reposting rebuilds the same lines once they are lost.
     <Fact>
     Public Sub RepostRebuildsTheLedgerLinesOfTheSales()
@@ -665,7 +665,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J74: reposting the sales leaves the invoices' ledger lines in place.
+    ' Reposting the sales leaves the invoices' ledger lines in place.
     <Fact>
     Public Sub RepostKeepsTheLedgerLinesOfTheInvoices()
         Run(Sub()
@@ -682,7 +682,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J75: the invoice report lists every invoice with its status; the outstanding list keeps only those not fully paid.
+    ' The invoice report lists every invoice with its status; the outstanding list keeps only those not fully paid.
     <Fact>
     Public Sub InvoiceReportAndOutstandingInvoices()
         Run(Sub()
@@ -700,7 +700,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J76: the customer list shows each customer with name, currency and phone.
+    ' The customer list shows each customer with name, currency and phone.
     <Fact>
     Public Sub CustomerListShowsEachCustomer()
         Run(Sub()
@@ -714,7 +714,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J77: the debtors payment report lists the day's payments by customers: an invoice's part payment and a receipt
+    ' The debtors payment report lists the day's payments by customers: an invoice's part payment and a receipt
     ' taken in the simple receipt window.
     <Fact>
     Public Sub DebtorsPaymentReportListsTheDaysPayments()
@@ -736,7 +736,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J78: the VAT report sets the VAT on the day's sales against the purchases, less the excluded goods received.
+    ' The VAT report sets the VAT on the day's sales against the purchases, less the excluded goods received.
     <Fact>
     Public Sub VATReportSetsSalesVATAgainstPurchases()
         Run(Sub()
@@ -756,7 +756,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J79: the debtors list shows what each customer owes; the undelivered sales list keeps the sales and invoices
+    ' The debtors list shows what each customer owes; the undelivered sales list keeps the sales and invoices
     ' whose goods did not leave on sale.
     <Fact>
     Public Sub DebtorsListAndUndeliveredSales()
@@ -840,7 +840,7 @@ Public Class POSTests
     End Sub
 
 
-    ' J106: the weight bridge's price list keeps a material's price and cost price for a customer rating (the only
+    ' The weight bridge's price list keeps a material's price and cost price for a customer rating (the only
     ' rating, shown first), and the weight bill charges a customer of that rating this price.
     <Fact>
     Public Sub WeightBridgePriceListPricesTheWeightBill()
@@ -905,7 +905,7 @@ Public Class POSTests
             End Sub)
     End Sub
 
-    ' J75: an invoice left unpaid past its due date stays on the outstanding list.
+    ' An invoice left unpaid past its due date stays on the outstanding list.
     <Fact>
     Public Sub AnOverdueInvoiceStaysOutstanding()
         Run(Sub()

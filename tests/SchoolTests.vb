@@ -1,7 +1,7 @@
 Imports Mono.Data.Sqlite
 Imports MultiPurpose
 
-' Jobs J94 to J101: the school module, reached from frmParent's PicSchool through frmSchoolMenu (see ProgramFixture).
+' The school module, reached from frmParent's PicSchool through frmSchoolMenu (see ProgramFixture).
 <Collection("Program")>
 Public Class SchoolTests
 
@@ -86,7 +86,7 @@ Public Class SchoolTests
         Watch.Start()
     End Sub
 
-    ' J94: the first opening of the school menu runs frmSchoolFirstUse; closing it unsaved closes the menu, saving it stores
+    ' The first opening of the school menu runs frmSchoolFirstUse; closing it unsaved closes the menu, saving it stores
     ' the session, the school parameters, the invoice settings and items and the 'School Module' mark, so it is not asked again.
     <Fact>
     Public Sub FirstUseConfiguresTheSchoolModuleOnce()
@@ -127,7 +127,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J96 then J95: a parent is saved with a coded password, then a student attached to that parent; the student's record
+    ' A parent is saved with a coded password, then a student attached to that parent; the student's record
     ' shows the parent, the registration stands in the student's activities and the number counters move on.
     <Fact>
     Public Sub ParentThenStudentAreSavedAndJoined()
@@ -161,7 +161,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J97: the scores of each subject are saved with the grade of CA + exam; each student's average over the subjects of the
+    ' The scores of each subject are saved with the grade of CA + exam; each student's average over the subjects of the
     ' term is kept in AverageScore. Only present students of the class are listed.
     <Fact>
     Public Sub ScoresAreGradedAndAveragedOverTheSubjects()
@@ -179,7 +179,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J97 rules: a class not linked to the user is refused; a CA above the obtainable mark stops the save; with marks
+    ' Rules: a class not linked to the user is refused; a CA above the obtainable mark stops the save; with marks
     ' obtainable other than 100 the average is scaled to 100.
     <Fact>
     Public Sub ScoresAreCheckedAndScaledToAHundred()
@@ -222,7 +222,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J97 from the school menu: Link Users to Classes ticks the classes of a user, who may then record their scores; they
+    ' From the school menu: Link Users to Classes ticks the classes of a user, who may then record their scores; they
     ' are graded by the grades that first use gives.
     <Fact>
     Public Sub LinkedClassIsScoredWithTheDefaultGrades()
@@ -242,7 +242,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J98 in the Greenland format chosen at first use, with a student who has no date of birth (as an Excel load leaves
+    ' In the Greenland format chosen at first use, with a student who has no date of birth (as an Excel load leaves
     ' him): the screen offers that format and its report cards come out.
     <Fact>
     Public Sub GreenlandResultsTakeAStudentWithoutBirthDate()
@@ -264,7 +264,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J98: generating the results ranks the class by average (equal averages share a place), then shows the report
+    ' Generating the results ranks the class by average (equal averages share a place), then shows the report
     ' cards: one heading per student and the subject lines with their grades, padded to the Standard format's 17 lines.
     <Fact>
     Public Sub ResultsRankTheClassAndFillTheReportCards()
@@ -291,7 +291,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J99: promotion moves the ticked students of the class to the next class and records it in their activities; the
+    ' Promotion moves the ticked students of the class to the next class and records it in their activities; the
     ' same class as next class is refused.
     <Fact>
     Public Sub PromotionMovesTheTickedStudentsToTheNextClass()
@@ -321,7 +321,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J100: graduating or stopping ticked students makes them past students with the reason and the session; "Others"
+    ' Graduating or stopping ticked students makes them past students with the reason and the session; "Others"
     ' needs a reason. Past students leave the class lists.
     <Fact>
     Public Sub GraduationMakesTheTickedStudentsPast()
@@ -354,7 +354,7 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
-    ' J101: invoices for the ticked students of a class from the school's invoice list: a heading and the items under the next
+    ' Invoices for the ticked students of a class from the school's invoice list: a heading and the items under the next
     ' invoice number, the student's debit, the ledger posting (receivables debited, each item's sales account credited) and
     ' the activity; a second run bills the next student under his own name. Printing shows the ticked students' invoices.
     <Fact>
@@ -401,7 +401,7 @@ Public Class SchoolTests
 
 End Class
 
-' Jobs J102 to J105: church members, remittance and the media library, reached from frmParent's PicChurch through frmChurchMenu.
+' Church members, remittance and the media library, reached from frmParent's PicChurch through frmChurchMenu.
 <Collection("Program")>
 Public Class ChurchTests
 
@@ -414,7 +414,7 @@ Public Class ChurchTests
         Click(Forms.frmParent.PicChurch)
     End Sub
 
-    ' J102: a member is saved with a group and a department and the member counter moves on; called up again, the member
+    ' A member is saved with a group and a department and the member counter moves on; called up again, the member
     ' shows the groups and a statement with a running balance, and cannot be deleted while he has transactions.
     <Fact>
     Public Sub MembersAreSavedWithGroupsAndShowTheirStatement()
@@ -448,7 +448,7 @@ Public Class ChurchTests
             End Sub)
     End Sub
 
-    ' J103: one remittance rate per offering type and branch type: above 100 is refused, a new rate replaces the old one
+    ' One remittance rate per offering type and branch type: above 100 is refused, a new rate replaces the old one
     ' and is shown again when the pair is picked.
     <Fact>
     Public Sub RemittanceSetupKeepsOneRatePerOfferingAndBranchType()
@@ -469,7 +469,7 @@ Public Class ChurchTests
             End Sub)
     End Sub
 
-    ' J104: a day's remittance is kept as a heading with the declared total and one line per offering type; the total must
+    ' A day's remittance is kept as a heading with the declared total and one line per offering type; the total must
     ' equal the lines, and saving the day again replaces its lines.
     <Fact>
     Public Sub RemittanceRecordsTheDaysOfferings()
@@ -491,7 +491,7 @@ Public Class ChurchTests
             End Sub)
     End Sub
 
-    ' J105: the media library pages the pictures of a chosen folder, 40 a page.
+    ' The media library pages the pictures of a chosen folder, 40 a page.
     <Fact>
     Public Sub MediaLibraryPagesThePicturesOfAFolder()
         Run(Sub()
@@ -529,7 +529,7 @@ Public Class ChurchTests
 
 End Class
 
-' Job J106: weight bills, reached from frmParent's PicWeightBridge through frmWeightBridgeMenu.
+' Weight bills, reached from frmParent's PicWeightBridge through frmWeightBridgeMenu.
 <Collection("Program")>
 Public Class WeightBridgeTests
 
@@ -585,7 +585,7 @@ Public Class WeightBridgeTests
         F.dtpWBDate.Focus()
     End Sub
 
-    ' J106: a loading permit takes the vehicle's empty weight and the customer's price of the material; weighed, the bill's
+    ' A loading permit takes the vehicle's empty weight and the customer's price of the material; weighed, the bill's
     ' net weight is loaded minus empty, its amount the net tonnes times the price, and the customer's discount (his rate
     ' of the amount) is recorded; the sale and the delivery are posted and the bill is shown for printing.
     <Fact>
@@ -612,7 +612,7 @@ Public Class WeightBridgeTests
             End Sub)
     End Sub
 
-    ' J106 rules: an unknown vehicle is registered with its weight on the spot; a customer without enough paid in is
+    ' Rules: an unknown vehicle is registered with its weight on the spot; a customer without enough paid in is
     ' refused unless the user authorises the debit.
     <Fact>
     Public Sub WeightBillNeedsCreditOrAuthorisation()

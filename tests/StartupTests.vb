@@ -4,11 +4,11 @@ Imports MultiPurpose
 Public Class ProgramCollection
 End Class
 
-' Jobs J03 to J06: MultiPurpose's start-up through its own windows (see ProgramFixture).
+' MultiPurpose's start-up through its own windows (see ProgramFixture).
 <Collection("Program")>
 Public Class StartupTests
 
-    ' J03: first use with Access and Local creates the databases and seeds the settings, the Admin user, the
+    ' First use with Access and Local creates the databases and seeds the settings, the Admin user, the
     ' currency, the main store, the parameters and the periods of the year.
     <Fact>
     Public Sub FirstUseCreatesAndSeedsTheDatabases()
@@ -34,7 +34,7 @@ Public Class StartupTests
             End Sub)
     End Sub
 
-    ' J04: the Demo activation compiles MPdll.dll, whose company, modules and demo limits LOADDLL reads.
+    ' The Demo activation compiles MPdll.dll, whose company, modules and demo limits LOADDLL reads.
     <Fact>
     Public Sub DemoActivationMakesTheLicenceLoaddllReads()
         Run(Sub()
@@ -52,7 +52,7 @@ Public Class StartupTests
             End Sub)
     End Sub
 
-    ' J05: the Admin's login opens the main window for the company's year and currency, with the modules.
+    ' The Admin's login opens the main window for the company's year and currency, with the modules.
     <Fact>
     Public Sub LoginAsAdminOpensTheModules()
         Run(Sub()
@@ -72,7 +72,7 @@ Public Class StartupTests
             End Sub)
     End Sub
 
-    ' J05: a wrong or empty password is refused with the program's message; the login window stays.
+    ' A wrong or empty password is refused with the program's message; the login window stays.
     <Fact>
     Public Sub LoginRefusesAWrongOrEmptyPassword()
         Run(Sub()
@@ -88,7 +88,7 @@ Public Class StartupTests
             End Sub)
     End Sub
 
-    ' J06: log out asks first; Yes closes the user's windows, clears the permissions and shows the login again,
+    ' Log out asks first; Yes closes the user's windows, clears the permissions and shows the login again,
     ' where the next login works.
     <Fact>
     Public Sub LogoutReturnsToTheLogin()
