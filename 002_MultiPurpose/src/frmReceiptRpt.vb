@@ -22,4 +22,13 @@ Public Class frmReceiptRpt
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmReceiptRpt_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
