@@ -20,4 +20,13 @@ Public Class frmPaymentPrint
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub frmPaymentPrint_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
