@@ -15,4 +15,13 @@ Public Class frmAssetClassListRpt
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Private Sub put_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
