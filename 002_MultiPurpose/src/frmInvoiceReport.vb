@@ -85,4 +85,13 @@ Public Class frmInvoiceReport
         CrystalReportViewer1.ReportSource = crpt
         CrystalReportViewer1.Refresh()
     End Sub
+
+    Private Sub frmInvoiceReport_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
 End Class
