@@ -6,10 +6,11 @@ Public Class frmDeliveryNotePrint
 
     Private Sub frmDeliveryNotePrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            crpt = New DeliveryNoteCR
-            ' Only the exact text "Format 2" switches layouts; anything else keeps the first.
+            ' Only the exact text "Format 2" switches layouts; anything else gets the first.
             If frmDeliveryNote.DeliveryNoteFormat = "Format 2" Then
                 crpt = New DeliveryNoteCR2
+            Else
+                crpt = New DeliveryNoteCR
             End If
 
             ' Uses data already loaded on the delivery note screen.
@@ -18,6 +19,15 @@ Public Class frmDeliveryNotePrint
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub frmDeliveryNotePrint_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
     End Sub
 
 End Class
