@@ -1062,6 +1062,7 @@ Line4:
                 dr2("MatName4") = Materials
 
             End If
+            Dim OldRpt As Object = crpt
             If ReportSource = "Sales Summary By Dates" Then
                 dr2 = ds2.Tables("SalesSumByDatesHead").Rows.Add()
                 dr2("CoyName") = frmParent.CoyName
@@ -1172,10 +1173,8 @@ Line4:
             If ReportSource = "MATERIAL ANALAYSIS" Then
                 crpt = New SalesMaterialAnalysisCR
             End If
-            If ReportSource = "Sales Summary" Then
-                crpt = New SalesSummaryCR
-            End If
 
+            If OldRpt IsNot Nothing AndAlso OldRpt IsNot crpt Then OldRpt.Close() : OldRpt.Dispose()
             ' Binding happens after all tables are filled, so the viewer sees the complete data.
             crpt.SetDataSource(ds2)
             CrystalReportViewer1.ReportSource = crpt
