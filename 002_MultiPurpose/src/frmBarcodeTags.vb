@@ -12,6 +12,15 @@ Public Class frmBarcodeTags
     Public StockItemDT As DataTable
     Public Image() As Byte
 
+    Private Sub frmBarcodeTags_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
+
     Private Sub frmBarcodeTags_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             FormDesign.formProperties(Me)
