@@ -16,6 +16,15 @@ Public Class frmStockBalances
         Return CStr(value).Replace("'", "''")
     End Function
 
+    Private Sub frmStockBalances_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If crpt IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            crpt.Close()
+            crpt.Dispose()
+            crpt = Nothing
+        End If
+    End Sub
+
     Private Sub frmStockBalances_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Any ProgramSource other than these two values gives the plain balance report.
