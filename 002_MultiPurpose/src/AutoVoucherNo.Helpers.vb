@@ -359,4 +359,19 @@ Partial Public Class AutoVoucherNo
         Return Regex.IsMatch(EmailAddress & "", "^[^@\s]+@[^@\s]+\.[^@\s]+$")
     End Function
 
+    ''' <summary>
+    ''' Text typed into a search, made safe inside a DataTable LIKE pattern in single quotes: the
+    ''' wildcards * and % and the brackets stand for themselves, and a quote is doubled.
+    ''' </summary>
+    Public Shared Function EscapeLikeText(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            If ch = "*"c OrElse ch = "%"c OrElse ch = "["c OrElse ch = "]"c Then
+                sb.Append("[").Append(ch).Append("]")
+            Else
+                sb.Append(ch)
+            End If
+        Next
+        Return sb.ToString().Replace("'", "''")
+    End Function
 End Class

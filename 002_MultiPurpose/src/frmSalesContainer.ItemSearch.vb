@@ -194,18 +194,6 @@ Partial Public Class frmSalesContainer
         If txtSearchItem.Text = "" Then txtSearchItem.Text = initText
     End Sub
 
-    Private Function EscapeLikeText(ByVal value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In value
-            If ch = "*"c OrElse ch = "%"c OrElse ch = "["c OrElse ch = "]"c Then
-                sb.Append("[").Append(ch).Append("]")
-            Else
-                sb.Append(ch)
-            End If
-        Next
-        Return sb.ToString().Replace("'", "''")
-    End Function
-
     Private Sub txtSearchItem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearchItem.TextChanged
     End Sub
 

@@ -126,18 +126,6 @@ Partial Public Class frmSalesCustom1
 
     End Sub
 
-    Private Function EscapeLikeText(ByVal value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In value
-            If ch = "*"c OrElse ch = "%"c OrElse ch = "["c OrElse ch = "]"c Then
-                sb.Append("[").Append(ch).Append("]")
-            Else
-                sb.Append(ch)
-            End If
-        Next
-        Return sb.ToString().Replace("'", "''")
-    End Function
-
     Private Sub txtSearchItem_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearchItem.KeyUp
         ' Empty text hides the result grid instead of listing every item.
         If txtSearchItem.Text = "" Then

@@ -207,7 +207,7 @@ Public Class frmStockBalancesGrid
         Try
             dgvStock.Rows.Clear()
             Dim PublicArr() As DataRow = Nothing
-            PublicArr = PublicStockDT.Select("(StockDesc LIKE '%" & EscapeLikeValue(txtSearchItem.Text) & "%')")
+            PublicArr = PublicStockDT.Select("(StockDesc LIKE '%" & EscapeLikeText(txtSearchItem.Text) & "%')")
             For j = 0 To PublicArr.GetUpperBound(0)
                 Dim ADR As Object = dgvStock.Rows.Add
                 dgvStock.Rows(ADR).Cells("SN").Value = PublicArr(j)("SN")
@@ -229,20 +229,6 @@ Public Class frmStockBalancesGrid
         End Try
     End Sub
 
-    Private Function EscapeLikeValue(ByVal value As String) As String
-        Dim sb As New System.Text.StringBuilder(value.Length)
-        For Each c As Char In value
-            Select Case c
-                Case "["c, "]"c, "%"c, "*"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
 End Class
 Public Class StockGeneric
     Public Property ItemCode As String
