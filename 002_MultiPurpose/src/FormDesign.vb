@@ -635,4 +635,15 @@ Public Class FormDesign
 
     End Sub
 
+    ''' <summary>
+    ''' Takes a report document off its viewer, closes and disposes it, and clears the reference, so
+    ''' that no report engine job is left behind when a new report replaces it or the form closes.
+    ''' </summary>
+    Public Shared Sub ReleaseReport(ByVal Viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByRef Report As Object)
+        If Report Is Nothing Then Exit Sub
+        Viewer.ReportSource = Nothing
+        Report.Close()
+        Report.Dispose()
+        Report = Nothing
+    End Sub
 End Class

@@ -13,12 +13,7 @@ Public Class frmBarcodeTags
     Public Image() As Byte
 
     Private Sub frmBarcodeTags_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub frmBarcodeTags_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -81,12 +81,7 @@ Public Class frmDebtorsPaymentReport
     End Sub
 
     Private Sub frmDebtorsPaymentReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
     Private Sub LoadPayments(ByVal RecordSource As Object)
         Dim SRec As DataRow = Nothing
@@ -143,10 +138,7 @@ Public Class frmDebtorsPaymentReport
                 SrialNo = SrialNo + 1
             Next
             'Send Report to Report Viewer
-            If crpt IsNot Nothing Then
-                crpt.Close()
-                crpt.Dispose()
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             crpt = New DebtorsPaymentRptCR
             ' A new report instance is bound on every load, so it shows only this run's rows.
             crpt.SetDataSource(DSDubtors)

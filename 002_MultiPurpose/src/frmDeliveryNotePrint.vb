@@ -22,12 +22,7 @@ Public Class frmDeliveryNotePrint
     End Sub
 
     Private Sub frmDeliveryNotePrint_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
 End Class

@@ -198,11 +198,7 @@ Public Class frmGLReport
                             End If
                         End If
                     Next
-                    If crpt IsNot Nothing Then
-                        CrystalReportViewer1.ReportSource = Nothing
-                        crpt.Close()
-                        crpt.Dispose()
-                    End If
+                    ReleaseReport(CrystalReportViewer1, crpt)
                     crpt = New GLReportCR
                     crpt.SetDataSource(ds2)
                     CrystalReportViewer1.ReportSource = crpt

@@ -15,12 +15,7 @@ Public Class frmGlAccountTransactionsRpt
     End Sub
 
     Private Sub frmGlAccountTransactionsRpt_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
 End Class

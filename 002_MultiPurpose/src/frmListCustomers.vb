@@ -18,12 +18,7 @@ Public Class frmListCustomers
     End Sub
 
     Private Sub frmListCustomers_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub LoadCustomers()

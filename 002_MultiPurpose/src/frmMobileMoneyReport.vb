@@ -57,12 +57,7 @@ Public Class frmMobileMoneyReport
     End Sub
 
     Private Sub frmMobileMoneyReport_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub btnDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplay.Click
@@ -128,11 +123,7 @@ Public Class frmMobileMoneyReport
             dr2("CoyName") = frmParent.CoyName
             dr2("OtherInfo") = rptInfo
 
-            If crpt IsNot Nothing Then
-                CrystalReportViewer1.ReportSource = Nothing
-                crpt.Close()
-                crpt.Dispose()
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             crpt = New MobMoneyReportCR
             crpt.SetDataSource(ds2)
             CrystalReportViewer1.ReportSource = crpt

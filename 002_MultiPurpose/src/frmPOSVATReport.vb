@@ -76,12 +76,7 @@ Public Class frmPOSVATReport
     End Sub
 
     Private Sub frmPOSVATReport_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub btnDisplay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisplay.Click
@@ -178,11 +173,7 @@ Public Class frmPOSVATReport
             ' This reads PurchaseVAT back from the row, so that column must be set first. The
             ' result is negative when sales VAT exceeds PurchaseVAT.
             dr2("TotalVATToBePaid") = dr2("PurchaseVAT") - dr2("SalesVATBalance")
-            If crpt IsNot Nothing Then
-                CrystalReportViewer1.ReportSource = Nothing
-                crpt.Close()
-                crpt.Dispose()
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             crpt = New POSVATReportCR
             crpt.SetDataSource(ds2)
             CrystalReportViewer1.ReportSource = crpt

@@ -214,11 +214,7 @@ Public Class frmPaySheet
                 ProgressBar1.Value = a
             Next
             ProgressBar1.Visible = False
-            If crpt IsNot Nothing Then
-                CrystalReportViewer1.ReportSource = Nothing
-                crpt.Close()
-                crpt.Dispose()
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             crpt = New PaySheetCR
             crpt.SetDataSource(PayNewDS)
             CrystalReportViewer1.ReportSource = crpt
@@ -231,11 +227,6 @@ Public Class frmPaySheet
         Me.Close()
     End Sub
     Private Sub frmPaySheet_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 End Class

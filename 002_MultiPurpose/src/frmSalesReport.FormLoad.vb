@@ -106,12 +106,7 @@ Partial Public Class frmSalesReport
     End Sub
 
     Private Sub frmSalesReport_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub cmbCustomerType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCustomerType.SelectedIndexChanged
@@ -232,11 +227,7 @@ Partial Public Class frmSalesReport
         Dim Head As DataTable = ds2.Tables.Add("CompanyName")
         Head.Columns.Add("CoyName") : Head.Columns.Add("OtherInfo")
         Head.Rows.Add(frmParent.CoyName, Var)
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
         crpt = New ReportDocument
         crpt.SetDataSource(ds2)
         CrystalReportViewer1.ReportSource = crpt

@@ -17,12 +17,7 @@ Public Class frmStockBalances
     End Function
 
     Private Sub frmStockBalances_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
     Private Sub frmStockBalances_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -304,12 +299,7 @@ Public Class frmStockBalances
 
             ' The report layout depends on the mode, the chosen format and the group-display
             ' option.
-            If crpt IsNot Nothing Then
-                CrystalReportViewer1.ReportSource = Nothing
-                crpt.Close()
-                crpt.Dispose()
-                crpt = Nothing
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             If ProgramSource = "Stock Statement" Then
                 If cmbFormat.SelectedItem = "Format 1" Then
                     crpt = New StockStatementCR()

@@ -35,11 +35,7 @@ Public Class frmStockItemLevels
     End Sub
 
     Private Sub frmStockItemLevels_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If crpt IsNot Nothing Then
-            CrystalReportViewer1.ReportSource = Nothing
-            crpt.Close() : crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 
 
@@ -149,10 +145,7 @@ Public Class frmStockItemLevels
             drTLabel("ReportHeading") = RepLabel
             drTLabel("LevelLabel") = LevelType
 
-            If crpt IsNot Nothing Then
-                CrystalReportViewer1.ReportSource = Nothing
-                crpt.Close() : crpt.Dispose()
-            End If
+            ReleaseReport(CrystalReportViewer1, crpt)
             crpt = New StockReportCR
             crpt.SetDataSource(dsTLabel)
             CrystalReportViewer1.ReportSource = crpt : CrystalReportViewer1.Refresh()

@@ -24,10 +24,6 @@ Public Class frmStudentResultRpt
 
     Private Sub frmStudentResultRpt_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         CrystalReportViewer1.ReportSource = Nothing
-        If crpt IsNot Nothing Then
-            crpt.Close()
-            crpt.Dispose()
-            crpt = Nothing
-        End If
+        ReleaseReport(CrystalReportViewer1, crpt)
     End Sub
 End Class
