@@ -11,9 +11,6 @@ Public Class FormDesign
         ' Needs at least eight images in frmParent.ImageList1 and an image at index 7 that is a
         ' Bitmap.
         Formname.Icon = System.Drawing.Icon.FromHandle(CType(frmParent.ImageList1.Images(7), Bitmap).GetHicon)
-        ' Formname_Paint reads its width and fill area from frmParent.PaintFormName, not from
-        ' sender, so this assignment must come before the handler below can paint. Whichever form
-        ' was passed in last sets the size used by every form hooked to the handler.
         frmParent.PaintFormName = Formname
         ' Each call adds another handler, so calling this twice for one form paints the gradient
         ' twice.
@@ -166,7 +163,7 @@ Public Class FormDesign
                 Forecolor = Color.Chocolate
         End Select
 
-        Dim Ww = frmParent.PaintFormName.Width
+        Dim Ww = sender.Width
         Dim g As Graphics = e.Graphics
         ' The gradient runs from the theme colour at the left edge to white at the full form
         ' width. It is measured on Width, not ClientSize, so the white end falls just past the
@@ -177,7 +174,7 @@ Public Class FormDesign
             New Point(Ww, 0), _
             Forecolor, _
             Color.White), _
-            frmParent.PaintFormName.ClientRectangle)
+            sender.ClientRectangle)
 
     End Sub
     Public Shared Sub ControlProperties(ByVal Formname As Object)
