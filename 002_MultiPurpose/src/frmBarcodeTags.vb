@@ -236,12 +236,12 @@ Public Class frmBarcodeTags
     End Sub
 
     Private Sub dgvNoOfTags_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvNoOfTags.DataError
-        ' A combo value that is not in the list is added to the column's Items, so the cell keeps
-        ' it instead of raising an error.
+        ' A combo value that is not in the list is added to an unbound column's Items, so the cell
+        ' keeps it instead of raising an error; for a bound column the error is only passed over.
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value1 As Object = Me.dgvNoOfTags.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(Me.dgvNoOfTags.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value1) Then
-                CType(Me.dgvNoOfTags.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value1)
+                If CType(Me.dgvNoOfTags.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(Me.dgvNoOfTags.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value1)
                 e.ThrowException = False
             End If
         Else

@@ -191,7 +191,7 @@ Public Class frmDeliveryNote
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = dgvDeliveryNote.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(dgvDeliveryNote.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                CType(dgvDeliveryNote.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(dgvDeliveryNote.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvDeliveryNote.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else

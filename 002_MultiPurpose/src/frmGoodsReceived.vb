@@ -51,13 +51,14 @@ Public Class frmGoodsReceived
     End Sub
 
     ''' <summary>
-    ''' A saved code missing from a combo list is added to it so the row still shows.
+    ''' A saved code missing from an unbound combo list is added to it so the row still shows; a
+    ''' bound list cannot take it, so there the error is only passed over.
     ''' </summary>
     Private Sub dgvGRN_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvGRN.DataError
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = dgvGRN.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(dgvGRN.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                CType(dgvGRN.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(dgvGRN.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvGRN.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else

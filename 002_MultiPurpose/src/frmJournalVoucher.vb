@@ -443,11 +443,12 @@ Public Class frmJournalVoucher
 ByVal e As DataGridViewDataErrorEventArgs) Handles dgvJV.DataError
         Dim CBOld
         ' An account code missing from the list (for example, from a stored voucher) is added to
-        ' the column items, so the row can display instead of raising the error.
+        ' an unbound column's items, so the row can display instead of raising the error; for a
+        ' bound column the error is only passed over.
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             CBOld = dgvJV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not (CType(dgvJV.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(CBOld)) Then
-                CType(dgvJV.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(CBOld)
+                If CType(dgvJV.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvJV.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(CBOld)
                 e.ThrowException = False
             End If
         Else

@@ -78,11 +78,12 @@ Public Class frmRemittance
 
     Private Sub dgvRemittance_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvRemittance.DataError
         ' Only the invalid-combo-value error is handled quietly, by adding the unknown value to
-        ' the column's items. Any other data error is shown to the user.
+        ' an unbound column's items (a bound column's cannot change). Any other data error is shown
+        ' to the user.
         If (e.Exception.Message = "DataGridViewComboBoxCell value is not valid.") Then
             Dim value As Object = dgvRemittance.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(dgvRemittance.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                CType(dgvRemittance.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(dgvRemittance.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvRemittance.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else

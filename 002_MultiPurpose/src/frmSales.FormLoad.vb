@@ -194,14 +194,15 @@ Partial Public Class frmSales
 
 
     Private Sub dgvSales_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSales.DataError
-        ' Only the not-in-list combo error is handled here: the missing value is added to the
-        ' column's items so the row can still show it. Every other data error is reported to the
-        ' user.
+        ' Only the not-in-list combo error is handled here: the missing value is added to an
+        ' unbound column's items so the row can still show it (a bound column's items cannot be
+        ' changed, so there the error is only passed over). Every other data error is reported to
+        ' the user.
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = dgvSales.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
 
             If Not DirectCast(dgvSales.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                DirectCast(dgvSales.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If DirectCast(dgvSales.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then DirectCast(dgvSales.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
 

@@ -74,8 +74,9 @@ Public Class frmStockIssue
     End Sub
 
     ''' <summary>
-    ''' A saved code that is not in the combo list raises this error; adding the value to the
-    ''' column's items lets the row show instead of failing. Other data errors are only reported.
+    ''' A saved code that is not in the combo list raises this error; adding the value to an
+    ''' unbound column's items lets the row show instead of failing (a bound column's cannot
+    ''' change, so there it is only passed over). Other data errors are only reported.
     ''' </summary>
     Private Sub dgvStockIssue_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvStockIssue.DataError
 
@@ -88,7 +89,7 @@ Public Class frmStockIssue
             CType(dgvStockIssue.Columns(e.ColumnIndex), DataGridViewComboBoxColumn). _
                 Items.Contains(value) Then
 
-                CType(dgvStockIssue.Columns(e.ColumnIndex), DataGridViewComboBoxColumn). _
+                If CType(dgvStockIssue.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvStockIssue.Columns(e.ColumnIndex), DataGridViewComboBoxColumn). _
                     Items.Add(value)
                 e.ThrowException = False
             End If

@@ -52,7 +52,7 @@ Public Class frmStockTake
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = dgvStockTake.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(dgvStockTake.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                CType(dgvStockTake.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(dgvStockTake.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvStockTake.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else

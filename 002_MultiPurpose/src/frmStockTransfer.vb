@@ -254,13 +254,14 @@ Public Class frmStockTransfer
 
     ''' <summary>
     ''' A stock item code not in the combo list would raise this error on every repaint. The code is
-    ''' added to the list so the row can still show. Other errors are reported to the user.
+    ''' added to an unbound list so the row can still show; a bound list cannot take it, so there
+    ''' the error is only passed over. Other errors are reported to the user.
     ''' </summary>
     Private Sub dgvStockTransfer_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvStockTransfer.DataError
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value = dgvStockTransfer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If CType(dgvStockTransfer.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) = False Then
-                CType(dgvStockTransfer.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(dgvStockTransfer.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(dgvStockTransfer.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else

@@ -91,7 +91,7 @@ Public Class frmStudentInvoiceItems
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = Me.dgvInvoice.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not CType(Me.dgvInvoice.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                CType(Me.dgvInvoice.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If CType(Me.dgvInvoice.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then CType(Me.dgvInvoice.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else
