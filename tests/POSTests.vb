@@ -146,6 +146,27 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' Classic, with negative stock not allowed: an item whose code has a quote is added to the sale when its stock
+    ' covers the quantity.
+    <Fact>
+    Public Sub ClassicWindowAddsAnItemWithAQuoteInItsCodeFromItsStock()
+        Run(Sub()
+                Dim M = Menu("Classic", "POSAllowNegativeStockOnSales=No")
+                Dim Y = Forms.frmParent.AcctYear
+                Post(3, "insert into StockItems(CompanyCode,ItemCode,StockDesc,UnitOfMeasure,AltUnitOfMeasure,BulkRetFactor,UnitPrice,AltUnitPrice,UnitCostPrice,AltUnitCostPrice,UPC,DiscountRate,ItemGroup,ItemSubGroup,UnitPrice2,BulkQty,RemoveFromReport) values('01','O''NEIL','Baked Beans','Tin','',1,80,0,50,0,'333',0,'GRP','FOOD',0,0,'No')",
+                        Stmt("insert into StockTransactions values('01',?,'OB1','main','Opening Balance','O''NEIL',5,?,1,1,0,'D',2)", CStr(Y), "01/Jan/" & Y))
+                M.mnSales.PerformClick()
+                Dim f = Forms.frmPOSQuickEntry
+                f.txtSearchItem.Focus()
+                f.txtSearchItem.Text = "Beans"
+                Raise(f.txtSearchItem, "OnKeyUp", New KeyEventArgs(Keys.E))
+                f.dgvSearchItem.Rows(0).Cells("clmSearchQty").Value = 2
+                Raise(f.dgvSearchItem, "OnCellContentClick", New DataGridViewCellEventArgs(0, 0))
+                Assert.Empty(Messages)
+                Assert.Equal({"O'NEIL|2"}, f.dgvSales.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("clmStockItemCode").Value & "|" & r.Cells("clmQty").Value))
+            End Sub)
+    End Sub
+
     ' Touch Screen: an item picked from its subgroup's list with a quantity, another scanned; sold and printed.
     <Fact>
     Public Sub TouchScreenWindowSellsFromTheItemListAndByBarcode()

@@ -890,16 +890,14 @@ AnotherOne:
                     msg = "Please Select Location"
                     Exit Sub
                 End If
-                Dim StockCtrlStr As Object = " 03Select * from StockTransactions where CompanyCode='" & frmParent.CoyCode & "' " & "and AcctYear='" & frmParent.AcctYear & "' and ItemCode='" & ItemCode & "' order by TransDate,StockTakeIndex"
-                Dim StockItemDs As DataSet = Nothing
-                DBCONN.LoadDataset(StockCtrlStr, StockItemDs, "", "M")
+                Dim StockItemDT As DataTable = PostVouchers.PostQuery(3, "select * from StockTransactions where CompanyCode=? and AcctYear=? and ItemCode=? order by TransDate,StockTakeIndex", frmParent.CoyCode & "", frmParent.AcctYear & "", ItemCode)
                 Dim OldRecordDS As DataTable = Nothing
                 If VarAction = "MODIFY" Or VarAction = "DELETE" Then
                     VarAction = "MODIFY"
                     OldRecordDS = SalesDs.Tables(0)
                 End If
                 Dim SearchQty As Object = ItemSearchQty * BulkRetFactor + ItemSearchAltQty
-                CheckNegativeBalance(TransDate, VarAction, msg, StockItemDs.Tables(0), SalesLocation, ItemCode, CDbl(SearchQty), OldRecordDS, "StockItem", "ItemQty")
+                CheckNegativeBalance(TransDate, VarAction, msg, StockItemDT, SalesLocation, ItemCode, CDbl(SearchQty), OldRecordDS, "StockItem", "ItemQty")
                 If msg <> "" Then
                     Exit Sub
                 End If
