@@ -289,9 +289,6 @@ Public Class frmRecordScores
                                     "and subjects='" & cmbSubject.SelectedValue & "'")
 
 
-                DBCONN.DBTransQuery("delete from AverageScore where CompanyCode='" & frmParent.CoyCode & "' and AcademicSession='" & frmParent.AcademicSession & "' " & _
-                                      "and StudentClass='" & cmbClass.SelectedValue & "' and Term='" & cmbTerm.SelectedItem & "'")
-
                 Dim CAExam, Grades As Object : Dim wricode As DataRow()
                 wricode = Nothing
                 For i = 0 To dgvScores.Rows.Count - 1
@@ -321,6 +318,8 @@ Public Class frmRecordScores
                 frmParent.Conn.Open()
                 frmParent.Tx = frmParent.Conn.BeginTransaction
                 DBCONN.DBTransactions()
+                DBCONN.DBTransQuery("delete from AverageScore where CompanyCode='" & frmParent.CoyCode & "' and AcademicSession='" & frmParent.AcademicSession & "' " & _
+                                      "and StudentClass='" & cmbClass.SelectedValue & "' and Term='" & cmbTerm.SelectedItem & "'")
                 'it is used in calculating the average
                 Dim TotalObtain, TotalStuScore, AverageScore, Rows As Object
 
