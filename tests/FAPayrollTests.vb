@@ -446,6 +446,50 @@ Public Class FAPayrollTests
             End Sub)
     End Sub
 
+    ' A salary level that a staff member is on cannot be deleted; once he is moved to another level (here
+    ' from another connection to the database, as another workstation does) it can.
+    <Fact>
+    Public Sub SalaryLevelsAreKeptWhileStaffAreOnThem()
+        Run(Sub()
+                Ready()
+                PayItems()
+                PayMenu().mnSalaryLevel.PerformClick()
+                Dim f = Forms.frmSalaryLevel
+                For Each Level In {"L1", "L2"}
+                    f.txtSalaryLevelCode.Text = Level : Leave(f.txtSalaryLevelCode)
+                    f.txtSalaryLevelDesc.Text = "Level " & Level
+                    TypeRows(f.dgvSalaryLevel, {Nothing, "BASIC", "1200000"})
+                    Press(f.tbrSave)
+                    Expect("Salary Level Code-> " & Level & " Added Successfully")
+                Next
+                PayMenu().mnStaffMgt.PerformClick()
+                Dim s = Forms.frmStaffMgt
+                Dim Number = s.txtStaffNo.Text
+                s.txtTitle.Text = "Mr" : s.txtsurname.Text = "Okafor" : s.txtfirst.Text = "Chidi"
+                s.cmbsex.SelectedItem = "Male"
+                s.cmbDept.SelectedValue = "ADM"
+                s.dtpAppointDate.Value = New Date(2020, 3, 1)
+                s.txtProbPeriod.Text = "6"
+                s.cmbAttachSpriviRix.SelectedItem = "Yes"
+                s.cmbSalaryLevel.SelectedValue = "L1"
+                Press(s.tbrSave)
+                Expect("Staff Number-> " & Number & " Added Successfully")
+                Assert.Equal("L1", Rows("logs/DBAdmin.mdb", "select SalaryLevel from Staff where StaffNo=?", Number).Rows(0)(0))
+
+                PayMenu().mnSalaryLevel.PerformClick()
+                f = Forms.frmSalaryLevel
+                f.txtSalaryLevelCode.Text = "L1" : Leave(f.txtSalaryLevelCode)
+                Press(f.tbrDelete)
+                Expect("Are you sure you want to delete the Record" & vbLf & "You can not DELETE a Salary Level Code that is attached to staff")
+                Assert.Equal(1L, Rows("logs/DBAdmin.mdb", "select count(*) from SalaryLevel where SalaryLevelCode='L1'").Rows(0)(0))
+                SchoolTests.Exec("update Staff set SalaryLevel='L2' where StaffNo=?", Number)
+                f.txtSalaryLevelCode.Text = "L1" : Leave(f.txtSalaryLevelCode)
+                Press(f.tbrDelete)
+                Expect("Are you sure you want to delete the Record" & vbLf & "Salary Level Code-> L1 Deleted Successfully")
+                Assert.Equal({"L2"}, Rows("logs/DBAdmin.mdb", "select distinct SalaryLevelCode from SalaryLevel").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+            End Sub)
+    End Sub
+
     ' A staff member is added with his own pay items and photo, called up again, and cannot be deleted once
     ' pay has been processed for him.
     <Fact>

@@ -215,17 +215,18 @@ Public Class frmSalaryLevel
                 If ErrorInd = "Y" Then Exit Sub
             End If
 
-            ' Deleting asks for confirmation, then checks StaffTransactions before any transaction
-            ' is opened.
+            ' Deleting asks for confirmation, then checks the Staff on this level before any
+            ' transaction is opened.
             If VarAction = "DELETE" Then
                 ActionCode = MsgBox("Are you sure you want to delete the Record", MsgBoxStyle.OkCancel, Me.Text)
                 If ActionCode = MsgBoxResult.Cancel Then Exit Sub
                 frmParent.DBIndex = 4
                 StockSelectCx()
                 frmParent.StockSelectConn.Open()
-                Call DBStockPostSelect("select StaffNo from StaffTransactions where CompanyCode='" & frmParent.CoyCode & "' " & "and PayItemCode='" & txtSalaryLevelCode.Text.Replace("'", "''") & "'")
+                Call DBStockPostSelect("select StaffNo from Staff where CompanyCode='" & frmParent.CoyCode & "' " & "and SalaryLevel='" & txtSalaryLevelCode.Text.Replace("'", "''") & "'")
                 If frmParent.StockPostdisplay.HasRows Then
-                    MsgBox("You can not " & VarAction & " a Pay Item Code that is attached to transactions in the system. To Achieve this, you will need to first delete " & "all the transactions relating to this Pay Item Code in the system", MsgBoxStyle.Information, Me.Text)
+                    MsgBox("You can not " & VarAction & " a Salary Level Code that is attached to staff in the system. To Achieve this, you will need to first move " & "all the staff on this Salary Level Code to another Salary Level Code", MsgBoxStyle.Information, Me.Text)
+                    frmParent.StockSelectConn.Close()
                     Exit Sub
                 End If
                 frmParent.StockSelectConn.Close()
