@@ -305,12 +305,13 @@ Public Class frmSalaryLevel
 
     End Sub
     Private Sub dgvSalaryLevel_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSalaryLevel.DataError
-        ' A stored pay item code that is missing from the loaded list is added to the column
-        ' items, so the row still displays instead of raising.
+        ' A stored pay item code that is missing from the loaded list is added to an unbound
+        ' column's items, so the row still displays instead of raising; for a bound column the
+        ' error is only passed over.
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             Dim value As Object = dgvSalaryLevel.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             If Not DirectCast(dgvSalaryLevel.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Contains(value) Then
-                DirectCast(dgvSalaryLevel.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
+                If DirectCast(dgvSalaryLevel.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).DataSource Is Nothing Then DirectCast(dgvSalaryLevel.Columns(e.ColumnIndex), DataGridViewComboBoxColumn).Items.Add(value)
                 e.ThrowException = False
             End If
         Else
