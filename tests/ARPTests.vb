@@ -455,6 +455,52 @@ Public Class ARPTests
             End Sub)
     End Sub
 
+    ' A supplier invoice with a free line on account 6002, which is then deleted from the chart: called up again
+    ' and modified, the invoice keeps that line's full account code.
+    <Fact>
+    Public Sub ASupplierInvoiceModifiedKeepsTheCodeOfADeletedAccount()
+        Run(Sub()
+                Dim m = Menu()
+                Rows(Db, "insert into Vendors(CompanyCode,VendorNo,VendorName,CurrencyCode,Authorise) values('01','VEND1','Acme Supplies','NGN','Admin')")
+                m.mnSuppInvoices.PerformClick()
+                Dim f = Forms.frmSupplierInvoice
+                Type(f.txtInvoiceNumber, "INV-78")
+                f.cmbVendor.Focus()
+                TakeMessages("Please select Vendor Code")
+                PickCode(f.cmbVendor, "VEND1")
+                PickCode(f.cmbCreditAccount, "2102")
+                Dim g = f.dgvSuppInvoice
+                g.Focus()
+                For Each Line In {"6001 Paper 4 25", "6002 Samples 1 0"}
+                    Dim v = Line.Split(" "c)
+                    Dim r = g.Rows(g.Rows.Add())
+                    r.Cells("clmDebitAccount").Value = f.clmDebitAccount.Items.Cast(Of Object).First(Function(x) CStr(x).EndsWith("= " & v(0)))
+                    r.Cells("clmDesc").Value = v(1) : r.Cells("clmQty").Value = v(2) : r.Cells("clmUnitPrice").Value = v(3)
+                    g.CurrentCell = r.Cells(1)
+                    Raise(g, "OnRowValidating", New DataGridViewCellCancelEventArgs(1, r.Index))
+                Next
+                Type(f.txtTotalInvoiceValue, "100") : Type(f.txtDescription, "Stationery")
+                Click(f.btnAction)
+                TakeMessages("Suppliers Invoice with Invoice Number-> INV-78 for Vendor-> Acme Supplies = VEND1 Added Successfully")
+                Rows(Db, "delete from GLAccounts where AcctCode='6002'")
+
+                m.mnSuppInvoices.PerformClick()
+                f = Forms.frmSupplierInvoice
+                Type(f.txtInvoiceNumber, "INV-78")
+                f.cmbVendor.Focus()
+                TakeMessages("Please select Vendor Code")
+                PickCode(f.cmbVendor, "VEND1")
+                Assert.Equal("DELETE", f.btnAction.Text)
+                Type(f.txtDescription, "Stationery and samples")
+                f.txtTotalInvoiceValue.Focus()
+                Assert.Equal("MODIFY", f.btnAction.Text)
+                Click(f.btnAction)
+                TakeMessages("Suppliers Invoice with Invoice Number-> INV-78 for Vendor-> Acme Supplies = VEND1 Modified Successfully")
+                Assert.Equal({"1 6001 Paper 100", "2 6002 Samples 0"}, Query("select SerialNo,DebitAccountCode,ItemDesc,ItemAmount from SupplierInvoice where SerialNo>0 order by SerialNo"))
+                Assert.Equal({"6001 D 100" & Month, "2102 C 100" & Month}, GL("INV-78"))
+            End Sub)
+    End Sub
+
     '---------------------------------------------------------------------------------------------------------
     ' Price list.
     '---------------------------------------------------------------------------------------------------------

@@ -720,7 +720,7 @@ Public Class frmSupplierInvoice
                 frmParent.Conn4.Close()
             Else
                 ' Used as the cell value when the account is no longer in GLAccounts.
-                DebitAccount = "=" & frmParent.display.Item("DebitAccountCode")
+                DebitAccount = "= " & frmParent.display.Item("DebitAccountCode")
                 frmParent.Conn4.Open()
                 DBSelect4("select * from GLAccounts where CompanyCode='" & frmParent.CoyCode & "' " & _
                           "and AcctCode='" & QuoteText(frmParent.display.Item("DebitAccountCode")) & "'")
@@ -817,7 +817,7 @@ Public Class frmSupplierInvoice
         ' Cancel the exception thrown by the DataGridview combobox cell. 
         Dim CellValue
         ' Raised when a combo cell holds text that is not in the column's list, such as an account
-        ' from another currency or the "=code" fallback. The value is added to the list so the row
+        ' from another currency or the "= code" fallback. The value is added to the list so the row
         ' can be shown. The test matches the framework's English message text.
         If e.Exception.Message = "DataGridViewComboBoxCell value is not valid." Then
             CellValue = dgvSuppInvoice.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
