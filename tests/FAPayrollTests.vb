@@ -158,7 +158,12 @@ Public Class FAPayrollTests
                 f.txtCode.Text = "LAND" : Leave(f.txtCode)
                 Click(f.btnAction)
                 Expect("Are you sure you want to delete the Record" & vbLf & "Asset Class Deleted Successfully")
-                Assert.Equal(1L, Rows("logs/DBAdmin.mdb", "select count(*) from AssetClass").Rows(0)(0))
+                ' Switching a depreciable class to No alone, the life box never entered, is a change.
+                f.txtCode.Text = "VEH" : Leave(f.txtCode)
+                f.cmbDepreciate.SelectedItem = "No"
+                Click(f.btnAction)
+                Expect("Asset Class Modified Successfully")
+                Assert.Equal("VEH Vehicles 0", Rows("logs/DBAdmin.mdb", "select AssetCode||' '||Description||' '||DepLife from AssetClass").Rows.Cast(Of DataRow).Single()(0))
             End Sub)
     End Sub
 

@@ -22,9 +22,15 @@ Public Class MSSQLTests
                 Try
                     Server.StandardOutput.ReadLine()
                     Dim ServerName As String = "127.0.0.1," & Port
+                    Dim Refused As Boolean
                     Dialogs("frmFirstUse") = Sub(f)
                                                  Dim d = DirectCast(f, frmFirstUse)
                                                  Commit(d.cmbDBType, "MSSQL")
+                                                 ' A Remote source asks for the Admin's password as a Local one does.
+                                                 Commit(d.cmbDbSource, "Remote") : d.txtServerName.Text = ServerName
+                                                 Click(d.btnSave)
+                                                 Refused = Messages.Remove("Password Field cannot be blank")
+                                                 Commit(d.cmbDbSource, "Local")
                                                  d.txtServerName.Text = ServerName
                                                  d.txtPassword.Text = AdminPassword : d.txtPassword2.Text = AdminPassword
                                                  Click(d.btnSave)
@@ -32,6 +38,7 @@ Public Class MSSQLTests
                     ' The shared template of the other tests stays an Access one.
                     Environment.SetEnvironmentVariable("MP_TEMPLATE", Nothing)
                     FirstStart()
+                    Assert.True(Refused)
                     Assert.Equal({"MSSQL", "Local", ServerName}, Rows("logs/DBSystem.mdb", "select DBType, DbSource, ServerNameOrLocation from DBSettings").Rows(0).ItemArray)
                     Assert.False(File.Exists(Path.Combine(Folder, "logs", "DBAdmin.mdb")))
                     Using c As New SqlConnection("Data Source=" & ServerName & ";Initial Catalog=DBFlexOPeration;User ID=sa;Password=x")

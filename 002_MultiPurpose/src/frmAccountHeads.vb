@@ -166,7 +166,7 @@ Public Class frmAccountHeads
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             Try
-                frmParent.Tx.Rollback()
+                frmParent.Tx.Rollback() : frmParent.Conn.Close()
             Catch err As Exception
                 MsgBox(err.Message, MsgBoxStyle.Information, Me.Text)
             End Try

@@ -107,8 +107,10 @@ Public Class frmAssetClass
             txtDepLife.ReadOnly = False
         Else
             txtDepLife.ReadOnly = True
-            ' Choosing "No" forces the life to 0, which is how a non-depreciable class is stored.
+            ' Choosing "No" forces the life to 0, which is how a non-depreciable class is stored. A
+            ' loaded class whose life this changes offers MODIFY, as leaving the life box does.
             txtDepLife.Text = 0
+            txtDepLife_LostFocus(sender, e)
         End If
     End Sub
 

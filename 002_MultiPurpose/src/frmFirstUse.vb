@@ -330,9 +330,9 @@ Public Class frmFirstUse
             Exit Sub
         End If
 
-        ' User ID and password are validated only for a Local source. For Network, GroupBox4 is
+        ' User ID and password are validated for a Local or Remote source. For Network, GroupBox4 is
         ' hidden.
-        If cmbDbSource.SelectedItem = "Local" Then
+        If cmbDbSource.SelectedItem <> "Network" Then
             If txtUserID.Text = "" Then
                 MsgBox("User ID cannot be blank", MsgBoxStyle.Information, Me.Text)
                 ErrorInd = "Y"
