@@ -639,4 +639,14 @@ Public Class WeightBridgeTests
             End Sub)
     End Sub
 
+    ' A saved loading permit leaves the GL posting connection closed, as the others.
+    <Fact>
+    Public Sub WeightBillSaveClosesTheGLPostingConnection()
+        Run(Sub()
+                WeightBridge()
+                Permit("C001", "TRK1")
+                Assert.Equal(ConnectionState.Closed, Forms.frmParent.GLPostConn.State)
+            End Sub)
+    End Sub
+
 End Class

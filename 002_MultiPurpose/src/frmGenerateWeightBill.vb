@@ -643,7 +643,7 @@ Public Class frmGenerateWeightBill
 
             AutoVoucherNo.AuditTransaction("Weight Bill", Item, DisplayMsg)
             frmParent.StockTx.Commit() : frmParent.GLTx.Commit() : frmParent.ClassTx.Commit() : frmParent.AudTx.Commit()
-            frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
+            frmParent.GLPostConn.Close() : frmParent.StockPostConn.Close() : frmParent.ClassConn.Close() : frmParent.AudConn.Close()
             If VarAction = "ADD" Then
                 If WeightbillAttept = 1 Then
                     MsgBox("Weight Bill with Loading Permit Number-> " & txtLoadingPermitNumber.Text & " Generated Successfully", MsgBoxStyle.Information, Text)
@@ -674,6 +674,8 @@ Public Class frmGenerateWeightBill
             Try
                 frmParent.GLTx.Rollback() : frmParent.StockTx.Rollback()
                 frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
+                frmParent.GLPostConn.Close() : frmParent.StockPostConn.Close()
+                frmParent.ClassConn.Close() : frmParent.AudConn.Close()
             Catch myerror2 As Exception
                 MsgBox(myerror2.Message, MsgBoxStyle.Information, Text)
             End Try
