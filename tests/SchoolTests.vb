@@ -649,4 +649,19 @@ Public Class WeightBridgeTests
             End Sub)
     End Sub
 
+    ' A deleted weight bill of a customer with a discount leaves no discount behind.
+    <Fact>
+    Public Sub DeletedWeightBillLeavesNoDiscount()
+        Run(Sub()
+                WeightBridge()
+                Permit("C001", "TRK1")
+                Weigh("LPM1", "42500")
+                Press(Forms.frmGenerateWeightBill.tbrSave)
+                Weigh("LPM1", "42500")
+                Press(Forms.frmGenerateWeightBill.tbrDelete)
+                Assert.Empty(SchoolTests.Column("select * from WeightBill"))
+                Assert.Empty(SchoolTests.Column("select * from CustomerDiscount"))
+            End Sub)
+    End Sub
+
 End Class

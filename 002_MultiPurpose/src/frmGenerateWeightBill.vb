@@ -701,7 +701,7 @@ Public Class frmGenerateWeightBill
         DBCONN.DBStockPostTransQuery("delete from CustomerDiscount where CompanyCode='" & frmParent.CoyCode & "' " & _
             "and AcctYear='" & frmParent.AcctYear & "' and LoadingPermitNumber='" & txtLoadingPermitNumber.Text.Replace("'", "''") & "'")
 
-        If CDbl(CustomerDiscount) <= 0 Then Exit Sub
+        If CDbl(CustomerDiscount) <= 0 Or VarAction = "DELETE" Then Exit Sub
 
         Dim Mnth, Dscnt As Object
         Mnth = Format(dtpWBDate.Value, "MMM")
