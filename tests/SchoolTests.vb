@@ -664,4 +664,18 @@ Public Class WeightBridgeTests
             End Sub)
     End Sub
 
+    ' Non-numeric text left in the unit price is refused, as in the weights.
+    <Fact>
+    Public Sub WeightBillRefusesANonNumericUnitPrice()
+        Run(Sub()
+                WeightBridge()
+                Permit("C001", "TRK1")
+                Weigh("LPM1", "42500")
+                Messages.Clear()
+                Forms.frmGenerateWeightBill.txtUnitPrice.Text = "abc"
+                Raise(Forms.frmGenerateWeightBill.txtUnitPrice, "OnLostFocus", EventArgs.Empty)
+                Assert.Equal({"Unit Price must be numeric"}, Messages)
+            End Sub)
+    End Sub
+
 End Class

@@ -849,6 +849,7 @@ Public Class frmGenerateWeightBill
     End Sub
 
     Private Sub txtUnitPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUnitPrice.LostFocus
+        If IsNumeric(txtUnitPrice.Text) = False Then MsgBox("Unit Price must be numeric", MsgBoxStyle.Information, Text) : txtUnitPrice.Text = 0 : Exit Sub
         txtNetWeightBill.Text = Format((CInt(txtNetWeight.Text) / 1000) * CDbl(txtUnitPrice.Text), "Standard")
     End Sub
     Private Sub txtUnitPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUnitPrice.TextChanged
