@@ -399,6 +399,35 @@ Public Class SchoolTests
             End Sub)
     End Sub
 
+    ' A database error while a student is billed (here a refused activity row) rolls back and closes what the save
+    ' opened, so saving again afterwards is kept.
+    <Fact>
+    Public Sub InvoiceSavedAgainAfterADatabaseErrorIsKept()
+        Run(Sub()
+                School()
+                Student("STU1", "Bello", "JSS1")
+                Exec("create trigger Refuse before insert on StudentActivities begin select raise(abort, 'disk full'); end")
+                Menu(Forms.frmSchoolMenu.mnInvoice)
+                Dim F = Forms.frmStudentInvoice
+                Pick(F.cmbClass, "JSS1")
+                F.cmbTerm.SelectedItem = "1ST"
+                F.lvwStudent.Items(0).Checked = True
+                WhenShown(Of frmStudentInvoiceItems)(Sub(d)
+                                                         Raise(d.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(d.LinkLabel1.Links(0)))
+                                                         d.CmbReceivables.SelectedValue = "1201"
+                                                         For i = 0 To d.dgvInvoice.Rows.Count - 2
+                                                             d.dgvInvoice.Rows(i).Cells("clmSalesAcct").Value = "4001"
+                                                         Next
+                                                         Press(d.tbrSave)
+                                                         Exec("drop trigger Refuse")
+                                                         Press(d.tbrSave)
+                                                     End Sub)
+                Press(F.tbrNew)
+                Assert.Equal("Invoice generated Successfully for 1 Student(s) in Class -> JSS 1, Term -> 1ST", Messages.Last())
+                Assert.Equal({"INV00000001 STU1 34150.0"}, Column("select InvoiceNo||' '||StudentNo||' '||TransAmount from StudentInvoice where SN=0"))
+            End Sub)
+    End Sub
+
 End Class
 
 ' Church members, remittance and the media library, reached from frmParent's PicChurch through frmChurchMenu.

@@ -503,13 +503,14 @@ Public Class frmStudentInvoiceItems
                 Catch ex As Exception
                     MsgBox(ex.Message)
                     Try
-                        ' Only the current student's main and GL work is rolled back here. Earlier
-                        ' students are already committed.
+                        ' Only the current student's audit, main and GL work is rolled back here.
+                        ' Earlier students are already committed.
                         frmParent.Tx.Rollback()
                         frmParent.GLTx.Rollback()
                     Catch ex2 As Exception
                         MsgBox(ex2.Message, MsgBoxStyle.Information, Me.Text)
                     End Try
+                    frmParent.Conn2.Close() : RollbackOpen()
                 End Try
             End If
             If .Equals(tbrClose) Then
