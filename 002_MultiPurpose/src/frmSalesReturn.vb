@@ -934,7 +934,7 @@ Public Class frmSalesReturn
                     AltItemQty = frmParent.display("ItemQty") Mod frmParent.display("BulkRetFact") ' mod to get the remainder
                 End If
 
-                If AltUnitOfMeasure = "" Then ItemQty = frmParent.display("ItemQty") / frmParent.display("BulkRetFact")
+                If AltUnitOfMeasure = "" Then ItemQty = frmParent.display("ItemQty") / frmParent.display("BulkRetFact") : AltItemQty = 0
 
                 ' The QtyBought and QtyBoughtRet columns are filled with the sale's own
                 ' quantities. CheckData uses them as the upper bound for each returned line.
