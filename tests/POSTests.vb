@@ -413,6 +413,34 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' A part bag of rice (no alternative unit) sold and returned comes back as that part, with no retail remainder, when saved and called up.
+    <Fact>
+    Public Sub ReturnOfAPartUnitWithoutAlternativeUnitKeepsItsQuantity()
+        Run(Sub()
+                Dim M = Menu("Classic")
+                M.mnSales.PerformClick()
+                Dim s = Forms.frmPOSQuickEntry
+                s.txtSearchItem.Text = "Rice"
+                Raise(s.txtSearchItem, "OnKeyUp", New KeyEventArgs(Keys.E))
+                s.dgvSearchItem.Rows(0).Cells("clmSearchQty").Value = 1.75
+                Raise(s.dgvSearchItem, "OnCellContentClick", New DataGridViewCellEventArgs(0, 0))
+                Press(s.tbrSave)
+                M.mnSalesReturns.PerformClick()
+                Dim f = Forms.frmSalesReturn
+                f.txtSalesNumber.Text = "POS1"
+                Raise(f.txtSalesNumber, "OnLostFocus", EventArgs.Empty)
+                f.txtDescription.Text = "Wet"
+                Messages.Clear()
+                Press(f.tbrSave)
+                Assert.Equal({"Sales Returns with Return Number Number-> SR1 Added Successfully"}, Messages.ToArray())
+                Assert.Equal({"RICE|1.75|1.75"}, Values("select StockItem,ItemQty,QtyBought from SalesReturns where VoucherNumber='SR1' and SerialNo<>0"))
+                Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Click(f.btnLookup)
+                Dim r = f.dgvSales.Rows(0)
+                Assert.Equal("1.75|0|1.75|0", r.Cells("clmQty").Value & "|" & r.Cells("clmAltQty").Value & "|" & r.Cells("clmQtyBought").Value & "|" & r.Cells("clmQtyBoughtRet").Value)
+            End Sub)
+    End Sub
+
     ' An expense is saved with the next voucher number, listed with the total, called up again and printed as a voucher.
     <Fact>
     Public Sub ExpenseIsSavedListedAndPrinted()

@@ -447,9 +447,9 @@ Public Class frmSalesReturn
                         AltQtyBought = frmParent.display("QtyBought") Mod frmParent.display("BulkRetFact") ' mod to get the remainder
                     End If
 
-                    ' With no alternative unit, Qty is a plain division and may be fractional. For
-                    ' example, 30 / 12 gives 2.5, and the retail column stays 0.
-                    If AltUnitOfMeasure = "" Then ItemsQty = frmParent.display("ItemQty") / frmParent.display("BulkRetFact")
+                    ' With no alternative unit, Qty and the quantity bought are plain divisions and may be
+                    ' fractional. For example, 30 / 12 gives 2.5, and the retail columns stay 0.
+                    If AltUnitOfMeasure = "" Then ItemsQty = frmParent.display("ItemQty") / frmParent.display("BulkRetFact") : AltQty = 0 : QtyBought = frmParent.display("QtyBought") / frmParent.display("BulkRetFact") : AltQtyBought = 0
 
 
                     UnitPrice = frmParent.display("TotalAmountReturned") / ItemsQty
