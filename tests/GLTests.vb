@@ -298,6 +298,20 @@ Public Class GLTests
             End Sub)
     End Sub
 
+    ' Debits of 0.10 and 0.20 balance a credit of 0.30, though their sum as doubles differs from it.
+    <Fact>
+    Public Sub OpeningBalancesOfCentsBalance()
+        Run(Sub()
+                GLMenu(Function(m) m.mnOpeningBalances)
+                Dim Row = Function(Code As String) Forms.frmOpeningBalances.dgvOpeningBalance.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("clmAccountCode").Value & "" = Code)
+                Row("1101").Cells("clmDebit").Value = "0.10"
+                Row("1102").Cells("clmDebit").Value = "0.20"
+                Row("3001").Cells("clmCredit").Value = "0.30"
+                Click(Forms.frmOpeningBalances.btnUpdate)
+                TakeMessages("Account Balances Updated Successfully")
+            End Sub)
+    End Sub
+
     '---------------------------------------------------------------------------------------------------------
     ' Payments, lodgements, banks and cash accounts.
     '---------------------------------------------------------------------------------------------------------

@@ -191,7 +191,7 @@ Public Class frmOpeningBalances
             Debit += CDbl(dgvOpeningBalance.Rows(i).Cells("clmDebit").Value)
             Credit += CDbl(dgvOpeningBalance.Rows(i).Cells("clmCredit").Value)
         Next
-        If Debit <> Credit Then
+        If Math.Round(Debit, 2) <> Math.Round(Credit, 2) Then
             MsgBox("Total Debit Balance=" & Format(Debit, "Standard") & " and Total Credit Balance=" & Format(Credit, "Standard") & ". Total Debit Balance must be equal to Total Credit Balance", vbInformation, Me.Text)
             ErrorInd = "Y"
             Exit Sub
