@@ -714,6 +714,25 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' A repost stopped by a missing VAT account leaves nothing open: with the account set, it runs again.
+    <Fact>
+    Public Sub RepostStoppedByAMissingVATAccountRunsAgain()
+        Run(Sub()
+                Dim M = Menu("Classic", (GLParams & "|POSDefaultVATPer=7.5|POSVATAccount=2200").Split("|"c))
+                GLAccounts()
+                ClassicSale(M)
+                Post(2, "delete from GLTransactions")
+                Messages.Clear()
+                M.mnRepostSales.PerformClick()
+                Forms.frmParent.VATAccount = ""
+                Click(Forms.frmRepostPOSSales.btnProcess)
+                Forms.frmParent.VATAccount = "2200"
+                Click(Forms.frmRepostPOSSales.btnProcess)
+                Assert.Equal({"VAT Account not available, please goto Parameters and provide VAT Account", Forms.frmRepostPOSSales.Text & " Done successfully"}, Messages.ToArray())
+                Assert.NotEmpty(Values("select AccountNumber from GLTransactions where VoucherNo='POS1'"))
+            End Sub)
+    End Sub
+
     ' Reposting the sales leaves the invoices' ledger lines in place.
     <Fact>
     Public Sub RepostKeepsTheLedgerLinesOfTheInvoices()

@@ -359,7 +359,7 @@ Public Class frmRepostPOSSales
                 ProgressBar1.Visible = False
 
                 ' Both transactions are committed only after every voucher has posted; any
-                ' exception rolls both back.
+                ' exception or check that stops the click rolls both back.
                 frmParent.AudTx.Commit()
                 frmParent.GLTx.Commit()
 
@@ -375,6 +375,8 @@ Public Class frmRepostPOSSales
                 Catch ex1 As Exception
                     MsgBox(ex1.Message, MsgBoxStyle.Information, Me.Text)
                 End Try
+            Finally
+                RollbackOpen()
             End Try
         End If
     End Sub
