@@ -455,6 +455,31 @@ Public Class ARPTests
             End Sub)
     End Sub
 
+    ' The audit record of a saved supplier invoice names its vendor, currency and credit account.
+    <Fact>
+    Public Sub ASupplierInvoiceAuditNamesItsVendorCurrencyAndCreditAccount()
+        Run(Sub()
+                Dim m = Menu()
+                Rows(Db, "insert into Vendors(CompanyCode,VendorNo,VendorName,CurrencyCode,Authorise) values('01','VEND1','Acme Supplies','NGN','Admin')")
+                m.mnSuppInvoices.PerformClick()
+                Dim f = Forms.frmSupplierInvoice
+                Type(f.txtInvoiceNumber, "INV-79")
+                f.cmbVendor.Focus()
+                PickCode(f.cmbVendor, "VEND1")
+                PickCode(f.cmbCreditAccount, "2102")
+                Dim g = f.dgvSuppInvoice
+                g.Focus()
+                Dim r = g.Rows(g.Rows.Add())
+                r.Cells("clmDebitAccount").Value = f.clmDebitAccount.Items.Cast(Of Object).First(Function(x) CStr(x).EndsWith("= 6001"))
+                r.Cells("clmDesc").Value = "Paper" : r.Cells("clmQty").Value = 1 : r.Cells("clmUnitPrice").Value = 10
+                g.CurrentCell = r.Cells(1)
+                Raise(g, "OnRowValidating", New DataGridViewCellCancelEventArgs(1, r.Index))
+                Type(f.txtTotalInvoiceValue, "10") : Type(f.txtDescription, "Paper")
+                Click(f.btnAction)
+                Assert.Matches("^VendorCode=VEND1/Currency Code=NGN/.*/CreditAccountCode=2102/", Query("select TransMemo from GlStatement where TransSource='Supplier Invoice'").Single())
+            End Sub)
+    End Sub
+
     ' A supplier invoice with a free line on account 6002, which is then deleted from the chart: called up again
     ' and modified, the invoice keeps that line's full account code.
     <Fact>

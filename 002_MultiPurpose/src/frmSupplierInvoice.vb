@@ -244,12 +244,12 @@ Public Class frmSupplierInvoice
 
             ' The audit record is one slash-separated string holding the header fields followed by
             ' every item row.
-            Rowid = "VendorCode=" & cmbVendor.SelectedValue & _
-                    "/Currency Code=" & cmbCurrency.SelectedValue & _
+            Rowid = "VendorCode=" & VendorCode & _
+                    "/Currency Code=" & CurrencyCode & _
                     "/ExchangeRate=" & txtExchangeRate.Text & "/InvoiceNumber=" & txtInvoiceNumber.Text & _
                     "/Voucher Date=" & dtpDate.Text & "/Desc=" & txtDescription.Text & _
                     "/TotalInvoiceValue=" & txtTotalInvoiceValue.Text & "/CreditAccountCode=" & _
-                    cmbCreditAccount.SelectedValue
+                    CreditAccountCode
             ' Rows.Count - 2 stops before the new-row placeholder, which is the last row while
             ' rows can be added.
             For i = 0 To dgvSuppInvoice.Rows.Count - 2
