@@ -404,8 +404,8 @@ Public Class ARPTests
     End Sub
 
     ' A supplier invoice refused (its total differs from its lines) leaves nothing behind; corrected, it is
-    ' stored, credits the vendor and posts its lines against the credit account; the vendor then shows the
-    ' balance and cannot be deleted.
+    ' stored, credits the vendor, posts its lines against the credit account and names the vendor, currency and
+    ' credit account in its audit record; the vendor then shows the balance and cannot be deleted.
     <Fact>
     Public Sub ASupplierInvoiceIsPostedAndKeepsItsVendor()
         Run(Sub()
@@ -443,6 +443,7 @@ Public Class ARPTests
                 Assert.Equal({"1 6001 Paper 4 25 100"}, Query("select SerialNo,DebitAccountCode,ItemDesc,ItemQty,UnitPrice,ItemAmount from SupplierInvoice where SerialNo>0"))
                 Assert.Equal({"6001 D 100" & Month, "2102 C 100" & Month}, GL("INV-77"))
                 Assert.Equal({"VEND1 INV-77 Supplier Invoice C 100"}, Query("select VendorNo,VoucherNumber,TransSource,DebitCredit,TransAmount from VendorTransactions"))
+                Assert.Matches("^VendorCode=VEND1/Currency Code=NGN/.*/CreditAccountCode=2102/", Query("select TransMemo from GlStatement where TransSource='Supplier Invoice'").Single())
 
                 m.mnVendors.PerformClick()
                 Dim v = Forms.frmVendors
@@ -452,31 +453,6 @@ Public Class ARPTests
                 Press(v.tbrDelete)
                 TakeMessages("Are you sure you want to delete the Record", "You can not DELETE a Vendor with transactions in the system. To Achieve this, you will need to first delete all the transactions relating to this Vendor in the system")
                 Assert.Equal(1, Query("select VendorNo from Vendors").Length)
-            End Sub)
-    End Sub
-
-    ' The audit record of a saved supplier invoice names its vendor, currency and credit account.
-    <Fact>
-    Public Sub ASupplierInvoiceAuditNamesItsVendorCurrencyAndCreditAccount()
-        Run(Sub()
-                Dim m = Menu()
-                Rows(Db, "insert into Vendors(CompanyCode,VendorNo,VendorName,CurrencyCode,Authorise) values('01','VEND1','Acme Supplies','NGN','Admin')")
-                m.mnSuppInvoices.PerformClick()
-                Dim f = Forms.frmSupplierInvoice
-                Type(f.txtInvoiceNumber, "INV-79")
-                f.cmbVendor.Focus()
-                PickCode(f.cmbVendor, "VEND1")
-                PickCode(f.cmbCreditAccount, "2102")
-                Dim g = f.dgvSuppInvoice
-                g.Focus()
-                Dim r = g.Rows(g.Rows.Add())
-                r.Cells("clmDebitAccount").Value = f.clmDebitAccount.Items.Cast(Of Object).First(Function(x) CStr(x).EndsWith("= 6001"))
-                r.Cells("clmDesc").Value = "Paper" : r.Cells("clmQty").Value = 1 : r.Cells("clmUnitPrice").Value = 10
-                g.CurrentCell = r.Cells(1)
-                Raise(g, "OnRowValidating", New DataGridViewCellCancelEventArgs(1, r.Index))
-                Type(f.txtTotalInvoiceValue, "10") : Type(f.txtDescription, "Paper")
-                Click(f.btnAction)
-                Assert.Matches("^VendorCode=VEND1/Currency Code=NGN/.*/CreditAccountCode=2102/", Query("select TransMemo from GlStatement where TransSource='Supplier Invoice'").Single())
             End Sub)
     End Sub
 
