@@ -671,14 +671,7 @@ Public Class frmGenerateWeightBill
             VarAction = "ADD"
         Catch myerror As Exception
             MsgBox(myerror.Message, MsgBoxStyle.Information, Text)
-            Try
-                frmParent.GLTx.Rollback() : frmParent.StockTx.Rollback()
-                frmParent.ClassTx.Rollback() : frmParent.AudTx.Rollback()
-                frmParent.GLPostConn.Close() : frmParent.StockPostConn.Close()
-                frmParent.ClassConn.Close() : frmParent.AudConn.Close()
-            Catch myerror2 As Exception
-                MsgBox(myerror2.Message, MsgBoxStyle.Information, Text)
-            End Try
+            CancelTransactions()
         End Try
     End Sub
 
