@@ -441,6 +441,31 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' A return of retail units alone (no whole bag) is called up with a unit price of 0, not a division by zero, so its line total stays a number.
+    <Fact>
+    Public Sub ReturnOfRetailUnitsAloneIsCalledUpWithANumericTotal()
+        Run(Sub()
+                Dim M = Menu("Classic")
+                ClassicSale(M)
+                Post(3, "update StockItems set AltUnitOfMeasure='Cup',BulkRetFactor=12 where ItemCode='RICE'", "update Sales set ItemQty=5,BulkRetFact=12 where StockItem='RICE'")
+                LoadDataSets.StockItem("Load", "Y", "", "No")
+                M.mnSalesReturns.PerformClick()
+                Dim f = Forms.frmSalesReturn
+                f.txtSalesNumber.Text = "POS1"
+                Raise(f.txtSalesNumber, "OnLostFocus", EventArgs.Empty)
+                f.dgvSales.Rows.RemoveAt(1)
+                f.txtDescription.Text = "Wet"
+                Press(f.tbrSave)
+                Assert.Equal({"RICE|5|250"}, Values("select StockItem,ItemQty,TotalAmountReturned from SalesReturns where VoucherNumber='SR1' and SerialNo<>0"))
+                Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                Click(f.btnLookup)
+                Assert.Equal("0|5|0", f.dgvSales.Rows(0).Cells("clmQty").Value & "|" & f.dgvSales.Rows(0).Cells("clmAltQty").Value & "|" & f.dgvSales.Rows(0).Cells("clmUnitPrice").Value)
+                f.dgvSales.CurrentCell = f.dgvSales.Rows(0).Cells("clmQty")
+                Raise(f.dgvSales, "OnRowValidating", New DataGridViewCellCancelEventArgs(0, 0))
+                Assert.Equal("0.00", f.txtTotalValue.Text)
+            End Sub)
+    End Sub
+
     ' An expense is saved with the next voucher number, listed with the total, called up again and printed as a voucher.
     <Fact>
     Public Sub ExpenseIsSavedListedAndPrinted()

@@ -452,9 +452,11 @@ Public Class frmSalesReturn
                     If AltUnitOfMeasure = "" Then ItemsQty = frmParent.display("ItemQty") / frmParent.display("BulkRetFact") : AltQty = 0 : QtyBought = frmParent.display("QtyBought") / frmParent.display("BulkRetFact") : AltQtyBought = 0
 
 
-                    UnitPrice = frmParent.display("TotalAmountReturned") / ItemsQty
+                    ' A line of retail units alone has no bulk quantity to price by, so its unit price stays 0.
+                    UnitPrice = 0
+                    If ItemsQty <> 0 Then UnitPrice = frmParent.display("TotalAmountReturned") / ItemsQty
                     dgvSales.Rows.Add(frmParent.display("SerialNo"), ItemName, ItemsQty, AltQty, Format(frmParent.display("TotalAmountReturned"), "Standard"), _
-                                      frmParent.display("BulkRetFact"), frmParent.display("StockItem"), "", QtyBought, AltQtyBought, frmParent.display("TotalAmountReturned") / ItemsQty)
+                                      frmParent.display("BulkRetFact"), frmParent.display("StockItem"), "", QtyBought, AltQtyBought, UnitPrice)
 
                     ' These lists keep the loaded values in grid row order. ModifyCheck compares
                     ' them by position, so they must stay aligned with the rows.
