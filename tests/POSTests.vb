@@ -376,6 +376,21 @@ Public Class POSTests
             End Sub)
     End Sub
 
+    ' Opens Sales Returns from the menu and loads the sale POS1, as typing its number and leaving the box does.
+    Private Shared Function ReturnAgainstPOS1(ByVal M As frmPOSMenu) As frmSalesReturn
+        M.mnSalesReturns.PerformClick()
+        Dim f = Forms.frmSalesReturn
+        f.txtSalesNumber.Text = "POS1"
+        Raise(f.txtSalesNumber, "OnLostFocus", EventArgs.Empty)
+        Return f
+    End Function
+
+    ' Calls up the first return that the lookup lists, as a double click on its row does.
+    Private Shared Sub CallUpFirstReturn(ByVal f As frmSalesReturn)
+        Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+        Click(f.btnLookup)
+    End Sub
+
     ' A return against a sale takes back no more than was bought and puts the goods back in stock;
     ' the lookup lists it.
     <Fact>
@@ -407,8 +422,7 @@ Public Class POSTests
                 Assert.Equal({"0|POS1|250|Regular|Torn bag", "1||250||"}, Values("select SerialNo,SalesNumber,TotalAmountReturned,CustomerType,ItemDesc from SalesReturns where VoucherNumber='SR1' order by SerialNo"))
                 Assert.Equal({"1|RICE|1|1"}, Values("select SerialNo,StockItem,ItemQty,QtyBought from SalesReturns where VoucherNumber='SR1' and SerialNo<>0"))
                 Assert.Equal({"Sales|C|1", "Sales Returns|D|1"}, Values("select TransSource,DebitCredit,ItemQty from StockTransactions where ItemCode='RICE' order by TransSource"))
-                Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
-                Click(f.btnLookup)
+                CallUpFirstReturn(f)
                 Assert.Equal({"SR1", "POS1", "250.00"}, {f.txtReturnNumber.Text, f.txtSalesNumber.Text, f.txtTotalValue.Text})
             End Sub)
     End Sub
@@ -425,17 +439,13 @@ Public Class POSTests
                 s.dgvSearchItem.Rows(0).Cells("clmSearchQty").Value = 1.75
                 Raise(s.dgvSearchItem, "OnCellContentClick", New DataGridViewCellEventArgs(0, 0))
                 Press(s.tbrSave)
-                M.mnSalesReturns.PerformClick()
-                Dim f = Forms.frmSalesReturn
-                f.txtSalesNumber.Text = "POS1"
-                Raise(f.txtSalesNumber, "OnLostFocus", EventArgs.Empty)
+                Dim f = ReturnAgainstPOS1(M)
                 f.txtDescription.Text = "Wet"
                 Messages.Clear()
                 Press(f.tbrSave)
                 Assert.Equal({"Sales Returns with Return Number Number-> SR1 Added Successfully"}, Messages.ToArray())
                 Assert.Equal({"RICE|1.75|1.75"}, Values("select StockItem,ItemQty,QtyBought from SalesReturns where VoucherNumber='SR1' and SerialNo<>0"))
-                Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
-                Click(f.btnLookup)
+                CallUpFirstReturn(f)
                 Dim r = f.dgvSales.Rows(0)
                 Assert.Equal("1.75|0|1.75|0", r.Cells("clmQty").Value & "|" & r.Cells("clmAltQty").Value & "|" & r.Cells("clmQtyBought").Value & "|" & r.Cells("clmQtyBoughtRet").Value)
             End Sub)
@@ -449,16 +459,12 @@ Public Class POSTests
                 ClassicSale(M)
                 Post(3, "update StockItems set AltUnitOfMeasure='Cup',BulkRetFactor=12 where ItemCode='RICE'", "update Sales set ItemQty=5,BulkRetFact=12 where StockItem='RICE'")
                 LoadDataSets.StockItem("Load", "Y", "", "No")
-                M.mnSalesReturns.PerformClick()
-                Dim f = Forms.frmSalesReturn
-                f.txtSalesNumber.Text = "POS1"
-                Raise(f.txtSalesNumber, "OnLostFocus", EventArgs.Empty)
+                Dim f = ReturnAgainstPOS1(M)
                 f.dgvSales.Rows.RemoveAt(1)
                 f.txtDescription.Text = "Wet"
                 Press(f.tbrSave)
                 Assert.Equal({"RICE|5|250"}, Values("select StockItem,ItemQty,TotalAmountReturned from SalesReturns where VoucherNumber='SR1' and SerialNo<>0"))
-                Dialogs("frmSalesReturnLK") = Sub(d) Raise(DirectCast(d, frmSalesReturnLK).dgvReturns, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
-                Click(f.btnLookup)
+                CallUpFirstReturn(f)
                 Assert.Equal("0|5|0", f.dgvSales.Rows(0).Cells("clmQty").Value & "|" & f.dgvSales.Rows(0).Cells("clmAltQty").Value & "|" & f.dgvSales.Rows(0).Cells("clmUnitPrice").Value)
                 f.dgvSales.CurrentCell = f.dgvSales.Rows(0).Cells("clmQty")
                 Raise(f.dgvSales, "OnRowValidating", New DataGridViewCellCancelEventArgs(0, 0))
